@@ -1,0 +1,310 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class PrInvList
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PrInvList))
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.ChkBadDebt = New System.Windows.Forms.CheckBox()
+        Me.btnPrint = New System.Windows.Forms.Button()
+        Me.lblMsg = New System.Windows.Forms.Label()
+        Me.txtCust_Code = New System.Windows.Forms.TextBox()
+        Me.lblCode = New System.Windows.Forms.Label()
+        Me.lblCustName = New System.Windows.Forms.Label()
+        Me.lblTo = New System.Windows.Forms.Label()
+        Me.C1DToDate = New C1.Win.C1Input.C1DateEdit()
+        Me.btnPreview = New System.Windows.Forms.Button()
+        Me.btnExit = New System.Windows.Forms.Button()
+        Me.gbLine = New System.Windows.Forms.GroupBox()
+        Me.lblFrom = New System.Windows.Forms.Label()
+        Me.C1DFromDate = New C1.Win.C1Input.C1DateEdit()
+        Me.C1SLight = New C1.Win.C1Sizer.C1SizerLight(Me.components)
+        Me.Pdoc = New C1.C1Preview.C1PrintDocument()
+        Me.SyraLioHelpProvider = New System.Windows.Forms.HelpProvider()
+        CType(Me.C1DToDate, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.C1DFromDate, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.C1SLight, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Pdoc, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ChkBadDebt
+        '
+        Me.ChkBadDebt.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.ChkBadDebt, "GenInv_Form_PrInvList.htm#PrInvList_ChkBadDebt")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.ChkBadDebt, System.Windows.Forms.HelpNavigator.Topic)
+        Me.ChkBadDebt.Location = New System.Drawing.Point(400, 40)
+        Me.ChkBadDebt.Name = "ChkBadDebt"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.ChkBadDebt, True)
+        Me.ChkBadDebt.Size = New System.Drawing.Size(338, 24)
+        Me.ChkBadDebt.TabIndex = 2
+        Me.ChkBadDebt.Text = "Include Invoices Marked as Bad Debt"
+        '
+        'btnPrint
+        '
+        Me.btnPrint.AccessibleDescription = ""
+        Me.btnPrint.AccessibleName = ""
+        Me.btnPrint.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.btnPrint.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.btnPrint, "GenInv_Form_PrInvList.htm#PrInvList_btnPrint")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.btnPrint, System.Windows.Forms.HelpNavigator.Topic)
+        Me.btnPrint.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnPrint.Location = New System.Drawing.Point(385, 114)
+        Me.btnPrint.Name = "btnPrint"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.btnPrint, True)
+        Me.btnPrint.Size = New System.Drawing.Size(85, 27)
+        Me.btnPrint.TabIndex = 5
+        Me.btnPrint.Text = "&Print"
+        Me.btnPrint.UseVisualStyleBackColor = False
+        '
+        'lblMsg
+        '
+        Me.lblMsg.BackColor = System.Drawing.Color.SkyBlue
+        Me.lblMsg.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblMsg.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMsg.ForeColor = System.Drawing.Color.Red
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.lblMsg, "GenInv_Form_PrInvList.htm#PrInvList_lblMsg")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.lblMsg, System.Windows.Forms.HelpNavigator.Topic)
+        Me.lblMsg.Location = New System.Drawing.Point(400, 8)
+        Me.lblMsg.Name = "lblMsg"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.lblMsg, True)
+        Me.lblMsg.Size = New System.Drawing.Size(280, 22)
+        Me.lblMsg.TabIndex = 203
+        Me.lblMsg.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblMsg.Visible = False
+        '
+        'txtCust_Code
+        '
+        Me.txtCust_Code.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtCust_Code.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtCust_Code.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.txtCust_Code, "GenInv_Form_PrInvList.htm#PrInvList_txtCust_Code")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.txtCust_Code, System.Windows.Forms.HelpNavigator.Topic)
+        Me.txtCust_Code.Location = New System.Drawing.Point(200, 72)
+        Me.txtCust_Code.MaxLength = 20
+        Me.txtCust_Code.Name = "txtCust_Code"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.txtCust_Code, True)
+        Me.txtCust_Code.Size = New System.Drawing.Size(224, 21)
+        Me.txtCust_Code.TabIndex = 3
+        Me.txtCust_Code.Tag = ""
+        '
+        'lblCode
+        '
+        Me.lblCode.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.lblCode, "GenInv_Form_PrInvList.htm#PrInvList_lblCode")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.lblCode, System.Windows.Forms.HelpNavigator.Topic)
+        Me.lblCode.Location = New System.Drawing.Point(46, 72)
+        Me.lblCode.Name = "lblCode"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.lblCode, True)
+        Me.lblCode.Size = New System.Drawing.Size(152, 18)
+        Me.lblCode.TabIndex = 202
+        Me.lblCode.Text = "Customer Code:"
+        Me.lblCode.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'lblCustName
+        '
+        Me.lblCustName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblCustName.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.lblCustName, "GenInv_Form_PrInvList.htm#PrInvList_lblCustName")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.lblCustName, System.Windows.Forms.HelpNavigator.Topic)
+        Me.lblCustName.Location = New System.Drawing.Point(432, 72)
+        Me.lblCustName.Name = "lblCustName"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.lblCustName, True)
+        Me.lblCustName.Size = New System.Drawing.Size(416, 20)
+        Me.lblCustName.TabIndex = 201
+        Me.lblCustName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblCustName.UseMnemonic = False
+        '
+        'lblTo
+        '
+        Me.lblTo.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.lblTo, "GenInv_Form_PrInvList.htm#PrInvList_lblTo")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.lblTo, System.Windows.Forms.HelpNavigator.Topic)
+        Me.lblTo.Location = New System.Drawing.Point(46, 40)
+        Me.lblTo.Name = "lblTo"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.lblTo, True)
+        Me.lblTo.Size = New System.Drawing.Size(152, 18)
+        Me.lblTo.TabIndex = 200
+        Me.lblTo.Text = "To Invoice Date:"
+        Me.lblTo.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'C1DToDate
+        '
+        Me.C1DToDate.AllowSpinLoop = False
+        Me.C1DToDate.Calendar.DayNameLength = 1
+        Me.C1DToDate.Calendar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.C1DToDate.Calendar.MinDate = New Date(1980, 1, 1, 0, 0, 0, 0)
+        Me.C1DToDate.EmptyAsNull = True
+        Me.C1DToDate.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.C1DToDate.FormatType = CType(18, C1.Win.C1Input.FormatTypeEnum)
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.C1DToDate, "GenInv_Form_PrInvList.htm#PrInvList_C1DToDate")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.C1DToDate, System.Windows.Forms.HelpNavigator.Topic)
+        Me.C1DToDate.ImagePadding = New System.Windows.Forms.Padding(0)
+        Me.C1DToDate.Location = New System.Drawing.Point(200, 40)
+        Me.C1DToDate.Name = "C1DToDate"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.C1DToDate, True)
+        Me.C1DToDate.Size = New System.Drawing.Size(136, 19)
+        Me.C1DToDate.TabIndex = 1
+        Me.C1DToDate.Tag = Nothing
+        '
+        'btnPreview
+        '
+        Me.btnPreview.AccessibleDescription = ""
+        Me.btnPreview.AccessibleName = ""
+        Me.btnPreview.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.btnPreview.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.btnPreview, "GenInv_Form_PrInvList.htm#PrInvList_btnPreview")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.btnPreview, System.Windows.Forms.HelpNavigator.Topic)
+        Me.btnPreview.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnPreview.Location = New System.Drawing.Point(162, 114)
+        Me.btnPreview.Name = "btnPreview"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.btnPreview, True)
+        Me.btnPreview.Size = New System.Drawing.Size(85, 27)
+        Me.btnPreview.TabIndex = 4
+        Me.btnPreview.Text = "P&review"
+        Me.btnPreview.UseVisualStyleBackColor = False
+        '
+        'btnExit
+        '
+        Me.btnExit.AccessibleDescription = ""
+        Me.btnExit.AccessibleName = ""
+        Me.btnExit.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.btnExit.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.btnExit, "GenInv_Form_PrInvList.htm#PrInvList_btnExit")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.btnExit, System.Windows.Forms.HelpNavigator.Topic)
+        Me.btnExit.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnExit.Location = New System.Drawing.Point(593, 114)
+        Me.btnExit.Name = "btnExit"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.btnExit, True)
+        Me.btnExit.Size = New System.Drawing.Size(85, 27)
+        Me.btnExit.TabIndex = 6
+        Me.btnExit.Text = "E&xit"
+        Me.btnExit.UseVisualStyleBackColor = False
+        '
+        'gbLine
+        '
+        Me.gbLine.BackColor = System.Drawing.Color.Gray
+        Me.gbLine.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.gbLine, "GenInv_Form_PrInvList.htm#PrInvList_gbLine")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.gbLine, System.Windows.Forms.HelpNavigator.Topic)
+        Me.gbLine.Location = New System.Drawing.Point(-2, 105)
+        Me.gbLine.Name = "gbLine"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.gbLine, True)
+        Me.gbLine.Size = New System.Drawing.Size(860, 2)
+        Me.gbLine.TabIndex = 199
+        Me.gbLine.TabStop = False
+        '
+        'lblFrom
+        '
+        Me.lblFrom.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.lblFrom, "GenInv_Form_PrInvList.htm#PrInvList_lblFrom")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.lblFrom, System.Windows.Forms.HelpNavigator.Topic)
+        Me.lblFrom.Location = New System.Drawing.Point(46, 16)
+        Me.lblFrom.Name = "lblFrom"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.lblFrom, True)
+        Me.lblFrom.Size = New System.Drawing.Size(152, 18)
+        Me.lblFrom.TabIndex = 205
+        Me.lblFrom.Text = "From Invoice Date:"
+        Me.lblFrom.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'C1DFromDate
+        '
+        Me.C1DFromDate.AllowSpinLoop = False
+        Me.C1DFromDate.Calendar.DayNameLength = 1
+        Me.C1DFromDate.Calendar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.C1DFromDate.Calendar.MinDate = New Date(1980, 1, 1, 0, 0, 0, 0)
+        Me.C1DFromDate.EmptyAsNull = True
+        Me.C1DFromDate.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.C1DFromDate.FormatType = CType(18, C1.Win.C1Input.FormatTypeEnum)
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me.C1DFromDate, "GenInv_Form_PrInvList.htm#PrInvList_C1DFromDate")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me.C1DFromDate, System.Windows.Forms.HelpNavigator.Topic)
+        Me.C1DFromDate.ImagePadding = New System.Windows.Forms.Padding(0)
+        Me.C1DFromDate.Location = New System.Drawing.Point(200, 16)
+        Me.C1DFromDate.Name = "C1DFromDate"
+        Me.SyraLioHelpProvider.SetShowHelp(Me.C1DFromDate, True)
+        Me.C1DFromDate.Size = New System.Drawing.Size(136, 19)
+        Me.C1DFromDate.TabIndex = 0
+        Me.C1DFromDate.Tag = Nothing
+        '
+        'Pdoc
+        '
+        Me.Pdoc.DocumentInfo.Creator = "C1Reports Engine version 2.6.20101.54005"
+        '
+        'SyraLioHelpProvider
+        '
+        Me.SyraLioHelpProvider.HelpNamespace = "JALDANIX_System.chm"
+        '
+        'C1SLight
+        '
+        Me.C1SLight.SetAutoResize(Me, True)
+        '
+        'PrInvList
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 13)
+        Me.ClientSize = New System.Drawing.Size(858, 149)
+        Me.Controls.Add(Me.lblFrom)
+        Me.Controls.Add(Me.C1DFromDate)
+        Me.Controls.Add(Me.ChkBadDebt)
+        Me.Controls.Add(Me.btnPrint)
+        Me.Controls.Add(Me.lblMsg)
+        Me.Controls.Add(Me.txtCust_Code)
+        Me.Controls.Add(Me.lblCode)
+        Me.Controls.Add(Me.lblCustName)
+        Me.Controls.Add(Me.lblTo)
+        Me.Controls.Add(Me.C1DToDate)
+        Me.Controls.Add(Me.btnPreview)
+        Me.Controls.Add(Me.btnExit)
+        Me.Controls.Add(Me.gbLine)
+        Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.SyraLioHelpProvider.SetHelpKeyword(Me, "GenInv_Form_PrInvList.htm")
+        Me.SyraLioHelpProvider.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.Topic)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "PrInvList"
+        Me.SyraLioHelpProvider.SetShowHelp(Me, True)
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Print Invoice List (Closed) by Invoice Date"
+        CType(Me.C1DToDate, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.C1DFromDate, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.C1SLight, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Pdoc, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents ChkBadDebt As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents lblMsg As System.Windows.Forms.Label
+    Friend WithEvents txtCust_Code As System.Windows.Forms.TextBox
+    Friend WithEvents lblCustName As System.Windows.Forms.Label
+    Friend WithEvents C1DToDate As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents btnExit As System.Windows.Forms.Button
+    Friend WithEvents gbLine As System.Windows.Forms.GroupBox
+    Friend WithEvents C1DFromDate As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents lblCode As System.Windows.Forms.Label
+    Friend WithEvents lblTo As System.Windows.Forms.Label
+    Friend WithEvents lblFrom As System.Windows.Forms.Label
+    Friend WithEvents C1SLight As C1.Win.C1Sizer.C1SizerLight
+    Friend WithEvents SyraLioHelpProvider As System.Windows.Forms.HelpProvider
+    Friend WithEvents Pdoc As C1.C1Preview.C1PrintDocument
+End Class

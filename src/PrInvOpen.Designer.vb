@@ -1,0 +1,317 @@
+Option Strict Off
+Option Explicit On
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class PrInvOpen
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    <System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+        MyBase.New()
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+    End Sub
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+        If Disposing Then
+            If Not components Is Nothing Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(Disposing)
+    End Sub
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents lblFrom As System.Windows.Forms.Label
+    Friend WithEvents C1DFromDate As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents ChkBadDebt As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents lblMsg As System.Windows.Forms.Label
+    Friend WithEvents txtCust_Code As System.Windows.Forms.TextBox
+    Friend WithEvents lblCode As System.Windows.Forms.Label
+    Friend WithEvents lblCustName As System.Windows.Forms.Label
+    Friend WithEvents lblTo As System.Windows.Forms.Label
+    Friend WithEvents C1DToDate As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents btnExit As System.Windows.Forms.Button
+    Friend WithEvents gbLine As System.Windows.Forms.GroupBox
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.
+    'Do not modify it using the code editor.
+    Friend WithEvents C1SLight As C1.Win.C1Sizer.C1SizerLight
+    Friend WithEvents Pdoc As C1.C1Preview.C1PrintDocument
+    Friend WithEvents CNetHelpProvider As System.Windows.Forms.HelpProvider
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PrInvOpen))
+        Me.lblFrom = New System.Windows.Forms.Label()
+        Me.C1DFromDate = New C1.Win.C1Input.C1DateEdit()
+        Me.ChkBadDebt = New System.Windows.Forms.CheckBox()
+        Me.btnPrint = New System.Windows.Forms.Button()
+        Me.lblMsg = New System.Windows.Forms.Label()
+        Me.txtCust_Code = New System.Windows.Forms.TextBox()
+        Me.lblCode = New System.Windows.Forms.Label()
+        Me.lblCustName = New System.Windows.Forms.Label()
+        Me.lblTo = New System.Windows.Forms.Label()
+        Me.C1DToDate = New C1.Win.C1Input.C1DateEdit()
+        Me.btnPreview = New System.Windows.Forms.Button()
+        Me.btnExit = New System.Windows.Forms.Button()
+        Me.gbLine = New System.Windows.Forms.GroupBox()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.C1SLight = New C1.Win.C1Sizer.C1SizerLight(Me.components)
+        Me.Pdoc = New C1.C1Preview.C1PrintDocument()
+        Me.CNetHelpProvider = New System.Windows.Forms.HelpProvider()
+        CType(Me.C1DFromDate, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.C1DToDate, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.C1SLight, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Pdoc, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'lblFrom
+        '
+        Me.lblFrom.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNetHelpProvider.SetHelpKeyword(Me.lblFrom, "GenInv_Form_PrInvOpen.htm#PrInvOpen_lblFrom")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.lblFrom, System.Windows.Forms.HelpNavigator.Topic)
+        Me.lblFrom.Location = New System.Drawing.Point(53, 16)
+        Me.lblFrom.Name = "lblFrom"
+        Me.CNetHelpProvider.SetShowHelp(Me.lblFrom, True)
+        Me.lblFrom.Size = New System.Drawing.Size(152, 18)
+        Me.lblFrom.TabIndex = 220
+        Me.lblFrom.Text = "From Invoice Date:"
+        Me.lblFrom.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'C1DFromDate
+        '
+        Me.C1DFromDate.AllowSpinLoop = False
+        Me.C1DFromDate.Calendar.DayNameLength = 1
+        Me.C1DFromDate.Calendar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.C1DFromDate.Calendar.MinDate = New Date(1980, 1, 1, 0, 0, 0, 0)
+        Me.C1DFromDate.EmptyAsNull = True
+        Me.C1DFromDate.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.C1DFromDate.FormatType = CType(18, C1.Win.C1Input.FormatTypeEnum)
+        Me.CNetHelpProvider.SetHelpKeyword(Me.C1DFromDate, "GenInv_Form_PrInvOpen.htm#PrInvOpen_C1DFromDate")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.C1DFromDate, System.Windows.Forms.HelpNavigator.Topic)
+        Me.C1DFromDate.ImagePadding = New System.Windows.Forms.Padding(0)
+        Me.C1DFromDate.Location = New System.Drawing.Point(208, 16)
+        Me.C1DFromDate.Name = "C1DFromDate"
+        Me.CNetHelpProvider.SetShowHelp(Me.C1DFromDate, True)
+        Me.C1DFromDate.Size = New System.Drawing.Size(136, 19)
+        Me.C1DFromDate.TabIndex = 0
+        Me.C1DFromDate.Tag = Nothing
+        '
+        'ChkBadDebt
+        '
+        Me.ChkBadDebt.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNetHelpProvider.SetHelpKeyword(Me.ChkBadDebt, "GenInv_Form_PrInvOpen.htm#PrInvOpen_ChkBadDebt")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.ChkBadDebt, System.Windows.Forms.HelpNavigator.Topic)
+        Me.ChkBadDebt.Location = New System.Drawing.Point(408, 40)
+        Me.ChkBadDebt.Name = "ChkBadDebt"
+        Me.CNetHelpProvider.SetShowHelp(Me.ChkBadDebt, True)
+        Me.ChkBadDebt.Size = New System.Drawing.Size(297, 24)
+        Me.ChkBadDebt.TabIndex = 2
+        Me.ChkBadDebt.Text = "Include Invoices Marked as Bad Debt"
+        '
+        'btnPrint
+        '
+        Me.btnPrint.AccessibleDescription = ""
+        Me.btnPrint.AccessibleName = ""
+        Me.btnPrint.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.btnPrint.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNetHelpProvider.SetHelpKeyword(Me.btnPrint, "GenInv_Form_PrInvOpen.htm#PrInvOpen_btnPrint")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.btnPrint, System.Windows.Forms.HelpNavigator.Topic)
+        Me.btnPrint.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnPrint.Location = New System.Drawing.Point(390, 112)
+        Me.btnPrint.Name = "btnPrint"
+        Me.CNetHelpProvider.SetShowHelp(Me.btnPrint, True)
+        Me.btnPrint.Size = New System.Drawing.Size(85, 27)
+        Me.btnPrint.TabIndex = 5
+        Me.btnPrint.Text = "&Print"
+        Me.btnPrint.UseVisualStyleBackColor = False
+        '
+        'lblMsg
+        '
+        Me.lblMsg.BackColor = System.Drawing.Color.SkyBlue
+        Me.lblMsg.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblMsg.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMsg.ForeColor = System.Drawing.Color.Red
+        Me.CNetHelpProvider.SetHelpKeyword(Me.lblMsg, "GenInv_Form_PrInvOpen.htm#PrInvOpen_lblMsg")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.lblMsg, System.Windows.Forms.HelpNavigator.Topic)
+        Me.lblMsg.Location = New System.Drawing.Point(408, 8)
+        Me.lblMsg.Name = "lblMsg"
+        Me.CNetHelpProvider.SetShowHelp(Me.lblMsg, True)
+        Me.lblMsg.Size = New System.Drawing.Size(280, 22)
+        Me.lblMsg.TabIndex = 219
+        Me.lblMsg.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblMsg.Visible = False
+        '
+        'txtCust_Code
+        '
+        Me.txtCust_Code.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.txtCust_Code.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtCust_Code.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNetHelpProvider.SetHelpKeyword(Me.txtCust_Code, "GenInv_Form_PrInvOpen.htm#PrInvOpen_txtCust_Code")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.txtCust_Code, System.Windows.Forms.HelpNavigator.Topic)
+        Me.txtCust_Code.Location = New System.Drawing.Point(208, 72)
+        Me.txtCust_Code.MaxLength = 20
+        Me.txtCust_Code.Name = "txtCust_Code"
+        Me.CNetHelpProvider.SetShowHelp(Me.txtCust_Code, True)
+        Me.txtCust_Code.Size = New System.Drawing.Size(224, 21)
+        Me.txtCust_Code.TabIndex = 3
+        Me.txtCust_Code.Tag = ""
+        '
+        'lblCode
+        '
+        Me.lblCode.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNetHelpProvider.SetHelpKeyword(Me.lblCode, "GenInv_Form_PrInvOpen.htm#PrInvOpen_lblCode")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.lblCode, System.Windows.Forms.HelpNavigator.Topic)
+        Me.lblCode.Location = New System.Drawing.Point(53, 72)
+        Me.lblCode.Name = "lblCode"
+        Me.CNetHelpProvider.SetShowHelp(Me.lblCode, True)
+        Me.lblCode.Size = New System.Drawing.Size(152, 18)
+        Me.lblCode.TabIndex = 218
+        Me.lblCode.Text = "Customer Code:"
+        Me.lblCode.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'lblCustName
+        '
+        Me.lblCustName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblCustName.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNetHelpProvider.SetHelpKeyword(Me.lblCustName, "GenInv_Form_PrInvOpen.htm#PrInvOpen_lblCustName")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.lblCustName, System.Windows.Forms.HelpNavigator.Topic)
+        Me.lblCustName.Location = New System.Drawing.Point(440, 72)
+        Me.lblCustName.Name = "lblCustName"
+        Me.CNetHelpProvider.SetShowHelp(Me.lblCustName, True)
+        Me.lblCustName.Size = New System.Drawing.Size(416, 20)
+        Me.lblCustName.TabIndex = 217
+        Me.lblCustName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblCustName.UseMnemonic = False
+        '
+        'lblTo
+        '
+        Me.lblTo.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNetHelpProvider.SetHelpKeyword(Me.lblTo, "GenInv_Form_PrInvOpen.htm#PrInvOpen_lblTo")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.lblTo, System.Windows.Forms.HelpNavigator.Topic)
+        Me.lblTo.Location = New System.Drawing.Point(53, 40)
+        Me.lblTo.Name = "lblTo"
+        Me.CNetHelpProvider.SetShowHelp(Me.lblTo, True)
+        Me.lblTo.Size = New System.Drawing.Size(152, 18)
+        Me.lblTo.TabIndex = 216
+        Me.lblTo.Text = "To Invoice Date:"
+        Me.lblTo.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'C1DToDate
+        '
+        Me.C1DToDate.AllowSpinLoop = False
+        Me.C1DToDate.Calendar.DayNameLength = 1
+        Me.C1DToDate.Calendar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.C1DToDate.Calendar.MinDate = New Date(1980, 1, 1, 0, 0, 0, 0)
+        Me.C1DToDate.EmptyAsNull = True
+        Me.C1DToDate.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.C1DToDate.FormatType = CType(18, C1.Win.C1Input.FormatTypeEnum)
+        Me.CNetHelpProvider.SetHelpKeyword(Me.C1DToDate, "GenInv_Form_PrInvOpen.htm#PrInvOpen_C1DToDate")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.C1DToDate, System.Windows.Forms.HelpNavigator.Topic)
+        Me.C1DToDate.ImagePadding = New System.Windows.Forms.Padding(0)
+        Me.C1DToDate.Location = New System.Drawing.Point(208, 40)
+        Me.C1DToDate.Name = "C1DToDate"
+        Me.CNetHelpProvider.SetShowHelp(Me.C1DToDate, True)
+        Me.C1DToDate.Size = New System.Drawing.Size(136, 19)
+        Me.C1DToDate.TabIndex = 1
+        Me.C1DToDate.Tag = Nothing
+        '
+        'btnPreview
+        '
+        Me.btnPreview.AccessibleDescription = ""
+        Me.btnPreview.AccessibleName = ""
+        Me.btnPreview.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.btnPreview.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNetHelpProvider.SetHelpKeyword(Me.btnPreview, "GenInv_Form_PrInvOpen.htm#PrInvOpen_btnPreview")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.btnPreview, System.Windows.Forms.HelpNavigator.Topic)
+        Me.btnPreview.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnPreview.Location = New System.Drawing.Point(198, 112)
+        Me.btnPreview.Name = "btnPreview"
+        Me.CNetHelpProvider.SetShowHelp(Me.btnPreview, True)
+        Me.btnPreview.Size = New System.Drawing.Size(85, 27)
+        Me.btnPreview.TabIndex = 4
+        Me.btnPreview.Text = "P&review"
+        Me.btnPreview.UseVisualStyleBackColor = False
+        '
+        'btnExit
+        '
+        Me.btnExit.AccessibleDescription = ""
+        Me.btnExit.AccessibleName = ""
+        Me.btnExit.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.btnExit.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNetHelpProvider.SetHelpKeyword(Me.btnExit, "GenInv_Form_PrInvOpen.htm#PrInvOpen_btnExit")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.btnExit, System.Windows.Forms.HelpNavigator.Topic)
+        Me.btnExit.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.btnExit.Location = New System.Drawing.Point(598, 112)
+        Me.btnExit.Name = "btnExit"
+        Me.CNetHelpProvider.SetShowHelp(Me.btnExit, True)
+        Me.btnExit.Size = New System.Drawing.Size(85, 27)
+        Me.btnExit.TabIndex = 6
+        Me.btnExit.Text = "E&xit"
+        Me.btnExit.UseVisualStyleBackColor = False
+        '
+        'gbLine
+        '
+        Me.gbLine.BackColor = System.Drawing.Color.Gray
+        Me.gbLine.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CNetHelpProvider.SetHelpKeyword(Me.gbLine, "GenInv_Form_PrInvOpen.htm#PrInvOpen_gbLine")
+        Me.CNetHelpProvider.SetHelpNavigator(Me.gbLine, System.Windows.Forms.HelpNavigator.Topic)
+        Me.gbLine.Location = New System.Drawing.Point(0, 104)
+        Me.gbLine.Name = "gbLine"
+        Me.CNetHelpProvider.SetShowHelp(Me.gbLine, True)
+        Me.gbLine.Size = New System.Drawing.Size(860, 2)
+        Me.gbLine.TabIndex = 215
+        Me.gbLine.TabStop = False
+        '
+        'Pdoc
+        '
+        Me.Pdoc.DocumentInfo.Creator = "C1Reports Engine version 2.6.20101.54108"
+        '
+        'CNetHelpProvider
+        '
+        Me.CNetHelpProvider.HelpNamespace = "JALDANIX_System.chm"
+        '
+        'C1SLight
+        '
+        Me.C1SLight.SetAutoResize(Me, True)
+        '
+        'PrInvOpen
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 13)
+        Me.ClientSize = New System.Drawing.Size(858, 150)
+        Me.Controls.Add(Me.lblFrom)
+        Me.Controls.Add(Me.C1DFromDate)
+        Me.Controls.Add(Me.ChkBadDebt)
+        Me.Controls.Add(Me.btnPrint)
+        Me.Controls.Add(Me.lblMsg)
+        Me.Controls.Add(Me.txtCust_Code)
+        Me.Controls.Add(Me.lblCode)
+        Me.Controls.Add(Me.lblCustName)
+        Me.Controls.Add(Me.lblTo)
+        Me.Controls.Add(Me.C1DToDate)
+        Me.Controls.Add(Me.btnPreview)
+        Me.Controls.Add(Me.btnExit)
+        Me.Controls.Add(Me.gbLine)
+        Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.CNetHelpProvider.SetHelpKeyword(Me, "GenInv_Form_PrInvOpen.htm")
+        Me.CNetHelpProvider.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.Topic)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "PrInvOpen"
+        Me.CNetHelpProvider.SetShowHelp(Me, True)
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Print Invoice List (Open)"
+        CType(Me.C1DFromDate, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.C1DToDate, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.C1SLight, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Pdoc, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+#End Region
+End Class
