@@ -1,0 +1,4 @@
+Namespace C1.Win
+    Public Class Placeholder
+    End Class
+End Namespace

@@ -1,0 +1,4 @@
+Namespace VistaDB
+    Public Class Placeholder
+    End Class
+End Namespace
