@@ -22,7 +22,7 @@ Public Class EMail
     ''' All four arguments must be non-Nothing, since each has ToString called on it here and again
     ''' in Load.
     ''' </summary>
-    Friend Sub New(ByVal cTo As String, cSub As String, cAtt As String, cMess As String)
+    Friend Sub New(ByVal cTo As String, cMess As String, cAtt As String, cSub As String)
         Me.New()
         'This SubNew() Overloaded Creator loads when the form is being called with the public variables filled for setting up EMails with attachments
         Me.cToEmail = cTo.ToString

@@ -111,7 +111,7 @@ Public Class FrmCust
         ' user changed the layout. The layout file and SaveGridLayOut are written together.
         If lColChg = True Then
             If MsgBox("Grid Layout changed. Save Changes?", MsgBoxStyle.YesNo, "Save Changes To Grid Layout") = MsgBoxResult.Yes Then
-                DbGCust.SaveLayout(ReturnUserDataPath.ToString & "Customer.txt")
+                DbGCust.SaveLayout(ReturnUserDataPath.ToString & "CUSTOMER.TXT")
                 SaveGridLayOut("CUSTOMER")
             End If
         End If
@@ -147,7 +147,7 @@ Public Class FrmCust
         ' The saved layout is applied after the data is bound and before the filter bar is turned
         ' on.
         If ExistGridLayout("CUSTOMER") Then
-            DbGCust.LoadLayout(ReturnUserDataPath.ToString & "Customer.txt")
+            DbGCust.LoadLayout(ReturnUserDataPath.ToString & "CUSTOMER.TXT")
         End If
         DbGCust.FilterBar = True
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default

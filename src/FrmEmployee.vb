@@ -82,7 +82,7 @@ Public Class FrmEmployee
         ' change.
         If lColChg = True Then
             If MsgBox("Grid Layout changed. Save Changes?", MsgBoxStyle.YesNo, "Save Changes To Grid Layout") = MsgBoxResult.Yes Then
-                DbGEmp.SaveLayout(ReturnUserDataPath.ToString & "EMPLOYEE.txt")
+                DbGEmp.SaveLayout(ReturnUserDataPath.ToString & "EMPLOYEE.TXT")
                 SaveGridLayOut("EMPLOYEE")
             End If
         End If
@@ -108,7 +108,7 @@ Public Class FrmEmployee
         lColChg = False
         'Load The Grid Layout
         If ExistGridLayout("EMPLOYEE") = True Then
-            DbGEmp.LoadLayout(ReturnUserDataPath.ToString & "Employee.txt")
+            DbGEmp.LoadLayout(ReturnUserDataPath.ToString & "EMPLOYEE.TXT")
         End If
         ' A blank search trims to empty, so every employee is listed by last name whatever the
         ' second argument is.

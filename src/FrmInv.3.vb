@@ -482,7 +482,7 @@ Partial Public Class FrmInv
             SysVar.TTransTable.PutDouble("Pst", nLinePst)
             SysVar.TTransTable.PutString("PayType", " ")
             SysVar.TTransTable.PutString("CheqNo", " ")
-            SysVar.TTransTable.PutNull("ChequeDate")
+            SysVar.TTransTable.PutNull("CheqDate")
             SysVar.TTransTable.PutString("Notes", "Invoice Posting")
             SysVar.TTransTable.PutBoolean("Posted", False)
             SysVar.TTransTable.Post()

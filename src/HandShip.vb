@@ -66,7 +66,7 @@ Public Class HandShip
         If SysVar.TInvoiceTable.Find("INVOICE:" & nInv, "INVOICE_INVOICE", False, False) Then
 
             ' LOCK INVOICE RECORD
-            If DBFOpen.LockRecord(SysVar.TInvDetTable, "Invoice Detail Record") = True Then
+            If DBFOpen.LockRecord(SysVar.TInvoiceTable, "Invoice Header Record") = True Then
 
                 Dim nGrandTotal As Double
 

@@ -158,7 +158,7 @@ Public Class NewSet
 
             ' The Write format quotes and comma-separates both fields, matching the Input calls in
             ' GetDataPath. PATH.TXT and DataFile.TXT receive identical content.
-            FileOpen(1, Me.cSysPath + "PATH.TXT", OpenMode.Output)
+            FileOpen(1, Me.cSysPath + "Path.Txt", OpenMode.Output)
             Write(1, cPath.ToString)
             Write(1, SysVar.iDataFileName.ToString)
             FileClose(1)

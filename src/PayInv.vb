@@ -1014,7 +1014,7 @@ Public Class PayInv
     ''' <summary>
     ''' Same toggle as Pay Selected, except focus is not moved back to the grid.
     ''' </summary>
-    Private Sub DbGPay_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DbGPay_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DbGPay.DoubleClick
         'toggle whether to Pay or Not to Pay
         '*************************************
         Dim nPayAmt As Double
@@ -1064,7 +1064,7 @@ Public Class PayInv
     ''' nToApply, so only the new amount is taken off here. For example, a cell of 40.00 with 10.00
     ''' left becomes 50.00 left, and entering 30.00 leaves 20.00.
     ''' </summary>
-    Private Sub DbGPay_BeforeColUpdate(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.BeforeColUpdateEventArgs)
+    Private Sub DbGPay_BeforeColUpdate(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.BeforeColUpdateEventArgs) Handles DbGPay.BeforeColUpdate
         'pay specified amount to row outstanding balance of Invoice
         '***********************************************************
         Dim nPayAmt, nBalAmt As Double
@@ -1248,7 +1248,7 @@ Public Class PayInv
 
     End Function
 
-    Private Sub DbGPay_Error(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ErrorEventArgs)
+    Private Sub DbGPay_Error(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ErrorEventArgs) Handles DbGPay.Error
         'Catch the Error
         '****************
         MsgBox(e.Exception.Message, MsgBoxStyle.Critical, "Error in Amount Entered")
@@ -1260,7 +1260,7 @@ Public Class PayInv
     ''' Returns the cell's current amount to the amount left before editing starts. BeforeColUpdate
     ''' can then subtract the new value without counting the old one twice.
     ''' </summary>
-    Private Sub DbGPay_BeforeColEdit(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.BeforeColEditEventArgs)
+    Private Sub DbGPay_BeforeColEdit(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.BeforeColEditEventArgs) Handles DbGPay.BeforeColEdit
 
         'Remove balance
         '**************

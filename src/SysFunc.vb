@@ -145,7 +145,7 @@ Module SysFunc
     End Function
 
     ''' <summary>
-    ''' Copies the stored company logo to Logo.BMP in the user data path. Any error is ignored, and
+    ''' Copies the stored company logo to Logo.Bmp in the user data path. Any error is ignored, and
     ''' the result is always True.
     ''' </summary>
     Public Function LoadSysLogoFile() As Boolean
@@ -153,7 +153,7 @@ Module SysFunc
         If File.Exists(ReturnUserDataPath.ToString & "Logo.Bmp") Then
         End If
         Try
-            TSysValueTable.GetToFile("CompLogo", ReturnUserDataPath.ToString & "Logo.BMP")
+            TSysValueTable.GetToFile("CompLogo", ReturnUserDataPath.ToString & "Logo.Bmp")
         Catch ex As Exception
         End Try
         Return True

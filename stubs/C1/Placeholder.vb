@@ -1,4 +1,0 @@
-Namespace C1.Win
-    Public Class Placeholder
-    End Class
-End Namespace

@@ -1,4 +1,0 @@
-Namespace VistaDB
-    Public Class Placeholder
-    End Class
-End Namespace

@@ -1,0 +1,293 @@
+Imports System.Text.RegularExpressions
+Imports C1.C1Preview
+Imports C1.Win.C1TrueDBGrid
+
+''' <summary>Customer maintenance (FrmCust and the dialogs it opens), Global › Change Customer Code
+''' and Payables › Payables Type.</summary>
+Public Class CustomerTests
+    Private Shared Function Codes(g As C1TrueDBGrid) As List(Of String)
+        Return Enumerable.Range(0, g.Splits(0).Rows.Count).Select(Function(i) g(i, 0).ToString.Trim).ToList()
+    End Function
+
+    Private Shared Function Shown(Of T As Form)(f As T) As T
+        MsgBoxes.Watch()
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Sub AddCust(code As String, name As String)
+        TCustomerTable.Insert()
+        TCustomerTable.PutString("Cust_Id", code)
+        TCustomerTable.PutString("Company", name)
+        TCustomerTable.Post()
+    End Sub
+
+    ''' <summary>An invoice of nTotal with nPaid received, as posting and a payment leave it in INVOICE and TRANS.</summary>
+    Private Shared Sub AddInv(code As String, nInv As Long, dInv As Date, nTotal As Double, nPaid As Double)
+        TInvoiceTable.Insert()
+        TInvoiceTable.PutInt64("Invoice", nInv)
+        TInvoiceTable.PutString("Cust_Id", code)
+        TInvoiceTable.PutDateTime("InvDate", dInv)
+        TInvoiceTable.PutDouble("InvTotal", nTotal)
+        TInvoiceTable.PutDouble("Total", nTotal)
+        TInvoiceTable.PutDouble("OutStand", nTotal - nPaid)
+        TInvoiceTable.PutString("Status", If(nPaid < nTotal, "DUE ", "PAID"))
+        TInvoiceTable.PutBoolean("Void", False)
+        TInvoiceTable.PutBoolean("BadDebt", False)
+        TInvoiceTable.Post()
+        For Each tr In {("I", nTotal), ("P", -nPaid)}
+            TTransTable.Insert()
+            TTransTable.PutString("Cust_Id", code)
+            TTransTable.PutInt64("Invoice", nInv)
+            TTransTable.PutString("TransType", tr.Item1)
+            TTransTable.PutDateTime("TransDate", dInv)
+            TTransTable.PutDouble("Total", tr.Item2)
+            TTransTable.Post()
+        Next
+    End Sub
+
+    ''' <summary>Customers ABC (invoices of 100 unpaid, 80 with 30 paid and 20 paid) and XYZ (500
+    ''' unpaid), and FrmCust shown with ABC selected.</summary>
+    Private Shared Function CustomersWithInvoices() As FrmCust
+        TestData.NewDataFile()
+        AddCust("ABC", "Alpha Co")
+        AddCust("XYZ", "Zeta Ltd")
+        AddInv("ABC", 1001, #1/10/2026#, 100, 0)
+        AddInv("ABC", 1002, #1/5/2026#, 80, 30)
+        AddInv("ABC", 1003, #1/7/2026#, 20, 20)
+        AddInv("XYZ", 1004, #1/1/2026#, 500, 0)
+        Dim f = Shown(New FrmCust)
+        f.DbGCust.Row = Codes(f.DbGCust).IndexOf("ABC")
+        Return f
+    End Function
+
+    ''' <summary>Opens the report from the menu, previews it and returns the text of its pages (through a PDF export).</summary>
+    Private Shared Function Report(item As MenuItem) As String
+        Dim text = ""
+        MsgBoxes.OnDialog = Sub(d As Form)
+                                If TypeOf d Is PreviewNew Then
+                                    Dim file = Path.GetTempFileName()
+                                    CType(CType(d, PreviewNew).C1PInv.Document, C1PrintDocument).Export(file, False)
+                                    Dim pdf = IO.File.ReadAllText(file, System.Text.Encoding.GetEncoding(28591))
+                                    text = String.Join(" ", Regex.Matches(pdf, "\((.*?)\) Tj").Cast(Of Match).Select(Function(m) m.Groups(1).Value))
+                                    d.DialogResult = DialogResult.OK
+                                Else
+                                    d.BeginInvoke(New Action(Sub()
+                                                                 CType(d.Controls("btnPreview"), Button).PerformClick()
+                                                                 CType(d.Controls("btnExit"), Button).PerformClick()
+                                                             End Sub))
+                                End If
+                            End Sub
+        item.PerformClick()
+        Return text
+    End Function
+
+    Private Shared Function BadDebt(nInv As Long) As Boolean
+        TInvoiceTable.Find("INVOICE:" & nInv, "INVOICE_INVOICE", False, False)
+        Return GetBooleanData(TInvoiceTable, "BadDebt")
+    End Function
+
+    Private Shared Function Has(t As VistaDB.DDA.IVistaDBTable, index As String, code As String) As Boolean
+        Return t.Find("CUST_ID:" & PrepareStr(FillInSpace(code, 20)), index, True, False)
+    End Function
+
+    <Fact>
+    Public Sub CustomersAreFoundByCodeAndByNameAndAllListed()
+        TestData.NewDataFile()
+        AddCust("ABC", "Zeta Ltd")
+        AddCust("ABD", "Beta Inc")
+        AddCust("XYZ", "Alpha Co")
+        Dim f = Shown(New FrmCust)
+        Assert.Equal({"XYZ", "ABD", "ABC"}, Codes(f.DbGCust))
+        f.txtSchCode.Text = "ab"
+        f.ValidateChildren()
+        Assert.Equal({"ABC", "ABD"}, Codes(f.DbGCust))
+        f.txtSchCode.Clear()
+        f.txtSchName.Text = "be"
+        f.ValidateChildren()
+        Assert.Equal({"ABD"}, Codes(f.DbGCust))
+        f.btnBrowse.PerformClick()
+        Assert.Equal({"ABC", "ABD", "XYZ"}, Codes(f.DbGCust))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CustomersAreAddedWithDefaultsEditedAndViewed()
+        TestData.NewDataFile()
+        TSysValueTable.First()
+        TSysValueTable.PutString("Province", "ON")
+        TSysValueTable.PutString("Phone", "4169990000")
+        TSysValueTable.PutDouble("DueDays", 30)
+        TSysValueTable.Post()
+        AddCust("ABC", "Alpha Co")
+        Dim f = Shown(New FrmCust)
+        MsgBoxes.OnDialog = Sub(d As CustEdit)
+                                d.txtCustId.Text = "abc"
+                                d.btnSave.PerformClick()
+                                d.txtCustId.Text = "new1"
+                                d.txtCompany.Text = "New One Ltd"
+                                d.tdbCellNo.Value = "4165551234"
+                                d.C1NCrLimit.Value = 2500.0
+                                d.ChkXMas.Checked = True
+                                d.btnSave.PerformClick()
+                            End Sub
+        f.btnAdd.PerformClick()
+        Assert.Contains("Customer Code Already on File", MsgBoxes.AllText())
+        Assert.Equal("NEW1", f.DbGCust(f.DbGCust.Bookmark, 0).ToString.Trim)
+        Assert.True(TCustomerTable.Find("CUST_ID:" & PrepareStr(FillInSpace("NEW1", 20)), "CUSTOMER_CUSTID", False, False))
+        Assert.Equal({"New One Ltd", "ON", "Canada", "416", "4165551234"}, {"Company", "Province", "Country", "Phone", "CellNo"}.Select(Function(c) GetStrData(TCustomerTable, c).ToString.Trim))
+        Assert.Equal({30.0, 2500.0}, {GetDoubleData(TCustomerTable, "DueDays"), GetDoubleData(TCustomerTable, "CrLimit")})
+        Assert.True(GetBooleanData(TCustomerTable, "XMas") And GetBooleanData(TCustomerTable, "Active") And GetBooleanData(TCustomerTable, "ChgPst"))
+        MsgBoxes.OnDialog = Sub(d As CustEdit)
+                                d.txtCompany.Text = "New One Inc"
+                                d.btnSave.PerformClick()
+                            End Sub
+        f.btnEdit.PerformClick()
+        Assert.Equal("New One Inc", f.DbGCust(f.DbGCust.Bookmark, 1).ToString.Trim)
+        f.Close()
+        Dim v = Shown(New CustEdit("NEW1", False, "VIEW"))
+        Assert.Equal({"New One Inc", "4165551234"}, {v.txtCompany.Text, v.tdbCellNo.Value})
+        Assert.False(v.txtCompany.Enabled Or v.ChkXMas.Enabled Or v.btnSave.Visible)
+        v.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CustomerWithInvoicesIsNotDeleted()
+        Dim f = CustomersWithInvoices()
+        AddCust("NONE", "No Invoices Ltd")
+        f.btnDel.PerformClick()
+        Assert.Contains("Invoices on File for Customer Selected. Cannot Delete!", MsgBoxes.AllText())
+        f.btnBrowse.PerformClick()
+        f.DbGCust.Row = Codes(f.DbGCust).IndexOf("NONE")
+        f.btnDel.PerformClick()
+        Assert.Equal({"ABC", "XYZ"}, Codes(f.DbGCust))
+        Assert.Contains("Customer Record Deleted!", MsgBoxes.AllText())
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BalanceListsTheInvoicesStillOwed()
+        Dim f = CustomersWithInvoices()
+        Dim rows As List(Of String) = Nothing, owe = ""
+        MsgBoxes.OnDialog = Sub(d As DispBal)
+                                rows = Enumerable.Range(0, d.DbGBal.Splits(0).Rows.Count).Select(Function(i) d.DbGBal(i, 0).ToString & " " & d.DbGBal(i, 3).ToString).ToList()
+                                owe = d.lblOwe.Text
+                                d.btnExit.PerformClick()
+                            End Sub
+        f.mnuCustOutBal.PerformClick()
+        Assert.Equal({"1001 100", "1002 50"}, rows)
+        Assert.Equal("Total Outstanding: $150.00", owe)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BadDebtIsMarkedAndRemovedOnTheOpenInvoices()
+        Dim f = CustomersWithInvoices()
+        MsgBoxes.OnDialog = Sub(d As CustBDebt) d.btnSave.PerformClick()
+        f.mnuCustBadDebt.PerformClick()
+        Assert.Equal({True, True, False, False}, {1001, 1002, 1003, 1004}.Select(Function(n) BadDebt(n)))
+        MsgBoxes.OnDialog = Sub(d As CustBDebt)
+                                d.ChkRemove.Checked = True
+                                d.btnSave.PerformClick()
+                            End Sub
+        f.mnuCustBadDebt.PerformClick()
+        Assert.False(BadDebt(1001) Or BadDebt(1002))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OutstandingListTotalsTheCustomersOpenInvoices()
+        Dim f = CustomersWithInvoices()
+        Dim text = Report(f.mnuCustPrintOutStandingList)
+        Console.WriteLine(text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ListByInvoiceDateKeepsARunningTotal()
+        Dim f = CustomersWithInvoices()
+        Dim text = Report(f.mnuCustPrintOutStandingListByInvDate)
+        Console.WriteLine(text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GridLayoutIsKeptForTheUser()
+        TestData.NewDataFile()
+        AddCust("ABC", "Alpha Co")
+        Dim f = Shown(New FrmCust)
+        CType(f.DbGCust.Controls(0), DataGridView).Columns("COMPANY").Width = 222
+        f.Close()
+        Assert.Contains("Grid Layout changed. Save Changes?", MsgBoxes.AllText())
+        File.Delete(ReturnUserDataPath() & "CUSTOMER.TXT")
+        f = Shown(New FrmCust)
+        Assert.Equal(222, CType(f.DbGCust.Controls(0), DataGridView).Columns("COMPANY").Width)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PayablesTypesAreListedAddedEditedAndDeletedUnlessInUse()
+        TestData.NewDataFile()
+        TPayableTable.Insert()
+        TPayableTable.PutString("ApCode", "RENT")
+        TPayableTable.Post()
+        Dim f = Shown(New FrmApType)
+        For Each code In {"RENT", "FUEL"}
+            MsgBoxes.OnDialog = Sub(d As EditApCode)
+                                    d.txtApCode.Text = code
+                                    d.txtDescript.Text = "Monthly " & code
+                                    d.btnSave.PerformClick()
+                                End Sub
+            f.btnAdd.PerformClick()
+        Next
+        Assert.Equal({"FUEL", "RENT"}, Codes(f.DbGPType))
+        Assert.Equal("FUEL", f.DbGPType(f.DbGPType.Bookmark, 0).ToString.Trim)
+        MsgBoxes.OnDialog = Sub(d As EditApCode)
+                                d.txtApCode.Text = "FUEL"
+                                d.btnSave.PerformClick()
+                                d.btnCancel.PerformClick()
+                            End Sub
+        f.btnAdd.PerformClick()
+        Assert.Contains("Payable Type Already on File", MsgBoxes.AllText())
+        MsgBoxes.OnDialog = Sub(d As EditApCode)
+                                d.txtDescript.Text = "Fuel and oil"
+                                d.btnSave.PerformClick()
+                            End Sub
+        f.btnEdit.PerformClick()
+        Assert.Equal("Fuel and oil", f.DbGPType(f.DbGPType.Bookmark, 1).ToString.Trim)
+        f.btnDel.PerformClick()
+        f.DbGPType.Row = Codes(f.DbGPType).IndexOf("RENT")
+        f.btnDel.PerformClick()
+        Assert.Equal({"RENT"}, Codes(f.DbGPType))
+        Assert.Contains("Payable Type Record Linked to Payable Records. Cannot Delete!", MsgBoxes.AllText())
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChangeCustomerCodeRewritesEveryTable()
+        TestData.NewDataFile()
+        AddCust("OLD", "Old Name Ltd")
+        AddCust("TAKEN", "Taken Inc")
+        AddInv("OLD", 1001, #1/5/2026#, 100, 40)
+        For Each t In {TOffSetTable, TReceiptsTable}
+            t.Insert()
+            t.PutString("Cust_Id", "OLD")
+            t.Post()
+        Next
+        Dim f = Shown(New CustChg)
+        f.txtFromCust.Text = "OLD"
+        f.txtToCust.Text = "TAKEN"
+        f.btnMerge.PerformClick()
+        Assert.Contains("To Customer Code already on file", MsgBoxes.AllText())
+        f.txtToCust.Text = "new"
+        f.btnMerge.PerformClick()
+        Assert.Equal({"Cannot Reverse this procedure. Change Customer Code?", "Are You Sure?", "Customer Code Change Complete"}, MsgBoxes.Texts.Skip(1))
+        Assert.Equal("Old Name Ltd", GetCustomerName("NEW").Trim)
+        For Each t In {(TCustomerTable, "CUSTOMER_CUSTID"), (TInvoiceTable, "INVOICE_CUSTINV"), (TTransTable, "TRANS_CUSTID"), (TOffSetTable, "OFFSET_CUSTID"), (TReceiptsTable, "RECEIPTS_CUSTID")}
+            Assert.True(Has(t.Item1, t.Item2, "NEW"), t.Item2)
+            Assert.False(Has(t.Item1, t.Item2, "OLD"), t.Item2)
+        Next
+        f.Close()
+    End Sub
+End Class

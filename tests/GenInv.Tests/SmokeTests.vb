@@ -1,6 +1,0 @@
-Public Class SmokeTests
-    <Fact>
-    Public Sub Builds()
-        Assert.Equal("ADMINSYS", "ADMINSYS")
-    End Sub
-End Class
