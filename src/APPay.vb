@@ -99,15 +99,15 @@ Public Class APPay
         InvTable.Columns.Add(col)
 
         col = New DataColumn
-        col.DataType = System.Type.GetType("System.Int64")
-        col.ColumnName = "PAYID"
+        col.DataType = System.Type.GetType("System.DateTime")
+        col.ColumnName = "DUEDATE"
         col.ReadOnly = False
         col.Unique = False
         InvTable.Columns.Add(col)
 
         col = New DataColumn
-        col.DataType = System.Type.GetType("System.DateTime")
-        col.ColumnName = "DUEDATE"
+        col.DataType = System.Type.GetType("System.Int64")
+        col.ColumnName = "PAYID"
         col.ReadOnly = False
         col.Unique = False
         InvTable.Columns.Add(col)

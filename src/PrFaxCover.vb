@@ -93,29 +93,23 @@ Public Class PrFaxCover
         Pdoc.Body.Children.Add(New RenderRichText(RLetter.Rtf))
     End Sub
 
-    Private Sub TSMenu_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles TSMenu.ItemClicked
-        ' Buttons are matched by their designer names.
-        Select Case e.ClickedItem.Name.ToUpper
-            Case "TBPREVIEW", "TBPRINT"
-                Cursor.Current = Cursors.WaitCursor
-                PrintFax()
-                Pdoc.Generate()
-                Dim Prv As New PreviewNew(Pdoc, "Print Fax Cover Sheet", e.ClickedItem Is TBPrint)
-                If e.ClickedItem Is TBPrint Then Prv.Show(Me) Else Prv.ShowDialog(Me)
-                Prv.Dispose()
-                ' Cleared so the next run does not repeat this sheet.
-                Pdoc.Clear()
-                Cursor.Current = Cursors.Default
-
-            Case "TBEMAIL"
-                EMailDoc()
-
-            Case "TBEXIT"
-                Me.Close()
-        End Select
+    Private Sub TBPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBPreview.Click, TBPrint.Click
+        Cursor.Current = Cursors.WaitCursor
+        PrintFax()
+        Pdoc.Generate()
+        Dim Prv As New PreviewNew(Pdoc, "Print Fax Cover Sheet", sender Is TBPrint)
+        If sender Is TBPrint Then Prv.Show(Me) Else Prv.ShowDialog(Me)
+        Prv.Dispose()
+        ' Cleared so the next run does not repeat this sheet.
+        Pdoc.Clear()
+        Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub EMailDoc()
+    Private Sub TBExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBExit.Click
+        Me.Close()
+    End Sub
+
+    Private Sub TBEMail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBEMail.Click
         If MsgBox("E-Mail in PDF format?", MsgBoxStyle.YesNo, "E-Mail Fax Cover Sheet") = MsgBoxResult.Yes Then
             Cursor.Current = Cursors.WaitCursor
             Dim Status As New frmStatus

@@ -16,7 +16,7 @@ Module SysFunc
     End Function
 
     ''' <summary>
-    ''' The result always ends in a backslash. On Windows versions with a major version above 5, it
+    ''' The result always ends in a folder separator (a backslash on Windows). On Windows versions with a major version above 5, it
     ''' is a shared application-data folder named after the company and product, created if missing.
     ''' Otherwise it is the program folder.
     ''' </summary>
@@ -28,7 +28,7 @@ Module SysFunc
             If Not Directory.Exists(cPath.ToString) Then
                 Directory.CreateDirectory(cPath.ToString)
             End If
-            cRet = cPath.ToString.Trim & "\"
+            cRet = (cPath.ToString.Trim & "\").Replace("\"c, Path.DirectorySeparatorChar)
             cPath = Nothing
             cMachineData = Nothing
         End If

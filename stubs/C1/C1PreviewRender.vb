@@ -123,7 +123,9 @@ Namespace C1.C1Preview
 
         Private Shared Function Wrap(text As String, f As Font, w As Double, wrapOn As Boolean) As List(Of String)
             Dim lines As New List(Of String)
-            For Each para In text.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(ChrW(10))
+            text = text.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf)
+            If text.EndsWith(vbLf) Then text = text.Substring(0, text.Length - 1)
+            For Each para In text.Split(ChrW(10))
                 If Not wrapOn OrElse TextWidth(para, f) <= w + 0.01 Then lines.Add(para) : Continue For
                 Dim line = ""
                 For Each word In para.Split(" "c)
@@ -193,9 +195,7 @@ Namespace C1.C1Preview
                 End If
                 For Each p In parts
                     Dim ops As New List(Of PgOp)
-                    Dim text = If(p.Key, "")
-                    If text.EndsWith(vbLf) Then text = text.Substring(0, text.Length - If(text.EndsWith(vbCrLf), 2, 1))
-                    Dim h = PutText(ops, text, If(p.Value Is Nothing, ch, Chain({p.Value}, ch)), 0, 0, w)
+                    Dim h = PutText(ops, p.Key, If(p.Value Is Nothing, ch, Chain({p.Value}, ch)), 0, 0, w)
                     For Each op In ops
                         Dim b As New PgBand With {.H = h / ops.Count}
                         b.Ops.Add(op.Moved(0, -op.Y))

@@ -24,7 +24,7 @@ Public Class InvoiceTests
                             End Sub
     End Sub
 
-    ''' <summary>A data file with customer ACME (PST charged) and tax rates of 5% and 7%.</summary>
+    ''' <summary>A data file with customer ACME (PST charged) and tax rates of 5% and 7%, loaded as at log-in.</summary>
     Private Shared Sub Setup()
         TestData.NewDataFile()
         AddCust("ACME", "Acme Tools")
@@ -32,6 +32,7 @@ Public Class InvoiceTests
         TSysValueTable.PutDouble("GstRate", 5)
         TSysValueTable.PutDouble("PstRate", 7)
         TSysValueTable.Post()
+        SysFunc.LoadDefaults()
     End Sub
 
     Private Shared Sub AddCust(code As String, name As String)

@@ -1,4 +1,5 @@
 Imports C1.C1Preview
+Imports C1.Win.C1TrueDBGrid
 
 ''' <summary>The Payables menu (invoices, vendors, payments, cheques, reversals), the payables
 ''' reports and the fax cover sheet.</summary>
@@ -42,6 +43,10 @@ Public Class PayablesTests
     Private Shared Function PdfText(doc As C1PrintDocument) As String
         Dim file = Path.GetTempFileName()
         doc.Export(file, False)
+        Return PdfText(file)
+    End Function
+
+    Private Shared Function PdfText(file As String) As String
         Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Return p.StandardOutput.ReadToEnd()
         End Using
@@ -57,6 +62,19 @@ Public Class PayablesTests
         click()
         Return s
     End Function
+
+    Private Shared Function Codes(g As C1TrueDBGrid) As String
+        Return String.Join(",", Enumerable.Range(0, g.Splits(0).Rows.Count).Select(Function(i) g(i, 0).ToString.Trim))
+    End Function
+
+    ''' <summary>Types a value into a grid cell as a user would, so the grid's checks run.</summary>
+    Private Shared Sub Type(grid As C1TrueDBGrid, row As Integer, col As Integer, text As String)
+        Dim g = grid.Controls.OfType(Of DataGridView).First()
+        g.CurrentCell = g(col, row)
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+        g.EndEdit()
+    End Sub
 
     <Fact>
     Public Sub DollTextWritesTheChequeAmountInWords()
@@ -82,7 +100,7 @@ Public Class PayablesTests
         Assert.True(TPayableTable.Find("PAYID:1", "PAYABLE_PAYID", False, False))
         Assert.Equal(110.0, GetDoubleData(TPayableTable, "SubTot"))
         Assert.Equal(115.5, GetDoubleData(TPayableTable, "Total"))
-        Assert.Equal((("DUE ", 0.0, 115.5)), Payable(1))
+        Assert.Equal(("DUE ", 0.0, 115.5), Payable(1))
         Assert.Equal(1, f.DbGPay.Splits(0).Rows.Count)
 
         ' the same invoice number, vendor and date again is refused
@@ -98,7 +116,7 @@ Public Class PayablesTests
         Assert.Equal("A-100", f.txtInvoice.Text)
         f.C1NAmount.Value = 200
         f.btnSave.PerformClick()
-        Assert.Equal((("DUE ", 0.0, 215.5)), Payable(1))
+        Assert.Equal(("DUE ", 0.0, 215.5), Payable(1))
 
         ' once a payment exists it can be neither changed nor deleted
         TPayDetTable.Insert()
@@ -113,6 +131,261 @@ Public Class PayablesTests
         TPayDetTable.Delete()
         f.btnDel.PerformClick()
         Assert.False(TPayableTable.Find("PAYID:1", "PAYABLE_PAYID", False, False))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub VendorsAreAddedSearchedEditedAndDeletedUnlessInUse()
+        TestData.NewDataFile()
+        Dim f = Shown(New FrmVendor)
+        For Each v In {("BETA", "Beta Paper"), ("ACME", "Acme Supply"), ("ACME", "Other")}
+            f.btnAdd.PerformClick()
+            f.txtVendor.Text = v.Item1
+            f.txtName.Text = v.Item2
+            f.btnSave.PerformClick()
+        Next
+        Assert.Contains("Duplicate Vendor Code", MsgBoxes.AllText())
+        Assert.Equal("ACME,BETA", Codes(f.DbGVend))
+        f.txtSchName.Text = "be"
+        f.ValidateChildren()
+        Assert.Equal("BETA", Codes(f.DbGVend))
+        f.btnBrowse.PerformClick()
+
+        f.DbGVend.Row = 1
+        f.btnEdit.PerformClick()
+        Assert.Equal("Beta Paper", f.txtName.Text)
+        Assert.False(f.txtVendor.Enabled)
+        f.txtCity.Text = "Toronto"
+        f.btnSave.PerformClick()
+        Assert.True(TVendorTable.Find("VENDOR:" & PrepareStr(FillInSpace("BETA", 20)), "VENDOR_VENDOR", False, False))
+        Assert.Equal("Toronto", GetStrData(TVendorTable, "City").Trim)
+        ' the envelope screen reads the company logo from the user data folder
+        If Not File.Exists(ReturnUserDataPath() & "Logo.Bmp") Then
+            Using logo As New Bitmap(1, 1)
+                logo.Save(ReturnUserDataPath() & "Logo.Bmp")
+            End Using
+        End If
+        Dim env = ""
+        MsgBoxes.OnDialog = Sub(d As Form)
+                                env = d.Text
+                                d.DialogResult = DialogResult.No
+                            End Sub
+        f.btnEnv.PerformClick()
+        Assert.Equal("Print Vendor Address on Envelope", env)
+
+        AddPayable("ACME", "A1", Today, 10)
+        f.DbGVend.Row = 0
+        f.btnDel.PerformClick()
+        Assert.Contains("Linked to Payable Records", MsgBoxes.AllText())
+        f.DbGVend.Row = 1
+        f.btnDel.PerformClick()
+        Assert.Equal("ACME", Codes(f.DbGVend))
+        f.Close()
+    End Sub
+
+    ''' <summary>Vendor ACME owing 100 (A1) and 250 (A2) now, and 75 (A3) due in ten days.</summary>
+    Private Shared Function PayScreen() As (f As APPay, a As Long, b As Long)
+        TestData.NewDataFile()
+        AddVendor("ACME", "Acme Supply")
+        Assert.True(TVendorTable.Find("VENDOR:" & PrepareStr(FillInSpace("ACME", 20)), "VENDOR_VENDOR", False, False))
+        TVendorTable.PutString("Addr1", "9 Dock Road")
+        TVendorTable.PutString("City", "Hamilton")
+        TVendorTable.Post()
+        Dim a = AddPayable("ACME", "A1", Today.AddDays(-20), 100)
+        Dim b = AddPayable("ACME", "A2", Today.AddDays(-10), 250)
+        AddPayable("ACME", "A3", Today.AddDays(10), 75)
+        Dim f = Shown(New APPay)
+        f.txtVendor.Text = "ACME"
+        f.ValidateChildren()
+        Return (f, a, b)
+    End Function
+
+    <Fact>
+    Public Sub PaymentIsDistributedAndPostedOnlyWhenItBalances()
+        Dim p = PayScreen()
+        Dim f = p.f
+        Assert.Equal("Total Outstanding: $350.00", f.LblOwe.Text)
+        f.C1NAmount.Text = "300"
+        f.btnDistribute.PerformClick()
+        Assert.Equal("A1,A2", Codes(f.DbGPay))
+        f.btnPayAll.PerformClick()
+        Assert.Equal({100.0, 200.0}, {CDbl(f.DbGPay(0, 4)), CDbl(f.DbGPay(1, 4))})
+        f.DbGPay.Row = 1
+        f.btnPayOne.PerformClick()
+        Assert.Equal(0.0, CDbl(f.DbGPay(1, 4)))
+        f.btnPost.PerformClick()
+        Assert.Contains("do not Balance", MsgBoxes.AllText())
+        Assert.False(TPayCashTable.Find("PAYTRANS:1", "PAYCASH_PAYTRANS", False, False))
+
+        Type(f.DbGPay, 1, 4, "260")
+        Assert.Contains("greater then Amount Outstanding", MsgBoxes.AllText())
+        Type(f.DbGPay, 1, 4, "200")
+        f.btnPost.PerformClick()
+        Assert.Contains("Post Payable Payment Entered?", MsgBoxes.AllText())
+        Assert.True(TPayCashTable.Find("PAYTRANS:1", "PAYCASH_PAYTRANS", False, False))
+        Assert.Equal(300.0, GetDoubleData(TPayCashTable, "Amount"))
+        Assert.Equal(("PAID", 100.0, 0.0), Payable(p.a))
+        Assert.Equal(("DUE ", 200.0, 50.0), Payable(p.b))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChequeIsPrintedWithTheAmountInWordsWhereTheLayoutPutsIt()
+        Dim p = PayScreen()
+        Dim f = p.f
+        f.C1NAmount.Text = "350"
+        f.btnDistribute.PerformClick()
+        f.btnPayAll.PerformClick()
+        ' as FrmMain leaves them for a data file without a licence, and the layout in the data folder
+        SysVar.iLicCode = ""
+        File.Copy(Path.Combine(Path.GetDirectoryName(New Uri(GetType(TestData).Assembly.CodeBase).LocalPath), "CHEQ_JALDANIX.XML"), SysVar.iDataFilePath & "CHEQ_JALDANIX.XML")
+        Dim pdf = Path.GetTempFileName()
+        ' the cheque goes to the printer: keep what it printed and cancel the print dialog
+        MsgBoxes.OnDialog = Sub(d As Form)
+                                CType(Application.OpenForms.OfType(Of PreviewNew).First().C1PInv.Document, C1PrintDocument).Export(pdf, False)
+                                d.DialogResult = DialogResult.Cancel
+                            End Sub
+        f.btnCheque.PerformClick()
+        Using pr = Process.Start(New ProcessStartInfo("pdftotext", "-bbox """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim html = pr.StandardOutput.ReadToEnd()
+            Dim words = Text.RegularExpressions.Regex.Matches(html, "xMin=""([\d.]+)"" yMin=""([\d.]+)""[^>]*>([^<]*)<").Cast(Of Text.RegularExpressions.Match).ToList()
+            Assert.Equal("three hundred fifty dollars and 00/100", String.Join(" ", words.SkipWhile(Function(w) w.Groups(3).Value <> "three").Take(6).Select(Function(w) w.Groups(3).Value)))
+            ' positions in the layout are twips, 575 added, printed inside .3in margins (points here)
+            Dim layout = XDocument.Load(Path.Combine(SysVar.iDataFilePath.TrimEnd("\"c), "CHEQ_JALDANIX.XML"))
+            For Each fw In {("WRITE_DOLL", "three"), ("PAYEE", "Acme")}
+                Dim fld = layout.Descendants("Field").First(Function(x) x.@Name = fw.Item1)
+                Dim w = words.First(Function(x) x.Groups(3).Value = fw.Item2)
+                Assert.InRange(CDbl(w.Groups(1).Value) - ((CDbl(fld.@Left) + 575) / 20 + 21.6), -1.0, 1.0)
+                Assert.InRange(CDbl(w.Groups(2).Value) - ((CDbl(fld.@Top) + 575) / 20 + 21.6), -1.0, 6.0)
+            Next
+        End Using
+        ' printing the cheque also posts the payment
+        Assert.Equal(("PAID", 250.0, 0.0), Payable(p.b))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReversingAPaymentMakesItsInvoicesDueAgain()
+        Dim p = PayScreen()
+        p.f.C1NAmount.Text = "350"
+        p.f.btnDistribute.PerformClick()
+        p.f.btnPayAll.PerformClick()
+        p.f.btnPost.PerformClick()
+        p.f.Close()
+        Assert.Equal(("PAID", 250.0, 0.0), Payable(p.b))
+
+        Dim f = Shown(New ApRev)
+        f.txtSchVendor.Text = "ACME"
+        f.ValidateChildren()
+        Assert.Equal(1, f.DbGPayCash.Splits(0).Rows.Count)
+        Dim paid = 0
+        MsgBoxes.OnDialog = Sub(d As Form)
+                                paid = CType(d, ApVDet).DbGPayDet.Splits(0).Rows.Count
+                                d.DialogResult = DialogResult.OK
+                            End Sub
+        f.DbGPayCash.Row = 0
+        f.btnView.PerformClick()
+        Assert.Equal(2, paid)
+        f.btnReverse.PerformClick()
+        Assert.Contains("Payable Payment Reversed", MsgBoxes.AllText())
+        Assert.Equal(0, f.DbGPayCash.Splits(0).Rows.Count)
+        Assert.Equal(("DUE ", 0.0, 100.0), Payable(p.a))
+        Assert.Equal(("DUE ", 0.0, 250.0), Payable(p.b))
+        Assert.False(TPayDetTable.Find("PAYTRANS:1", "PAYDET_PAYTRANS", False, False))
+        f.Close()
+    End Sub
+
+    ''' <summary>The lines of a report text with the spaces between columns made single.</summary>
+    Private Shared Function Lines(s As String) As String()
+        Return s.Split(CChar(vbLf)).Select(Function(l) Text.RegularExpressions.Regex.Replace(l, "\s+", " ").Trim).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub AgingListPutsEachOutstandingBalanceInTheColumnOfItsAge()
+        TestData.NewDataFile()
+        AddVendor("ACME", "Acme Supply")
+        AddVendor("BETA", "Beta Paper")
+        AddPayable("ACME", "A1", Today.AddDays(-10), 100)
+        AddPayable("ACME", "A2", Today.AddDays(-40), 200)
+        AddPayable("ACME", "A3", Today.AddDays(-50), 300)
+        TPayableTable.PutDouble("OutStand", 250)
+        TPayableTable.PutDouble("Amt_Paid", 50)
+        TPayableTable.Post()
+        AddPayable("BETA", "B1", Today.AddDays(-90), 400)
+        AddPayable("BETA", "B2", Today.AddDays(5), 80)
+        AddPayable("BETA", "B3", Today.AddDays(-20), 70)
+        TPayableTable.PutString("Status", "PAID")
+        TPayableTable.Post()
+        Dim f = Shown(New PrPayAge)
+        Dim r = Lines(Preview(AddressOf f.btnPreview.PerformClick))
+        Assert.Contains("VENDOR TOTALS: $600.00 $100.00 $200.00 $250.00 $0.00 $550.00", r)
+        Assert.Contains("VENDOR TOTALS: $400.00 $0.00 $0.00 $0.00 $400.00 $400.00", r)
+        Assert.Contains("GRAND TOTALS: $1,000.00 $100.00 $200.00 $250.00 $400.00 $950.00", r)
+
+        f.txtVendor.Text = "BETA"
+        f.ValidateChildren()
+        r = Lines(Preview(AddressOf f.btnPreview.PerformClick))
+        Assert.Contains("GRAND TOTALS: $400.00 $0.00 $0.00 $0.00 $400.00 $400.00", r)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PaidListShowsEachPaymentInTheRangeWithTheInvoicesItPaid()
+        Dim p = PayScreen()
+        p.f.C1NAmount.Text = "300"
+        p.f.txtCheqNo.Text = "1017"
+        p.f.btnDistribute.PerformClick()
+        p.f.btnPayAll.PerformClick()
+        p.f.btnPost.PerformClick()
+        p.f.Close()
+        TPayCashTable.Insert()
+        TPayCashTable.PutString("Vendor", "ACME")
+        TPayCashTable.PutDateTime("PayDate", Today.AddDays(-45))
+        TPayCashTable.PutDouble("Amount", 999)
+        TPayCashTable.PutInt64("PayTrans", 9)
+        TPayCashTable.Post()
+
+        Dim f = Shown(New PrPayDet)
+        Dim r = Lines(Preview(AddressOf f.btnPreview.PerformClick))
+        Assert.Contains(Format(Today, "MMM dd, yyyy") & " CHEQUE 1017 $300.00", r)
+        Assert.Contains("A1 " & Format(Today.AddDays(-20), "MMM dd, yyyy") & " $100.00", r)
+        Assert.Contains("A2 " & Format(Today.AddDays(-10), "MMM dd, yyyy") & " $200.00", r)
+        Assert.Contains("GRAND TOTALS: $300.00 $300.00", r)
+        Assert.DoesNotContain(r, Function(l) l.Contains("$999.00"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FaxCoverSheetCarriesTheCompanyTheFaxDetailsAndTheMessage()
+        TestData.NewDataFile()
+        TSysValueTable.First()
+        TSysValueTable.PutString("Company", "Maple Leaf Supply")
+        TSysValueTable.Post()
+        Dim f = Shown(New PrFaxCover)
+        f.txtTo.Text = "Jane Roe"
+        f.txtFax.Text = "416 555 0123"
+        f.txtRe.Text = "Your quote"
+        f.RLetter.Text = "Please call me back."
+        Dim r = Lines(Preview(AddressOf f.TBPreview.PerformClick))
+        Assert.Contains("Maple Leaf Supply", r)
+        Assert.Contains("FAX", r)
+        Assert.Contains("To: Jane Roe Attn:", r)
+        Assert.Contains("Fax #: 416 555 0123 Phone #:", r)
+        Assert.Contains("From: System Administrator Date: " & Format(Today, "MMM dd, yyyy"), r)
+        Assert.Contains("Pages: 1 Re: Your quote", r)
+        Assert.Contains("Please call me back.", r)
+
+        ' e-mailed as a PDF in the user data folder, handed to the e-mail screen
+        Dim pdf = ReturnUserDataPath() & "FAXCOVER.PDF"
+        File.Delete(pdf)
+        Dim mailed = ""
+        MsgBoxes.OnDialog = Sub(d As Form)
+                                mailed = d.GetType.Name
+                                d.DialogResult = DialogResult.No
+                            End Sub
+        f.TBEMail.PerformClick()
+        Assert.Equal("EMail", mailed)
+        Assert.Contains("Jane Roe", PdfText(pdf))
         f.Close()
     End Sub
 End Class

@@ -76,7 +76,7 @@ Public Class TablesTests
     <Fact>
     Public Sub DetailTypeDuplicateIsRefusedAndTypeInUseIsNotDeleted()
         TestData.NewDataFile()
-        AddRow(SysVar.TInvTypeTable, "InvType", "PARTS", "Parts")
+        AddRow(SysVar.TInvTypeTable, "InvType", "PARTS", "Descript", "Parts")
         AddRow(SysVar.TInvDetTable, "DetType", "PARTS")
         Dim f = Shown(New FrmInvType)
         MsgBoxes.OnDialog = Sub(d As EditInvType)
