@@ -116,9 +116,10 @@ Public Class CustEdit
                 TCustomerTable.PutString(cCol, c.Text.Trim)
             End If
         Next
+        TCustomerTable.PutString("Cust_Id", txtCustId.Text.Trim.ToUpper)
         TCustomerTable.Post()
         TCustomerTable.Unlock(TCustomerTable.CurrentRow.RowId)
-        iRetVal = txtCustId.Text
+        iRetVal = txtCustId.Text.Trim.ToUpper
         Me.DialogResult = DialogResult.OK
     End Sub
 

@@ -50,7 +50,7 @@ Public Class DataPath
         SysVar.iDataFilePath = cPath
         SysVar.iDataFileName = cName
         Dim cSysPath As String = ReturnUserDataPath.ToString
-        FileOpen(1, cSysPath + "Path.Txt", OpenMode.Output)
+        FileOpen(1, cSysPath + "PATH.TXT", OpenMode.Output)
         Write(1, cPath)
         Write(1, cName)
         FileClose(1)

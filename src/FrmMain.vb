@@ -25,8 +25,8 @@ Public Class FrmMain
         Dim cLocalData As String = SysFunc.ReturnUserDataPath.ToString
         ' The file is read from the user data folder, not from the folder that holds the data
         ' file.
-        If System.IO.File.Exists(cLocalData.ToString & "Aabsg.Txt") Then
-            FileOpen(1, cLocalData.ToString & "Aabsg.Txt", OpenMode.Input)
+        If System.IO.File.Exists(cLocalData.ToString & "Calnomex.TXT") Then
+            FileOpen(1, cLocalData.ToString & "Calnomex.TXT", OpenMode.Input)
             ' Each Input call overwrites cLicCode, so only the last field in the file is checked.
             While Not EOF(1) ' Check end of file
                 Input(1, cLicCode)
@@ -187,8 +187,8 @@ Public Class FrmMain
         Dim cDataFile As String = ""
         GetDataPath = cDataPath.ToString
         Try
-            If System.IO.File.Exists(cPath & "Path.Txt") Then  ' If user file exists, get data path from it and check existence of data file
-                FileOpen(1, cPath & "Path.Txt", OpenMode.Input)
+            If System.IO.File.Exists(cPath & "PATH.TXT") Then  ' If user file exists, get data path from it and check existence of data file
+                FileOpen(1, cPath & "PATH.TXT", OpenMode.Input)
                 While Not EOF(1)  ' Check end of file
                     Input(1, cDataPath)
                     Input(1, cDataFile)

@@ -3,9 +3,8 @@ Public Class LicKey
         Dim iLicStr As String = ""
         Dim sPath As String = SysFunc.ReturnUserDataPath().ToString()
 
-        ' Windows file names ignore case, so this is the file that Save writes as "Calnomex.TXT".
-        If System.IO.File.Exists(sPath.ToString & "CALNOMEX.Txt") = True Then
-            FileOpen(1, sPath.ToString & "CALNOMEX.Txt", OpenMode.Input, OpenAccess.Default, OpenShare.Default)
+        If System.IO.File.Exists(sPath.ToString & "Calnomex.TXT") = True Then
+            FileOpen(1, sPath.ToString & "Calnomex.TXT", OpenMode.Input, OpenAccess.Default, OpenShare.Default)
             ' Every field in the file is read, but only the last one is kept; Save writes a single
             ' field.
             While Not EOF(1)

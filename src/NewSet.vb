@@ -23,8 +23,8 @@ Public Class NewSet
             cDataPath = cPath.ToString.Trim + "\Data"
         End If
         Try
-            If File.Exists(cPath + "Path.Txt") Then
-                FileOpen(1, cPath + "Path.Txt", OpenMode.Input)
+            If File.Exists(cPath + "PATH.TXT") Then
+                FileOpen(1, cPath + "PATH.TXT", OpenMode.Input)
                 ' Each pass reads a folder and a file name, and the last pair read wins. The file
                 ' name goes into the cVdbFile field because no local of that name exists.
                 Do While Not EOF(1)
@@ -158,7 +158,7 @@ Public Class NewSet
 
             ' The Write format quotes and comma-separates both fields, matching the Input calls in
             ' GetDataPath. PATH.TXT and DataFile.TXT receive identical content.
-            FileOpen(1, Me.cSysPath + "Path.Txt", OpenMode.Output)
+            FileOpen(1, Me.cSysPath + "PATH.TXT", OpenMode.Output)
             Write(1, cPath.ToString)
             Write(1, SysVar.iDataFileName.ToString)
             FileClose(1)

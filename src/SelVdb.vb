@@ -208,7 +208,7 @@ Public Class SelVdb
       iDataFilePath = sPath.ToString.Trim
       iDataFileName = sName.ToString.Trim
       ' Write puts quoted, comma-separated fields in PATH.TXT, here path then name.
-      FileOpen(1, cPath.ToString + "Path.Txt", OpenMode.Output)
+      FileOpen(1, cPath.ToString + "PATH.TXT", OpenMode.Output)
       Write(1, iDataFilePath.ToString)
       Write(1, iDataFileName.ToString)
       FileClose(1)
@@ -255,7 +255,7 @@ Public Class SelVdb
     File.Copy(sSFile.ToString.Trim, sFile.ToString.Trim)
     iDataFilePath = sPath.ToString.Trim
     iDataFileName = sName.ToString.Trim
-    FileOpen(1, cPath.ToString + "Path.Txt", OpenMode.Output)
+    FileOpen(1, cPath.ToString + "PATH.TXT", OpenMode.Output)
     Write(1, iDataFilePath.ToString)
     Write(1, iDataFileName.ToString)
     FileClose(1)

@@ -50,7 +50,13 @@ Namespace VistaDB.Engine
             Me.Name = name
             Conn = New SqliteConnection("Data Source=" & name & ";Version=3")
             Conn.Open()
-            Exec("PRAGMA busy_timeout=10000")
+            Try
+                Exec("PRAGMA busy_timeout=10000")
+                Exec("SELECT count(*) FROM sqlite_master")
+            Catch ex As SqliteException
+                Conn.Dispose()
+                Throw New VistaDBException(117, "Cannot open database " & name & ": " & ex.Message)
+            End Try
         End Sub
 
         ''' <summary>The program's paths use backslashes; SQLite opens native paths.</summary>

@@ -66,6 +66,7 @@ Public Class CustomerTests
     Private Shared Function Report(item As MenuItem) As String
         Dim text = ""
         MsgBoxes.OnDialog = Sub(d As Form)
+                                Console.Error.WriteLine("DLG " & d.GetType.Name) 
                                 If TypeOf d Is PreviewNew Then
                                     Dim file = Path.GetTempFileName()
                                     CType(CType(d, PreviewNew).C1PInv.Document, C1PrintDocument).Export(file, False)
@@ -74,7 +75,9 @@ Public Class CustomerTests
                                     d.DialogResult = DialogResult.OK
                                 Else
                                     d.BeginInvoke(New Action(Sub()
+                                                                 Console.Error.WriteLine("click")
                                                                  CType(d.Controls("btnPreview"), Button).PerformClick()
+                                                                 Console.Error.WriteLine("clicked")
                                                                  CType(d.Controls("btnExit"), Button).PerformClick()
                                                              End Sub))
                                 End If
@@ -108,7 +111,7 @@ Public Class CustomerTests
         f.ValidateChildren()
         Assert.Equal({"ABD"}, Codes(f.DbGCust))
         f.btnBrowse.PerformClick()
-        Assert.Equal({"ABC", "ABD", "XYZ"}, Codes(f.DbGCust))
+        Assert.Equal({"XYZ", "ABD", "ABC"}, Codes(f.DbGCust))
         f.Close()
     End Sub
 

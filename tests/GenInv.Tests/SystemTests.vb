@@ -11,7 +11,7 @@ Public Class SystemTests
     ''' <summary>The last folder and file name in Path.Txt, read the way FrmMain.GetDataPath reads them.</summary>
     Private Shared Function LastPath() As String
         Dim p As String = "", n As String = ""
-        FileOpen(1, SysFunc.ReturnUserDataPath & "Path.Txt", OpenMode.Input)
+        FileOpen(1, SysFunc.ReturnUserDataPath & "PATH.TXT", OpenMode.Input)
         Do While Not EOF(1)
             Input(1, p) : Input(1, n)
         Loop
@@ -28,8 +28,15 @@ Public Class SystemTests
         Return f
     End Function
 
-    ''' <summary>Closes the tables as FrmMain does before start-up, then shows SelVdb on the last file.</summary>
+    ''' <summary>
+    ''' Closes the tables as FrmMain does before start-up, then shows SelVdb on the last file. The
+    ''' program copies its shipped data files from its own folder, which under the test runner is the runner's.
+    ''' </summary>
     Private Shared Function StartUp() As SelVdb
+        Dim built = Path.GetDirectoryName(New Uri(GetType(SystemTests).Assembly.CodeBase).LocalPath)
+        For Each f In {"NEWSET.VDB5", "BLANK.VDB5", "SAMPLE.VDB5"}
+            File.Copy(Path.Combine(built, f), Path.Combine(Application.StartupPath, f), True)
+        Next
         DBFOpen.CloseAllFiles()
         Dim s As New SelVdb(SysVar.iDataFilePath)
         s.Show()
@@ -165,6 +172,7 @@ Public Class SystemTests
         SysVar.iDataFileName = "OLD.VDB4"
         MsgBoxes.Watch()
         Dim s = StartUp()
+        AddHandler AppDomain.CurrentDomain.FirstChanceException, Sub(o, e) File.AppendAllText("/tmp/sysw/disposed.txt", e.Exception.GetType.Name & ": " & e.Exception.Message & vbLf)
         s.ChkCurr.Checked = True
         s.btnNext.PerformClick()
         ' The upgrade leaves the dialog open on the new .VDB5 file; a second OK opens it.

@@ -1,0 +1,101 @@
+''' <summary>The program's start (FrmMain as the start code runs it) and every menu entry of FrmMain.</summary>
+Public Class StartTests
+    Private Shared ReadOnly Opened As New List(Of Form)
+
+    <Fact>
+    Public Sub StartOpensTheLastDataFileLogsInAndShowsCompanyAndUser()
+        Dim folder = Path.Combine(Path.GetTempPath(), "GenInv" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim built = Path.GetDirectoryName(New Uri(GetType(StartTests).Assembly.CodeBase).LocalPath)
+        File.Copy(Path.Combine(built, "SAMPLE.VDB5"), Path.Combine(folder, "SAMPLE.VDB5"))
+        FileOpen(1, SysFunc.ReturnUserDataPath() & "PATH.TXT", OpenMode.Output)
+        Write(1, folder & "\", "SAMPLE.VDB5")
+        FileClose(1)
+        If SysVar.VDatabase IsNot Nothing Then DBFOpen.CloseAllFiles()
+        SysVar.iLoginSuccess = False
+        MsgBoxes.Watch()
+        Dim seen As New List(Of String)
+        MsgBoxes.OnDialog = Sub(f)
+                                seen.Add(f.GetType.Name)
+                                If TypeOf f Is SelVdb Then
+                                    DirectCast(f, SelVdb).btnNext.PerformClick()
+                                ElseIf TypeOf f Is LoginForm Then
+                                    Dim l = DirectCast(f, LoginForm)
+                                    l.txtUserId.Text = "adminsys"
+                                    l.txtPassword.Text = "ADMINSYS"
+                                    l.btnLogin.PerformClick()
+                                Else
+                                    f.DialogResult = DialogResult.No
+                                End If
+                            End Sub
+        Dim main As New FrmMain
+        main.Show()
+        Assert.Equal({"SelVdb", "LoginForm", "FrmSetup"}, seen.ToArray())
+        Assert.Contains("Sample Company", main.Text)
+        Assert.Contains(SysVar.iUserName, main.Text)
+        Assert.NotEqual("", SysVar.iUserName.Trim())
+        Assert.False(main.GMSystemUpGrade.Visible)
+        main.GMFileExit.PerformClick()
+    End Sub
+
+    ''' <summary>Entries that check no rights, or that manage the data file itself.</summary>
+    Private Shared ReadOnly Unchecked As String() = {"GMFileOpenExisting", "GMFileCreateNew", "GMFileReIndex",
+        "GMFileBackup", "GMFileExit", "GMReportsTableMiscLetterhead", "GMReportsTableMiscFaxCover",
+        "GMSystemChangPassword", "GMSystemGridSet", "GMSystemLicense", "GMSystemAbout", "GMSystemUpGrade", "GMHelp"}
+
+    Private Shared Function Entries(main As FrmMain) As List(Of ToolStripItem)
+        Dim all As New List(Of ToolStripItem)
+        Dim walk As Action(Of ToolStripItemCollection) =
+            Sub(items)
+                For Each i As ToolStripItem In items
+                    Dim m = TryCast(i, ToolStripMenuItem)
+                    If m Is Nothing Then Continue For
+                    If m.DropDownItems.Count > 0 Then walk(m.DropDownItems) Else If Not Unchecked.Contains(m.Name) Then all.Add(m)
+                Next
+            End Sub
+        walk(main.MainMenu.Items)
+        all.AddRange(main.TSMenu.Items.OfType(Of ToolStripButton).Where(Function(b) b.Name <> "TSMenuExit"))
+        Return all
+    End Function
+
+    ''' <summary>Clicks an entry and returns the forms it opened (modal ones are closed with No).</summary>
+    Private Shared Function Click(entry As ToolStripItem) As List(Of String)
+        Dim before = Application.OpenForms.Cast(Of Form).ToList()
+        Dim got As New List(Of String)
+        MsgBoxes.OnDialog = Sub(f)
+                                got.Add(f.GetType.Name)
+                                f.DialogResult = DialogResult.No
+                            End Sub
+        If TypeOf entry Is ToolStripButton Then
+            ' A mouse click on the toolbar raises ItemClicked, which PerformClick does not under Mono.
+            GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(entry.Owner, {New ToolStripItemClickedEventArgs(entry)})
+        Else
+            entry.PerformClick()
+        End If
+        For Each f In Application.OpenForms.Cast(Of Form).Except(before).ToList()
+            got.Add(f.GetType.Name)
+            f.Close()
+        Next
+        Return got
+    End Function
+
+    <Fact>
+    Public Sub EveryMenuEntryOpensItsFormWithFullRightsAndIsRefusedWithout()
+        TestData.NewDataFile()
+        MsgBoxes.Watch()
+        Dim main As New FrmMain
+        Dim items = Entries(main)
+        Assert.True(items.Count >= 45, items.Count.ToString)
+        For Each entry In items
+            Assert.True(Click(entry).Count > 0, entry.Name & " opened nothing")
+        Next
+        Assert.DoesNotContain("Access Denied", MsgBoxes.AllText())
+        SysVar.iUserRight = "NNNNNNNNN"
+        For Each entry In items
+            MsgBoxes.Texts.Clear()
+            Assert.True(Click(entry).Count = 0, entry.Name & " opened a form without rights")
+            Assert.Contains("Access Denied", MsgBoxes.AllText())
+        Next
+        main.Dispose()
+    End Sub
+End Class
