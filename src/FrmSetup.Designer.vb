@@ -90,7 +90,6 @@ Partial Class FrmSetup
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.CNetHelpProvider.SetHelpKeyword(Me, "GenInv_Form_FrmSetup.htm")
         Me.CNetHelpProvider.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.Topic)
-        Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "FrmSetup"

@@ -91,27 +91,6 @@ Namespace C1.Win.C1Input
 
         Public Property ImagePadding As Padding
         Public Property AutoOpen As Boolean
-
-        Protected Overridable Function DropDownContent() As Control
-            Return Nothing
-        End Function
-
-        Protected Sub OpenDropDown()
-            Dim c = DropDownContent()
-            If c Is Nothing Then Return
-            Dim dd As New ToolStripDropDown
-            dd.Items.Add(New ToolStripControlHost(c))
-            dd.Show(Me, 0, Height)
-        End Sub
-
-        Protected Sub CloseDropDown(c As Control)
-            If TypeOf c.Parent Is ToolStripDropDown Then CType(c.Parent, ToolStripDropDown).Close()
-        End Sub
-
-        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
-            If e.KeyCode = Keys.F4 OrElse (e.Alt AndAlso e.KeyCode = Keys.Down) Then OpenDropDown() : e.Handled = True
-            MyBase.OnKeyDown(e)
-        End Sub
     End Class
 
     Public Class C1DateEdit
@@ -125,11 +104,24 @@ Namespace C1.Win.C1Input
         Public ReadOnly Property Calendar As New CalendarControl
         Public Property AllowSpinLoop As Boolean
 
+        Private ReadOnly dropDown As New ToolStripDropDown
+
         Public Sub New()
+            dropDown.Items.Add(New ToolStripControlHost(Calendar))
             AddHandler Calendar.DateSelected, Sub(s, e)
                                                   Value = e.Start
-                                                  CloseDropDown(Calendar)
+                                                  dropDown.Close()
                                               End Sub
+        End Sub
+
+        ' F4 or Alt+Down opens the calendar under the box.
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            If e.KeyCode = Keys.F4 OrElse (e.Alt AndAlso e.KeyCode = Keys.Down) Then
+                If Not IsDBNull(Value) AndAlso CDate(Value) >= Calendar.MinDate Then Calendar.SetDate(CDate(Value))
+                dropDown.Show(Me, 0, Height)
+                e.Handled = True
+            End If
+            MyBase.OnKeyDown(e)
         End Sub
 
         ' A Date, or DBNull when the box is empty or holds no date.
@@ -160,11 +152,6 @@ Namespace C1.Win.C1Input
                 If v Then Text = ""
             End Set
         End Property
-
-        Protected Overrides Function DropDownContent() As Control
-            If Not IsDBNull(Value) AndAlso CDate(Value) >= Calendar.MinDate Then Calendar.SetDate(CDate(Value))
-            Return Calendar
-        End Function
     End Class
 
     Public Class C1NumericEdit
@@ -177,7 +164,8 @@ Namespace C1.Win.C1Input
             Get
                 Dim d As Decimal
                 Decimal.TryParse(Text, NumberStyles.Any, CultureInfo.CurrentCulture, d)
-                Return Convert.ChangeType(d, DataType)
+                ' The division drops the trailing zeros of the shown format: 300.00 is 300.
+                Return Convert.ChangeType(d / 1.0000000000000000000000000000D, DataType)
             End Get
             Set(v As Object)
                 Dim d = If(v Is Nothing OrElse IsDBNull(v), 0D, Convert.ToDecimal(v))

@@ -49,10 +49,7 @@ Namespace C1.Win.C1List
         Public Property RowSubDividerColor As Color
         Public Property PropBag As String
 
-        Public Property MaxDropDownItems As Short
-            Get
-                Return CShort(box.MaxDropDownItems)
-            End Get
+        Public WriteOnly Property MaxDropDownItems As Short
             Set(v As Short)
                 box.MaxDropDownItems = v
             End Set

@@ -163,7 +163,7 @@ Namespace C1.C1Preview
 
         Public WriteOnly Property Font As Font
             Set(value As Font)
-                FontName = value.Name : FontSize = value.SizeInPoints : FontBold = value.Bold
+                FontName = If(value.OriginalFontName, value.Name) : FontSize = value.SizeInPoints : FontBold = value.Bold
                 FontItalic = value.Italic : FontUnderline = value.Underline
             End Set
         End Property

@@ -74,7 +74,6 @@ Namespace C1.C1Preview
     Friend Class PgLayout
         Private Shared ReadOnly Meas As Graphics = MakeMeas()
         Private Shared ReadOnly Fonts As New Dictionary(Of String, Font)
-        Private ReadOnly Doc As C1PrintDocument
         Private ReadOnly Amb As List(Of Style)
         Private ReadOnly Pages As New List(Of PgPage)
         Private ReadOnly Seen As New HashSet(Of RenderObject)
@@ -83,7 +82,6 @@ Namespace C1.C1Preview
         Private PosY, Top, Bottom, PW, PH, LM, TM, BM, CW As Double
 
         Friend Sub New(doc As C1PrintDocument)
-            Me.Doc = doc
             Amb = New List(Of Style) From {doc.Style}
             Dim ps = doc.PageLayout.PageSettings
             PW = 8.5 : PH = 11
@@ -173,7 +171,6 @@ Namespace C1.C1Preview
         ' The bands of an object laid out w inches wide; amb is the style chain of what holds it.
         Private Function Flow(o As RenderObject, w As Double, amb As List(Of Style)) As List(Of PgBand)
             Dim bands As New List(Of PgBand)
-            Dim ch = Chain({o.Style}, amb)
             If TypeOf o Is RenderTable Then
                 bands = TableFlow(DirectCast(o, RenderTable), w, amb)
             ElseIf TypeOf o Is RenderImage Then
@@ -193,6 +190,7 @@ Namespace C1.C1Preview
                 Else
                     parts.Add(New KeyValuePair(Of String, Style)(DirectCast(o, RenderRichText).Text, Nothing))
                 End If
+                Dim ch = Chain({o.Style}, amb)
                 For Each p In parts
                     Dim ops As New List(Of PgOp)
                     Dim h = PutText(ops, p.Key, If(p.Value Is Nothing, ch, Chain({p.Value}, ch)), 0, 0, w)
@@ -297,7 +295,7 @@ Namespace C1.C1Preview
                     Dim pads = {cell.CellStyle, cell.Style, row.CellStyle, col.CellStyle, t.CellStyle}
                     Dim pl = Side(pads, Function(p) p.Left), pt = Side(pads, Function(p) p.Top)
                     Dim inner = xs(c + bx.SC) - xs(c) - pl - Side(pads, Function(p) p.Right)
-                    Dim h As Double
+                    Dim h As Double = 0
                     If cell.RenderObject IsNot Nothing Then
                         For Each b In Flow(cell.RenderObject, inner, bx.Chain)
                             bx.Ops.AddRange(b.Ops.Select(Function(op) op.Moved(pl, pt + h)))

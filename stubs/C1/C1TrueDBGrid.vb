@@ -32,7 +32,6 @@ Namespace C1.Win.C1TrueDBGrid
 
     Public Class BeforeColUpdateEventArgs
         Inherits EventArgs
-        Public Property ColIndex As Integer
         Public Property OldValue As Object
         Public Property Cancel As Boolean
         Public ReadOnly Property Column As New C1DisplayColumn
@@ -40,7 +39,6 @@ Namespace C1.Win.C1TrueDBGrid
 
     Public Class BeforeColEditEventArgs
         Inherits EventArgs
-        Public Property Cancel As Boolean
     End Class
 
     Public Class ColMoveEventArgs
@@ -126,7 +124,7 @@ Namespace C1.Win.C1TrueDBGrid
         Public Event BeforeColUpdate(sender As Object, e As BeforeColUpdateEventArgs)
         Public Event BeforeColEdit(sender As Object, e As BeforeColEditEventArgs)
         Public Event FormatText(sender As Object, e As FormatTextEventArgs)
-        Public Shadows Event [Error](sender As Object, e As ErrorEventArgs)
+        Public Event [Error](sender As Object, e As ErrorEventArgs)
 
         Public Property AllowUpdate As Boolean = True
         Public Property GroupByCaption As String
@@ -156,15 +154,11 @@ Namespace C1.Win.C1TrueDBGrid
                                                   PlaceFilters()
                                               End Sub
             AddHandler g.Scroll, Sub(s, e) PlaceFilters()
-            AddHandler g.CellBeginEdit, Sub(s, e)
-                                             Dim a As New BeforeColEditEventArgs
-                                             RaiseEvent BeforeColEdit(Me, a)
-                                             e.Cancel = a.Cancel
-                                         End Sub
+            AddHandler g.CellBeginEdit, Sub(s, e) RaiseEvent BeforeColEdit(Me, New BeforeColEditEventArgs)
             AddHandler g.CellValidating, AddressOf ColUpdating
             AddHandler g.CellFormatting, Sub(s, e)
                                               If e.RowIndex < 0 Then Return
-                                              Dim a As New FormatTextEventArgs With {.ColIndex = e.ColumnIndex, .Value = If(IsDBNull(e.Value) OrElse e.Value Is Nothing, "", e.Value.ToString())}
+                                              Dim a As New FormatTextEventArgs With {.ColIndex = view.Table.Columns.IndexOf(g.Columns(e.ColumnIndex).DataPropertyName), .Value = If(IsDBNull(e.Value) OrElse e.Value Is Nothing, "", e.Value.ToString())}
                                               RaiseEvent FormatText(Me, a)
                                               If a.Value <> e.Value?.ToString() Then e.Value = a.Value : e.FormattingApplied = True
                                           End Sub
@@ -175,37 +169,25 @@ Namespace C1.Win.C1TrueDBGrid
                                      End Sub
         End Sub
 
-        Public Property Caption As String
-            Get
-                Return cap.Text
-            End Get
+        Public WriteOnly Property Caption As String
             Set(v As String)
                 cap.Text = v
             End Set
         End Property
 
-        Public Property CaptionHeight As Integer
-            Get
-                Return cap.Height
-            End Get
+        Public WriteOnly Property CaptionHeight As Integer
             Set(v As Integer)
                 cap.Height = v
             End Set
         End Property
 
-        Public Property RowHeight As Integer
-            Get
-                Return g.RowTemplate.Height
-            End Get
+        Public WriteOnly Property RowHeight As Integer
             Set(v As Integer)
                 g.RowTemplate.Height = v
             End Set
         End Property
 
-        Public Property MarqueeStyle As MarqueeEnum
-            Get
-                Return If(g.SelectionMode = DataGridViewSelectionMode.FullRowSelect, MarqueeEnum.HighlightRow, CType(2, MarqueeEnum))
-            End Get
+        Public WriteOnly Property MarqueeStyle As MarqueeEnum
             Set(v As MarqueeEnum)
                 g.SelectionMode = If(v = MarqueeEnum.HighlightRow, DataGridViewSelectionMode.FullRowSelect, DataGridViewSelectionMode.CellSelect)
             End Set
@@ -213,10 +195,7 @@ Namespace C1.Win.C1TrueDBGrid
 
         ' Shows one search box over each column; the rows shown are those whose columns begin with
         ' what is typed there.
-        Public Property FilterBar As Boolean
-            Get
-                Return bar.Visible
-            End Get
+        Public WriteOnly Property FilterBar As Boolean
             Set(v As Boolean)
                 bar.Visible = v
                 PlaceFilters()
@@ -283,7 +262,7 @@ Namespace C1.Win.C1TrueDBGrid
         Private Sub ColUpdating(sender As Object, e As DataGridViewCellValidatingEventArgs)
             Dim cell = g(e.ColumnIndex, e.RowIndex)
             If Not g.IsCurrentCellInEditMode OrElse CStr(e.FormattedValue) = CStr(cell.FormattedValue) Then Return
-            Dim a As New BeforeColUpdateEventArgs With {.ColIndex = e.ColumnIndex, .OldValue = cell.Value}
+            Dim a As New BeforeColUpdateEventArgs With {.OldValue = cell.Value}
             a.Column.DataColumn.Value = e.FormattedValue
             Try
                 a.Column.DataColumn.Value = Convert.ChangeType(e.FormattedValue, cell.ValueType)

@@ -19,8 +19,8 @@ Namespace C1.C1Preview
         End Function
 
         Private Function FontNo(f As Font) As Integer
-            Dim n = f.Name.ToLowerInvariant
-            Dim family = If(n.Contains("courier"), 8, If(n.Contains("times") OrElse n.Contains("serif") AndAlso Not n.Contains("sans"), 0, 4))
+            Dim n = (f.OriginalFontName & " " & f.Name).ToLowerInvariant
+            Dim family = If(n.Contains("courier"), 8, If(n.Contains("times") OrElse n.Contains("roman") OrElse n.Contains("serif") AndAlso Not n.Contains("sans"), 0, 4))
             Return family + If(f.Bold, 1, 0) + If(f.Italic, 2, 0)
         End Function
 
@@ -39,8 +39,11 @@ Namespace C1.C1Preview
                 Dim sb As New StringBuilder(bmp.Width * bmp.Height * 3)
                 For y = 0 To bmp.Height - 1
                     For x = 0 To bmp.Width - 1
+                        ' Transparent pixels are laid over white paper.
                         Dim c = bmp.GetPixel(x, y)
-                        sb.Append(ChrW(c.R)).Append(ChrW(c.G)).Append(ChrW(c.B))
+                        For Each v In {c.R, c.G, c.B}
+                            sb.Append(ChrW(CInt(255 - c.A / 255 * (255 - v))))
+                        Next
                     Next
                 Next
                 Return "<< /Type /XObject /Subtype /Image /Width " & bmp.Width & " /Height " & bmp.Height &

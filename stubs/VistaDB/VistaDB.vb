@@ -52,6 +52,7 @@ Namespace VistaDB.Engine
             Conn.Open()
             Try
                 Exec("PRAGMA busy_timeout=10000")
+                Exec("PRAGMA synchronous=OFF")
                 Exec("SELECT count(*) FROM sqlite_master")
             Catch ex As SqliteException
                 Conn.Dispose()
@@ -138,12 +139,7 @@ Namespace VistaDB.Engine
                 Next
                 c.ExecuteNonQuery()
             End Using
-            Dim id As Long
-            Using c = Command("SELECT last_insert_rowid()")
-                id = CLng(c.ExecuteScalar())
-            End Using
-            t.Reload(id, Nothing)
-            Return id
+            Return t.Reload(0, Nothing)
         End Function
 
         Friend Sub UpdateRow(t As TableData, id As Long, values As Dictionary(Of Integer, Object))
@@ -315,25 +311,30 @@ Namespace VistaDB.Engine
             Load("")
         End Sub
 
-        Private Sub Load(where As String)
+        ''' <summary>Reads rows into the cache and returns the id of the last one read.</summary>
+        Private Function Load(where As String) As Long
+            Dim id As Long
             Using c = File.Command("SELECT rowid, * FROM [" & Name & "]" & where), r = c.ExecuteReader()
                 While r.Read()
                     Dim v(Cols.Count - 1) As Object
                     For i = 0 To Cols.Count - 1
                         v(i) = DataFile.FromDb(r.GetValue(i + 1), Types(i), Widths(i))
                     Next
-                    Rows(r.GetInt64(0)) = v
+                    id = r.GetInt64(0)
+                    Rows(id) = v
                 End While
             End Using
-        End Sub
+            Return id
+        End Function
 
-        ''' <summary>Reads one row again after a write (a deleted row drops out).</summary>
-        Friend Sub Reload(id As Long, changed As IEnumerable(Of Integer))
+        ''' <summary>Reads one row again after a write (a deleted row drops out; id 0 is the row just inserted) and returns its id.</summary>
+        Friend Function Reload(id As Long, changed As IEnumerable(Of Integer)) As Long
             Rows.Remove(id)
-            Load(" WHERE rowid=" & id)
+            id = Load(" WHERE rowid=" & If(id = 0, "last_insert_rowid()", CStr(id)))
             Version += 1
             LastCols = changed
-        End Sub
+            Return id
+        End Function
 
         Friend Function Col(colName As String) As Integer
             Dim i As Integer

@@ -66,7 +66,6 @@ Public Class CustomerTests
     Private Shared Function Report(item As MenuItem) As String
         Dim text = ""
         MsgBoxes.OnDialog = Sub(d As Form)
-                                Console.Error.WriteLine("DLG " & d.GetType.Name) 
                                 If TypeOf d Is PreviewNew Then
                                     Dim file = Path.GetTempFileName()
                                     CType(CType(d, PreviewNew).C1PInv.Document, C1PrintDocument).Export(file, False)
@@ -75,9 +74,7 @@ Public Class CustomerTests
                                     d.DialogResult = DialogResult.OK
                                 Else
                                     d.BeginInvoke(New Action(Sub()
-                                                                 Console.Error.WriteLine("click")
                                                                  CType(d.Controls("btnPreview"), Button).PerformClick()
-                                                                 Console.Error.WriteLine("clicked")
                                                                  CType(d.Controls("btnExit"), Button).PerformClick()
                                                              End Sub))
                                 End If
@@ -200,10 +197,41 @@ Public Class CustomerTests
     End Sub
 
     <Fact>
+    Public Sub EnvelopeIsAddressedToTheSelectedCustomer()
+        Dim f = CustomersWithInvoices()
+        Dim logo = Path.GetTempFileName()
+        Call New Bitmap(40, 20).Save(logo, Imaging.ImageFormat.Bmp)
+        TSysValueTable.First()
+        TSysValueTable.PutFromFile("CompLogo", logo)
+        ' The program reads ENV.XML from its own folder, which under the test runner is the runner's.
+        Dim built = Path.GetDirectoryName(New Uri(GetType(CustomerTests).Assembly.CodeBase).LocalPath)
+        File.Copy(Path.Combine(built, "ENV.XML"), Path.Combine(Application.StartupPath, "ENV.XML"), True)
+        Dim name = ""
+        MsgBoxes.OnDialog = Sub(d As Form)
+                                Dim env = TryCast(d, Envelope)
+                                If env Is Nothing Then
+                                    d.DialogResult = DialogResult.OK
+                                    Return
+                                End If
+                                env.BeginInvoke(New Action(Sub()
+                                                               ' Without a printer installed the last step, Document.Print, fails (and leaves Exit disabled).
+                                                               Record.Exception(Sub() env.btnPrint.PerformClick())
+                                                               name = env.C1RepEnv.Fields("Name").Text
+                                                               env.DialogResult = DialogResult.OK
+                                                           End Sub))
+                            End Sub
+        f.mnuCustEnvelope.PerformClick()
+        Assert.Equal("Alpha Co", name)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub OutstandingListTotalsTheCustomersOpenInvoices()
         Dim f = CustomersWithInvoices()
         Dim text = Report(f.mnuCustPrintOutStandingList)
-        Console.WriteLine(text)
+        Assert.Matches("1001 .*\$100\.00 \$100\.00 .*1002 .*\$80\.00 \$50\.00 +CUSTOMER TOTALS: .*\$180\.00 \$150\.00", text)
+        Assert.DoesNotContain("1003", text)
+        Assert.DoesNotContain("1004", text)
         f.Close()
     End Sub
 
@@ -211,7 +239,9 @@ Public Class CustomerTests
     Public Sub ListByInvoiceDateKeepsARunningTotal()
         Dim f = CustomersWithInvoices()
         Dim text = Report(f.mnuCustPrintOutStandingListByInvDate)
-        Console.WriteLine(text)
+        Assert.Matches("1002 +\$80\.00 \$50\.00 \$50\.00 .*1001 +\$100\.00 \$100\.00 \$150\.00 +CUSTOMER TOTALS: \$180\.00 \$150\.00", text)
+        Assert.DoesNotContain("1003", text)
+        Assert.DoesNotContain("1004", text)
         f.Close()
     End Sub
 

@@ -13,9 +13,10 @@ Public Module MsgBoxes
     Public OnDialog As Action(Of Form)
     Private WithEvents Ticker As Timer
     Private ReadOnly Seen As New HashSet(Of Form)
+    Private ReadOnly Chosen As New Dictionary(Of Form, DialogResult)
 
     Public Sub Watch()
-        Texts.Clear() : Answers.Clear() : Seen.Clear()
+        Texts.Clear() : Answers.Clear() : Seen.Clear() : Chosen.Clear()
         OnDialog = Nothing
         If Ticker IsNot Nothing Then Ticker.Dispose()
         Ticker = New Timer With {.Interval = 50}
@@ -28,17 +29,22 @@ Public Module MsgBoxes
     End Function
 
     Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
+        ' A result set while a dialog is still opening is cleared when its loop starts, so the
+        ' chosen button is pressed again on every tick until the window is gone.
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse Not Seen.Add(f) Then Continue For
+            If Not f.Modal Then Continue For
             If f.GetType.Name = "MessageBoxForm" Then
-                Texts.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                Dim offered = f.Controls.OfType(Of Button).Select(Function(b) CType([Enum].Parse(GetType(DialogResult), b.Text.Replace("&", "")), DialogResult)).ToList()
-                Dim want = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Yes)
-                f.DialogResult = If(offered.Contains(want), want, offered(0))
-            ElseIf OnDialog IsNot Nothing Then
-                f.BeginInvoke(OnDialog, f)
-            Else
+                If Not Chosen.ContainsKey(f) Then
+                    Texts.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                    Dim offered = f.Controls.OfType(Of Button).Select(Function(b) CType([Enum].Parse(GetType(DialogResult), b.Text.Replace("&", "")), DialogResult)).ToList()
+                    Dim want = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Yes)
+                    Chosen(f) = If(offered.Contains(want), want, offered(0))
+                End If
+                f.DialogResult = Chosen(f)
+            ElseIf OnDialog Is Nothing Then
                 f.DialogResult = DialogResult.No
+            ElseIf Seen.Add(f) Then
+                f.BeginInvoke(OnDialog, f)
             End If
         Next
     End Sub

@@ -10,11 +10,7 @@ Public Class ReportTests
     End Function
 
     Private Shared Sub AddCust(code As String, name As String, Optional active As Boolean = True)
-        TCustomerTable.Insert()
-        TCustomerTable.PutString("Cust_Id", code)
-        TCustomerTable.PutString("Company", name)
-        TCustomerTable.PutBoolean("Active", active)
-        TCustomerTable.Post()
+        Add(TCustomerTable, "Cust_Id", code, "Company", name, "Active", active)
     End Sub
 
     ''' <summary>Adds a row of (column, value) pairs; the value's type picks the Put call.</summary>
@@ -101,7 +97,7 @@ Public Class ReportTests
         Next
     End Sub
 
-    ''' <summary>Opens a report form, sets its date range (when it has one), previews it and returns the text.</summary>
+    ''' <summary>Opens a report form, sets its date range (when it has one), previews it, closes it and returns the text.</summary>
     Private Shared Function Run(f As Form, Optional fromDate As Date = #3/1/2026#, Optional toDate As Date = #3/31/2026#) As String
         If f.Visible = False Then Shown(f)
         Dim bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
@@ -111,15 +107,15 @@ Public Class ReportTests
         Next
         Dim r = Preview(CType(f.GetType.GetProperty("btnPreview", bf).GetValue(f), Button)).Text
         Assert.Equal("", MsgBoxes.AllText())
+        f.Close()
         Return r
     End Function
 
-    Private Shared Function Sales() As String
+    Private Shared Sub Sales()
         TestData.NewDataFile()
         SetCompany()
         AddSalesRows()
-        Return ""
-    End Function
+    End Sub
 
     ''' <summary>A click on a tool strip button as the strip reports it: PrLetterH handles the strip's ItemClicked,
     ''' which PerformClick (the button's Click) does not raise.</summary>
@@ -184,9 +180,9 @@ Public Class ReportTests
         Add(TInvNoteTable, "Invoice", 1001L, "Notes", "Seal kit under warranty")
         Dim f = Shown(New PrInvoice(1001, Nothing, "ONE"))
         Dim r = Preview(f.btnPreview)
-        ' Each copy numbers its own pages from 1 and ends with the notes page.
-        Assert.Equal(3, Split(r.Text, "Page: 1 of").Length - 1)
-        Assert.Equal(3 * CInt(Split(r.Text, "Page: 1 of ")(1).Trim.Split(" "c)(0)), r.Pages)
+        ' Each copy is the invoice page and the notes page, numbered 1 and 2 of 2.
+        Assert.Equal(6, r.Pages)
+        Assert.Equal(3, Text.RegularExpressions.Regex.Matches(r.Text, "Page: 2 of +2\b").Count)
         Assert.Equal(3, Split(r.Text, "INVOICE NUMBER: 1001").Length - 1)
         For Each copy In {"CUSTOMER", "OFFICE", "ACCOUNTING"}
             Assert.Contains(copy, r.Text)
@@ -389,8 +385,7 @@ Public Class ReportTests
     <Fact>
     Public Sub CustomerOutstandingInvoiceListStartsEachCustomerOnANewPage()
         Sales()
-        Dim f As New PrCustSales
-        Dim t = Run(f)
+        Dim t = Run(New PrCustSales)
         Assert.Equal(3, Text.RegularExpressions.Regex.Matches(t, "OUTSTANDING INVOICE LIST BY CUSTOMER").Count)
         Assert.Matches("1003 +\$80\.00 .*\$80\.00 +\$80\.00", t)
         Assert.Matches("GRAND TOTALS: +\$447\.50 +\$17\.50 .*\$407\.50", t)

@@ -8,7 +8,7 @@ Public Class SystemTests
         Return SysVar.TSysValueTable.Get(col).Value
     End Function
 
-    ''' <summary>The last folder and file name in Path.Txt, read the way FrmMain.GetDataPath reads them.</summary>
+    ''' <summary>The last folder and file name in PATH.TXT, read the way FrmMain.GetDataPath reads them.</summary>
     Private Shared Function LastPath() As String
         Dim p As String = "", n As String = ""
         FileOpen(1, SysFunc.ReturnUserDataPath & "PATH.TXT", OpenMode.Input)
@@ -47,7 +47,7 @@ Public Class SystemTests
     Public Sub LoginAsAdminsysAfterAWrongPassword()
         TestData.NewDataFile()
         MsgBoxes.Watch()
-        SysVar.iUserRight = "" : SysVar.iLoginSuccess = False
+        SysVar.iUserId = "" : SysVar.iUserRight = "" : SysVar.iLoginSuccess = False
         Dim f = Login("adminsys", "WRONG")
         Assert.NotEqual(DialogResult.OK, f.DialogResult)
         Assert.Equal("Invalid User Id or Password", MsgBoxes.AllText())
@@ -171,8 +171,10 @@ Public Class SystemTests
         db.Close()
         SysVar.iDataFileName = "OLD.VDB4"
         MsgBoxes.Watch()
+        ' ReIndex(True) indexes and closes itself.
+        MsgBoxes.OnDialog = Sub(f)
+                            End Sub
         Dim s = StartUp()
-        AddHandler AppDomain.CurrentDomain.FirstChanceException, Sub(o, e) File.AppendAllText("/tmp/sysw/disposed.txt", e.Exception.GetType.Name & ": " & e.Exception.Message & vbLf)
         s.ChkCurr.Checked = True
         s.btnNext.PerformClick()
         ' The upgrade leaves the dialog open on the new .VDB5 file; a second OK opens it.
@@ -241,6 +243,34 @@ Public Class SystemTests
         Assert.Equal("secret", Sys("SMTPPass").ToString.Trim)
         Assert.Equal(587, DBFOpen.GetInt32Data(SysVar.TSysValueTable, "SMTPPort"))
         Assert.True(CBool(Sys("SmtpSSL")))
+    End Sub
+
+    <Fact>
+    Public Sub LogoIsStoredAndWrittenToTheLogoFile()
+        Dim folder = TestData.NewDataFile()
+        MsgBoxes.Watch()
+        Dim pic = folder & "/logo.bmp"
+        Using b As New Bitmap(8, 4)
+            b.SetPixel(1, 1, Color.Red)
+            b.Save(pic, Imaging.ImageFormat.Bmp)
+        End Using
+        File.Delete(SysFunc.ReturnUserDataPath & "Logo.Bmp")
+        Dim f As New Logo
+        f.Show()
+        f.txtFile.Text = pic
+        f.btnSave.PerformClick()
+        f.Dispose()
+        Assert.Equal(File.ReadAllBytes(pic), File.ReadAllBytes(SysFunc.ReturnUserDataPath & "Logo.Bmp"))
+    End Sub
+
+    <Fact>
+    Public Sub LogoCannotBeSavedByAViewOnlyUser()
+        TestData.NewDataFile()
+        SysVar.iUserRight = "V"
+        Dim f As New Logo
+        f.Show()
+        Assert.False(f.btnSave.Enabled)
+        f.Dispose()
     End Sub
 
     <Fact>

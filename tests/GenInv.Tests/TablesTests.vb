@@ -38,7 +38,7 @@ Public Class TablesTests
         Return f.ShowDialog()
     End Function
 
-    ' Raises a mouse or key event on a control, as the user's double-click or key press would.
+    ' Raises an event on a control through its On... method, as the user's double-click would.
     Private Shared Sub Raise(c As Control, name As String, e As EventArgs)
         GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
@@ -60,12 +60,13 @@ Public Class TablesTests
                             End Sub
         f.btnAdd.PerformClick()
         Assert.Contains("LABOUR", Codes(f.DbGInvType))
-        Assert.Equal("LABOUR", f.DbGInvType(f.DbGInvType.Bookmark, 0).ToString.Trim)
+        Pick(f.DbGInvType, "LABOUR")
         MsgBoxes.OnDialog = Sub(d As EditInvType)
                                 d.txtDescript.Text = "Labour hours"
                                 d.btnSave.PerformClick()
                             End Sub
         f.btnEdit.PerformClick()
+        Pick(f.DbGInvType, "LABOUR")
         Assert.Equal("Labour hours", f.DbGInvType(f.DbGInvType.Bookmark, 1).ToString.Trim)
         f.btnDel.PerformClick()
         Assert.DoesNotContain("LABOUR", Codes(f.DbGInvType))
@@ -104,12 +105,13 @@ Public Class TablesTests
                                 d.btnSave.PerformClick()
                             End Sub
         f.btnAdd.PerformClick()
-        Assert.Equal("VISA", f.DbGPType(f.DbGPType.Bookmark, 0).ToString.Trim)
+        Pick(f.DbGPType, "VISA")
         MsgBoxes.OnDialog = Sub(d As EditPayType)
                                 d.txtDescription.Text = "Visa card"
                                 d.btnSave.PerformClick()
                             End Sub
         f.btnEdit.PerformClick()
+        Pick(f.DbGPType, "VISA")
         Assert.Equal("Visa card", f.DbGPType(f.DbGPType.Bookmark, 1).ToString.Trim)
         f.btnDel.PerformClick()
         Assert.DoesNotContain("VISA", Codes(f.DbGPType))

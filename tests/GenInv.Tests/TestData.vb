@@ -3,7 +3,7 @@
 
 ''' <summary>
 ''' A fresh data file for a test: a copy of the built NEWSET.VDB5 in a new temporary folder, opened
-''' with DBFOpen.OpenAllDbf, and the SysVar user globals set as LoginForm sets them for ADMINSYS.
+''' with DBFOpen.OpenAllDbf, and the SysVar user globals set as LoginForm sets them for ADMINSYS (then, as FrmMain does, LoadDefaults).
 ''' </summary>
 Public Module TestData
     ''' <summary>Returns the folder of the new data file (without the trailing \ that iDataFilePath has).</summary>
@@ -22,6 +22,8 @@ Public Module TestData
         SysVar.iUserEmail = ""
         SysVar.iPassword = "ADMINSYS"
         SysVar.iLoginSuccess = True
+        SysVar.iLicCode = ""
+        SysFunc.LoadDefaults()
         Return folder
     End Function
 End Module
