@@ -6,12 +6,7 @@ Imports VistaDB.Provider
 Public Class CustChg
 
     Private Sub LookFromCust()
-        iStrData = " "
-        Dim LookRec As New LookCust(txtFromCust.Text, "CUSTID")
-        If LookRec.ShowDialog() = DialogResult.OK Then
-            txtFromCust.Text = iStrData.ToString
-        End If
-        LookRec.Dispose()
+        Call New LookCust(txtFromCust.Text, "CUSTID").Pick(txtFromCust)
     End Sub
 
     Private Sub CustChg_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -138,12 +138,7 @@ Public Class CustEdit
     End Sub
 
     Private Sub LookEmpId()
-        iStrData = " "
-        Dim Look As New LookEmp(txtEmpCode.Text)
-        If Look.ShowDialog() = DialogResult.OK Then
-            txtEmpCode.Text = iStrData.ToString.Trim
-        End If
-        Look.Dispose()
+        Call New LookEmp(txtEmpCode.Text).Pick(txtEmpCode)
     End Sub
 
     Private Sub txtEmpCode_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEmpCode.DoubleClick

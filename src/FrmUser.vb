@@ -1,5 +1,3 @@
-Imports VistaDB.Provider
-
 Public Class FrmUser
 
     ''' <summary>
@@ -12,27 +10,8 @@ Public Class FrmUser
 
 #Region "Open Databases"
     Private Sub OpenDatabases()
-        Dim lTryAgain As Boolean = True
-        Dim conA2k As VistaDBConnection
-        Dim dtsAP As DataSet = New DataSet
-        Dim sdaAP As VistaDBDataAdapter
-        Do While lTryAgain
-            Try
-                conA2k = New VistaDBConnection
-                conA2k.ConnectionString = DBFOpen.ConStr("R")
-                conA2k.Open()
-                sdaAP = New VistaDBDataAdapter
-                ' Column 0 is the login id that Edit and Delete read.
-                sdaAP.SelectCommand = New VistaDBCommand("SELECT LOGINID, USERNAME, EMAIL FROM PASSWD ORDER BY LOGINID", conA2k)
-                sdaAP.Fill(dtsAP, "PASSWD")
-                DbGUser.SetDataBinding(dtsAP, "PASSWD", True)
-                lTryAgain = False
-                sdaAP.Dispose()
-                conA2k.Close()
-            Catch mye As Exception
-                MsgBox(mye.Message, MsgBoxStyle.Critical, "System User Database Connection - SQL Error")
-            End Try
-        Loop
+        ' Column 0 is the login id that Edit and Delete read.
+        LookCust.FillGrid(DbGUser, "SELECT LOGINID, USERNAME, EMAIL FROM PASSWD ORDER BY LOGINID", "PASSWD", "System User")
     End Sub
 #End Region
 

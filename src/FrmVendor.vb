@@ -1,5 +1,3 @@
-Imports VistaDB.Provider
-
 ''' <summary>
 ''' Vendor maintenance: lists and searches vendors, and adds, changes and deletes them in the
 ''' fields below the grid. Each field box carries its VENDOR column name in Tag.
@@ -10,35 +8,9 @@ Public Class FrmVendor
     Private lNew As Boolean
 
     Private Sub OpenDatabases(ByVal cSearch As String, ByVal cWhich As String)
-        Dim lOkay As Boolean = True
-        Dim cCode As String = cSearch.ToString.Trim.ToUpper & "%"
-        Dim dbTable As New DataSet()
         ' VENDOR must stay the first field, because edit, delete and envelope read it from grid
         ' column 0.
-        Dim cSql As String = "SELECT VENDOR, NAME, ADDR1, CITY, CONTACT, PHONE, CELLNO, FAX FROM VENDOR "
-
-        While lOkay
-            Try
-                Dim Connection As New VistaDBConnection()
-                Connection.ConnectionString = DBFOpen.ConStr("R")
-                Connection.Open()
-                Dim VistaDs As New VistaDBDataAdapter()
-                ' The trailing % makes LIKE a prefix match: "AC" finds ACME and ACTION.
-                If cWhich = "CODE" Then
-                    VistaDs.SelectCommand = New VistaDBCommand(cSql & "Where VENDOR Like @cCode ORDER BY VENDOR", Connection)
-                Else
-                    VistaDs.SelectCommand = New VistaDBCommand(cSql & "Where Upper(NAME) Like @cCode ORDER BY NAME", Connection)
-                End If
-                VistaDs.SelectCommand.Parameters.AddWithValue("@cCode", cCode.ToString)
-                VistaDs.Fill(dbTable, "VENDOR")
-                DbGVend.SetDataBinding(dbTable, "VENDOR", True)
-                lOkay = False
-                VistaDs.Dispose()
-                Connection.Close()
-            Catch oExcept As Exception
-                MsgBox(oExcept.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
-            End Try
-        End While
+        LookCust.FindRows(DbGVend, "VENDOR", "VENDOR, NAME, ADDR1, CITY, CONTACT, PHONE, CELLNO, FAX", "NAME", cSearch, cWhich)
     End Sub
 
     Private Sub ClearRec(ByVal lAdd As Boolean)

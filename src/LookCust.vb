@@ -4,12 +4,18 @@ Imports VistaDB.Provider
 ''' Customer look-up: lists the customers whose code (mode "CUSTID") or company name (mode "NAME")
 ''' begins with the text it is given, lets the user search again and pick a row, and returns the
 ''' code or the company name in SysVar.iStrData with DialogResult.OK. Exit returns No.
+''' LookEmp and LookVend are this form on their own table: they set the fields below and the texts.
 ''' </summary>
 Public Class LookCust
 
     Private cStart As String
     Private cMode As String
     Private lDClick As Boolean
+    ' The table, the columns shown (code first, name second), the order of a name search, the tool tips.
+    Protected cTable As String = "CUSTOMER"
+    Protected cFields As String = "CUST_ID, COMPANY, ADDR1, CITY, CONTACT, PHONE, CELLNO, EMAIL, CONTPHONE"
+    Protected cOrder As String = "COMPANY"
+    Protected cTips() As String = {"Enter Customer ID you are looking for", "Enter Company Name you are looking for", "Select the Customer Highlighted", "Close without selecting a Customer"}
 
     Public Sub New(ByVal cSearch As String, ByVal cWhich As String)
         InitializeComponent()
@@ -17,35 +23,51 @@ Public Class LookCust
         cMode = cWhich
     End Sub
 
-    ' Fills the grid with the customers whose code or upper-cased company name begins with cSearch.
     Private Sub OpenDatabases(ByVal cSearch As String, ByVal cWhich As String)
+        FindRows(DbGLook, cTable, cFields, cOrder, cSearch, cWhich)
+    End Sub
+
+    ' Fills grid with the rows of cTable whose code (the first of cFields) or, in mode "NAME", whose
+    ' upper-cased name (the second) begins with cSearch. FrmVendor fills its list here too.
+    Friend Shared Sub FindRows(ByVal grid As C1.Win.C1TrueDBGrid.C1TrueDBGrid, ByVal cTable As String, ByVal cFields As String, ByVal cOrder As String, ByVal cSearch As String, ByVal cWhich As String)
+        Dim cCols() As String = Split(cFields, ", ")
+        FillGrid(grid, "SELECT " & cFields & " FROM " & cTable & If(cWhich = "NAME", " WHERE Upper(" & cCols(1) & ") LIKE @P ORDER BY " & cOrder, " WHERE " & cCols(0) & " LIKE @P ORDER BY " & cCols(0)),
+                 cTable, StrConv(cTable, VbStrConv.ProperCase), cSearch.Trim.ToUpper & "%")
+    End Sub
+
+    ' Fills grid with the rows of cSql (@P is cParam, if given) as table cTable. An SQL error is shown
+    ' under cWhat and the query is run again. FrmUser and Payable fill their lists here too.
+    Friend Shared Sub FillGrid(ByVal grid As C1.Win.C1TrueDBGrid.C1TrueDBGrid, ByVal cSql As String, ByVal cTable As String, ByVal cWhat As String, Optional ByVal cParam As String = Nothing)
         Dim lRetry As Boolean = True
-        Dim cFields As String = "CUST_ID, COMPANY, ADDR1, CITY, CONTACT, PHONE, CELLNO, EMAIL, CONTPHONE"
         Do While lRetry
             Try
                 Dim con As New VistaDBConnection()
                 con.ConnectionString = DBFOpen.ConStr("R")
                 con.Open()
                 Dim da As New VistaDBDataAdapter()
-                If cWhich = "NAME" Then
-                    da.SelectCommand = New VistaDBCommand("SELECT " & cFields & " FROM CUSTOMER WHERE Upper(COMPANY) LIKE @Criteria ORDER BY COMPANY", con)
-                Else
-                    da.SelectCommand = New VistaDBCommand("SELECT " & cFields & " FROM CUSTOMER WHERE CUST_ID LIKE @Criteria ORDER BY CUST_ID", con)
-                End If
-                da.SelectCommand.Parameters.AddWithValue("@Criteria", cSearch.Trim.ToUpper & "%")
+                da.SelectCommand = New VistaDBCommand(cSql, con)
+                If cParam IsNot Nothing Then da.SelectCommand.Parameters.AddWithValue("@P", cParam)
                 Dim ds As New DataSet()
-                da.Fill(ds, "CUSTOMER")
-                DbGLook.SetDataBinding(ds, "CUSTOMER", True)
+                da.Fill(ds, cTable)
+                grid.SetDataBinding(ds, cTable, True)
                 lRetry = False
                 da.Dispose()
                 con.Close()
             Catch oExcept As Exception
-                MsgBox(oExcept.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                MsgBox(oExcept.Message, MsgBoxStyle.Critical, cWhat & " Database Connection - SQL Error")
             End Try
         Loop
     End Sub
 
-    ' Column 0 of the grid is the code and column 1 the company name.
+    ' Shows the look-up and puts the chosen code (or name) in txt. True when a row was chosen.
+    Friend Function Pick(ByVal txt As TextBox) As Boolean
+        SysVar.iStrData = " "
+        Pick = ShowDialog() = DialogResult.OK
+        If Pick Then txt.Text = SysVar.iStrData
+        Dispose()
+    End Function
+
+    ' Column 0 of the grid is the code and column 1 the name.
     Private Sub SelectRec()
         If DbGLook.Bookmark < 0 Then Exit Sub
         SysVar.iStrData = DbGLook(DbGLook.Bookmark, If(cMode = "NAME", 1, 0)).ToString.Trim
@@ -53,10 +75,10 @@ Public Class LookCust
     End Sub
 
     Private Sub LookCust_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ToolTip.SetToolTip(txtSchCode, "Enter Customer ID you are looking for")
-        ToolTip.SetToolTip(txtSchName, "Enter Company Name you are looking for")
-        ToolTip.SetToolTip(btnOK, "Select the Customer Highlighted")
-        ToolTip.SetToolTip(BtnExit, "Close without selecting a Customer")
+        ToolTip.SetToolTip(txtSchCode, cTips(0))
+        ToolTip.SetToolTip(txtSchName, cTips(1))
+        ToolTip.SetToolTip(btnOK, cTips(2))
+        ToolTip.SetToolTip(BtnExit, cTips(3))
         If cMode = "NAME" Then txtSchName.Text = cStart.Trim Else txtSchCode.Text = cStart.Trim
         OpenDatabases(cStart, cMode)
         DbGLook.FilterBar = True

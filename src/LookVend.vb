@@ -1,110 +1,22 @@
-Imports VistaDB.Provider
-
 ''' <summary>
 ''' Vendor look-up: lists the vendors whose code begins with the text it is given, lets the user
 ''' search by code or name and pick a row, and returns the chosen code in SysVar.iStrData with
-''' DialogResult.OK. Exit returns No.
+''' DialogResult.OK. Exit returns No. It is LookCust on the VENDOR table.
 ''' </summary>
 Public Class LookVend
-
-    Private cStart As String
-    Private lDClick As Boolean
+    Inherits LookCust
 
     Public Sub New(ByVal cSearch As String)
-        InitializeComponent()
-        cStart = cSearch
-    End Sub
-
-    ' Fills the grid with the vendors whose code or upper-cased name begins with cSearch.
-    Private Sub OpenDatabases(ByVal cSearch As String, ByVal cWhich As String)
-        Dim lRetry As Boolean = True
-        Dim cFields As String = "VENDOR, NAME, CONTACT, PHONE, CELLNO, FAX, CITY"
-        Do While lRetry
-            Try
-                Dim con As New VistaDBConnection()
-                con.ConnectionString = DBFOpen.ConStr("R")
-                con.Open()
-                Dim da As New VistaDBDataAdapter()
-                If cWhich = "NAME" Then
-                    da.SelectCommand = New VistaDBCommand("SELECT " & cFields & " FROM VENDOR WHERE Upper(NAME) LIKE @Criteria ORDER BY NAME", con)
-                Else
-                    da.SelectCommand = New VistaDBCommand("SELECT " & cFields & " FROM VENDOR WHERE VENDOR LIKE @Criteria ORDER BY VENDOR", con)
-                End If
-                da.SelectCommand.Parameters.AddWithValue("@Criteria", cSearch.Trim.ToUpper & "%")
-                Dim ds As New DataSet()
-                da.Fill(ds, "VENDOR")
-                DbGLook.SetDataBinding(ds, "VENDOR", True)
-                lRetry = False
-                da.Dispose()
-                con.Close()
-            Catch oExcept As Exception
-                MsgBox(oExcept.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
-            End Try
-        Loop
-    End Sub
-
-    ' Column 0 of the grid is the vendor code.
-    Private Sub SelectRec()
-        If DbGLook.Bookmark < 0 Then Exit Sub
-        SysVar.iStrData = DbGLook(DbGLook.Bookmark, 0).ToString.Trim
-        Me.DialogResult = DialogResult.OK
-    End Sub
-
-    Private Sub LookVend_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ToolTip.SetToolTip(txtSchCode, "Enter Vendor Code you are looking for")
-        ToolTip.SetToolTip(txtSchName, "Enter Vendor Name you are looking for")
-        ToolTip.SetToolTip(btnOK, "Select the Vendor Highlighted")
-        ToolTip.SetToolTip(BtnExit, "Close without selecting a Vendor")
-        txtSchCode.Text = cStart.Trim
-        OpenDatabases(cStart, "CODE")
-        DbGLook.FilterBar = True
-    End Sub
-
-    Private Sub LookVend_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' KeyPreview lets the form turn Enter into Tab, so Enter in a search box runs the search.
-        If e.KeyChar = CChar(ChrW(Keys.Return)) Then
-            e.Handled = True
-            SendKeys.Send("{Tab}")
-        End If
-    End Sub
-
-    Private Sub txtSchCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSchCode.Validating
-        If txtSchCode.Text.Trim.Length > 0 Then
-            txtSchName.Clear()
-            OpenDatabases(txtSchCode.Text, "CODE")
-        End If
-    End Sub
-
-    Private Sub txtSchName_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSchName.Validating
-        If txtSchName.Text.Trim.Length > 0 Then
-            txtSchCode.Clear()
-            OpenDatabases(txtSchName.Text, "NAME")
-        End If
-    End Sub
-
-    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        SelectRec()
-    End Sub
-
-    Private Sub BtnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnExit.Click
-        Me.DialogResult = DialogResult.No
-    End Sub
-
-    Private Sub DbGLook_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DbGLook.DoubleClick
-        If lDClick Then SelectRec()
-        lDClick = False
-    End Sub
-
-    Private Sub DbGLook_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DbGLook.KeyDown
-        If e.KeyCode = Keys.Enter Then
-            e.Handled = True
-            e.SuppressKeyPress = True           'No Tab from the form's KeyPress
-            SelectRec()
-        End If
-    End Sub
-
-    Private Sub DbGLook_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DbGLook.MouseUp
-        ' Only a click in the data area picks a row, so double-clicks on headers or the filter bar do not.
-        lDClick = (DbGLook.PointAt(e.X, e.Y) = C1.Win.C1TrueDBGrid.PointAtEnum.AtDataArea)
+        MyBase.New(cSearch, "CODE")
+        cTable = "VENDOR"
+        cFields = "VENDOR, NAME, CONTACT, PHONE, CELLNO, FAX, CITY"
+        cOrder = "NAME"
+        cTips = {"Enter Vendor Code you are looking for", "Enter Vendor Name you are looking for", "Select the Vendor Highlighted", "Close without selecting a Vendor"}
+        Label1.Text = "Search by Vendor Code:"
+        Label2.Text = "Search by Vendor Name:"
+        DbGLook.Caption = "Vendor List"
+        DbGLook.Text = "Vendor List"
+        Name = "LookVend"
+        Text = "Look Up Vendor"
     End Sub
 End Class

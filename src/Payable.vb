@@ -1,5 +1,3 @@
-Imports VistaDB.Provider
-
 ''' <summary>
 ''' Payables invoice entry: lists one vendor's payable invoices and adds, changes or deletes them.
 ''' A new invoice is DUE with nothing paid, so APPay offers it for payment.
@@ -13,36 +11,12 @@ Public Class Payable
     Private nSubTot, nTotal As Double
 
     Private Sub LookVendor()
-        SysVar.iStrData = " "
-        Dim frmFindVendor As New LookVend(txtVendor.Text.ToString())
-        If frmFindVendor.ShowDialog() = DialogResult.OK Then
-            txtVendor.Text = SysVar.iStrData.ToString
-        End If
-        frmFindVendor.Dispose()
+        Call New LookVend(txtVendor.Text).Pick(txtVendor)
     End Sub
 
     Private Sub LoadGrid()
-        Dim lOkay As Boolean = True
-        Dim dbTable As New DataSet()
-
         ' PAYID must stay the first field, because edit and delete read it from grid column 0.
-        While lOkay
-            Try
-                Dim Connection As New VistaDBConnection()
-                Connection.ConnectionString = DBFOpen.ConStr("R")
-                Connection.Open()
-                Dim VistaDs As New VistaDBDataAdapter()
-                VistaDs.SelectCommand = New VistaDBCommand("SELECT PAYID, INVOICENUM, INVDATE, DUEDATE, APCODE, DESCRIPT, TOTAL, OUTSTAND, STATUS FROM PAYABLE Where VENDOR = @cVend ORDER BY INVDATE", Connection)
-                VistaDs.SelectCommand.Parameters.AddWithValue("@cVend", cVendCode.ToString)
-                VistaDs.Fill(dbTable, "PAYABLE")
-                DbGPay.SetDataBinding(dbTable, "PAYABLE", True)
-                lOkay = False
-                VistaDs.Dispose()
-                Connection.Close()
-            Catch oExcept As Exception
-                MsgBox(oExcept.Message, MsgBoxStyle.Critical, "Payable Database Connection - SQL Error")
-            End Try
-        End While
+        LookCust.FillGrid(DbGPay, "SELECT PAYID, INVOICENUM, INVDATE, DUEDATE, APCODE, DESCRIPT, TOTAL, OUTSTAND, STATUS FROM PAYABLE Where VENDOR = @P ORDER BY INVDATE", "PAYABLE", "Payable", cVendCode)
     End Sub
 
     Private Sub LoadApCode()

@@ -7,13 +7,9 @@ Imports C1.C1Preview
 ''' </summary>
 Public Class PrPayAge
 
-    Private Sub LookVendor()
-        SysVar.iStrData = " "
-        Dim LookupVend As LookVend = New LookVend(Me.txtVendor.Text.ToString)
-        If LookupVend.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Me.txtVendor.Text = SysVar.iStrData.ToString
-        End If
-        LookupVend.Dispose()
+    ' The Shared routines of this form serve PrPayDet too.
+    Friend Shared Sub LookVendor(ByVal txtVendor As TextBox)
+        Call New LookVend(txtVendor.Text).Pick(txtVendor)
     End Sub
 
     Private Sub PrPayAge_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
@@ -53,9 +49,13 @@ Public Class PrPayAge
         End If
         Cursor.Current = Cursors.WaitCursor
         PrintAgeList()
+        ShowList(Me, Pdoc, "Print Payables Aging List", sender Is btnPrint)
+    End Sub
+
+    Friend Shared Sub ShowList(ByVal f As Form, ByVal Pdoc As C1PrintDocument, ByVal cTitle As String, ByVal lPrint As Boolean)
         Pdoc.Generate()
-        Dim PrevDlg As New PreviewNew(Pdoc, "Print Payables Aging List", sender Is btnPrint)
-        If sender Is btnPrint Then PrevDlg.Show(Me) Else PrevDlg.ShowDialog(Me)
+        Dim PrevDlg As New PreviewNew(Pdoc, cTitle, lPrint)
+        If lPrint Then PrevDlg.Show(f) Else PrevDlg.ShowDialog(f)
         PrevDlg.Dispose()
         ' Cleared so the next run does not add a second table to the same document.
         Pdoc.Clear()
@@ -63,19 +63,23 @@ Public Class PrPayAge
     End Sub
 
     Private Sub txtVendor_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVendor.DoubleClick
-        LookVendor()
+        LookVendor(txtVendor)
     End Sub
 
     Private Sub txtVendor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVendor.KeyDown
         If e.KeyCode = Windows.Forms.Keys.F5 Then
             e.Handled = True
-            LookVendor()
+            LookVendor(txtVendor)
         End If
     End Sub
 
     Private Sub txtVendor_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVendor.Validating
+        CheckVendor(txtVendor, lblVendName, e)
+    End Sub
+
+    Friend Shared Sub CheckVendor(ByVal txtVendor As TextBox, ByVal lblVendName As Label, ByVal e As System.ComponentModel.CancelEventArgs)
         Dim TmpStr As String = SysFunc.FillInSpace(txtVendor.Text.ToString, 20)
-        Me.lblVendName.ResetText()
+        lblVendName.ResetText()
         If TmpStr.Trim.Length > 0 Then
             If SysVar.TVendorTable.Find("VENDOR:" & SysFunc.PrepareStr(TmpStr.ToString), "VENDOR_VENDOR", False, False) Then
                 lblVendName.Text = DBFOpen.GetStrData(SysVar.TVendorTable, "Name").ToString.Trim
@@ -109,46 +113,12 @@ Public Class PrPayAge
         Dim dInv As Date
         Dim cVend As String = SysFunc.FillInSpace(txtVendor.Text.ToString, 20)
         Dim cVendor As String
-        Dim tblHeader As New RenderTable(Pdoc)
         Dim tblDetail As New RenderTable(Pdoc)
 
-        Pdoc.PageLayout.PageSettings.BottomMargin = ".3in"
-        Pdoc.PageLayout.PageSettings.TopMargin = ".3in"
-        Pdoc.PageLayout.PageSettings.RightMargin = ".3in"
-        Pdoc.PageLayout.PageSettings.LeftMargin = ".3in"
-        Pdoc.Style.FontName = "Times New Roman"
-
-        SysVar.TSysValueTable.First()
-        Pdoc.PageLayout.PageHeader = tblHeader
-        tblHeader.Style.Spacing.Bottom = "2mm"
-        tblHeader.Style.FontBold = True
-        tblHeader.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Center
-        tblHeader.Cols(2).Style.TextAlignHorz = AlignHorzEnum.Right
-        tblHeader.Cells(0, 0).SpanCols = 3
-        tblHeader.Cells(0, 0).Style.TextAlignHorz = AlignHorzEnum.Center
-        tblHeader.Cells(0, 0).Text = DBFOpen.GetStrData(SysVar.TSysValueTable, "Company").ToString.Trim()
-        tblHeader.Cells(0, 0).Style.FontSize = 12
-        tblHeader.Cells(0, 0).Style.FontUnderline = True
-        tblHeader.Cells(1, 0).Text = "Date: " & Format(Now.Date, "MMM dd, yyyy")
-        tblHeader.Cells(1, 1).Text = "PAYABLES AGING LIST"
-        tblHeader.Cells(1, 2).Text = "Page: [PageNo] of  [PageCount]"
-        tblHeader.Cells(2, 0).SpanCols = 3
-        tblHeader.Cells(2, 0).Style.TextAlignHorz = AlignHorzEnum.Center
-        tblHeader.Cells(2, 0).Text = "Aging To Invoice Date: " & Format(dTo, "MMMM dd, yyyy")
+        PageHeader(Pdoc, "PAYABLES AGING LIST", "Aging To Invoice Date: " & Format(dTo, "MMMM dd, yyyy"))
 
         ' Row 0 holds the column titles and repeats on every page.
-        tblDetail.RowGroups(0, 1).PageHeader = True
-        tblDetail.Cells(0, 0).Text = "INV. DATE"
-        tblDetail.Cells(0, 1).Text = "INVOICE #"
-        tblDetail.Cells(0, 2).Text = "INVOICE AMT."
-        tblDetail.Cells(0, 3).Text = "CURRENT"
-        tblDetail.Cells(0, 4).Text = "30 - 45 DAYS"
-        tblDetail.Cells(0, 5).Text = "45 - 60 DAYS"
-        tblDetail.Cells(0, 6).Text = "> 60 DAYS"
-        tblDetail.Cells(0, 7).Text = "OUTSTANDING"
-        tblDetail.Rows(0).Style.FontBold = True
-        tblDetail.Rows(0).Style.TextAlignHorz = AlignHorzEnum.Center
-        tblDetail.Rows(0).Style.BackColor = Color.FromArgb(225, 225, 225)
+        TitleRow(tblDetail, "INV. DATE", "INVOICE #", "INVOICE AMT.", "CURRENT", "30 - 45 DAYS", "45 - 60 DAYS", "> 60 DAYS", "OUTSTANDING")
         tblDetail.Cols(0).Width = 0.9
         tblDetail.Cols(1).Width = 1.0
         For nCol = 2 To 7
@@ -170,11 +140,7 @@ Public Class PrPayAge
         Do While Not SysVar.TPayableTable.EndOfTable
             Array.Clear(aVnd, 0, 8)
             cVendor = DBFOpen.GetStrData(SysVar.TPayableTable, "Vendor").ToString
-            tblDetail.Cells(iRow, 0).SpanCols = 8
-            tblDetail.Cells(iRow, 0).Text = SysFunc.GetVendorName(cVendor).Trim & "  " & cVendor.Trim
-            tblDetail.Rows(iRow).Style.FontBold = True
-            tblDetail.Rows(iRow).Style.BackColor = Color.FromArgb(225, 225, 225)
-            iRow = iRow + 1
+            iRow = VendorRow(tblDetail, iRow, cVendor, 8)
 
             Do While DBFOpen.GetStrData(SysVar.TPayableTable, "Vendor").ToString = cVendor And Not SysVar.TPayableTable.EndOfTable
                 dInv = SysVar.TPayableTable.Get("InvDate").Value
@@ -207,15 +173,67 @@ Public Class PrPayAge
         Loop
         TotalRow(tblDetail, iRow, " GRAND TOTALS:", aGrand)
 
-        tblDetail.CellStyle.FontSize = 9
-        tblDetail.CellStyle.Padding.All = "1mm"
-        tblDetail.Style.GridLines.All = New LineDef("1pt", Color.Black)
-        Pdoc.Body.Children.Add(tblDetail)
+        AddList(Pdoc, tblDetail)
 
         lblMsg.Visible = False
         ' reset the filtering that was done earlier
         SysVar.TPayableTable.ResetFilter()
         SysVar.TPayableTable.First()
+    End Sub
+
+    ' The page, and the page header: company, date, cTitle and page number, then cLine.
+    Friend Shared Sub PageHeader(ByVal Pdoc As C1PrintDocument, ByVal cTitle As String, ByVal cLine As String)
+        Dim tblHeader As New RenderTable(Pdoc)
+        Pdoc.PageLayout.PageSettings.BottomMargin = ".3in"
+        Pdoc.PageLayout.PageSettings.TopMargin = ".3in"
+        Pdoc.PageLayout.PageSettings.RightMargin = ".3in"
+        Pdoc.PageLayout.PageSettings.LeftMargin = ".3in"
+        Pdoc.Style.FontName = "Times New Roman"
+
+        SysVar.TSysValueTable.First()
+        Pdoc.PageLayout.PageHeader = tblHeader
+        tblHeader.Style.Spacing.Bottom = "2mm"
+        tblHeader.Style.FontBold = True
+        tblHeader.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Center
+        tblHeader.Cols(2).Style.TextAlignHorz = AlignHorzEnum.Right
+        tblHeader.Cells(0, 0).SpanCols = 3
+        tblHeader.Cells(0, 0).Style.TextAlignHorz = AlignHorzEnum.Center
+        tblHeader.Cells(0, 0).Text = DBFOpen.GetStrData(SysVar.TSysValueTable, "Company").ToString.Trim()
+        tblHeader.Cells(0, 0).Style.FontSize = 12
+        tblHeader.Cells(0, 0).Style.FontUnderline = True
+        tblHeader.Cells(1, 0).Text = "Date: " & Format(Now.Date, "MMM dd, yyyy")
+        tblHeader.Cells(1, 1).Text = cTitle
+        tblHeader.Cells(1, 2).Text = "Page: [PageNo] of  [PageCount]"
+        tblHeader.Cells(2, 0).SpanCols = 3
+        tblHeader.Cells(2, 0).Style.TextAlignHorz = AlignHorzEnum.Center
+        tblHeader.Cells(2, 0).Text = cLine
+    End Sub
+
+    ' Row 0 of the list: the column titles, repeated on every page.
+    Friend Shared Sub TitleRow(ByVal tbl As RenderTable, ByVal ParamArray aTitle() As String)
+        tbl.RowGroups(0, 1).PageHeader = True
+        For i As Integer = 0 To aTitle.Length - 1
+            tbl.Cells(0, i).Text = aTitle(i)
+        Next
+        tbl.Rows(0).Style.FontBold = True
+        tbl.Rows(0).Style.TextAlignHorz = AlignHorzEnum.Center
+        tbl.Rows(0).Style.BackColor = Color.FromArgb(225, 225, 225)
+    End Sub
+
+    ' The vendor's name and code across nCols columns of row iRow. Returns the next free row.
+    Friend Shared Function VendorRow(ByVal tbl As RenderTable, ByVal iRow As Integer, ByVal cVendor As String, ByVal nCols As Integer) As Integer
+        tbl.Cells(iRow, 0).SpanCols = nCols
+        tbl.Cells(iRow, 0).Text = SysFunc.GetVendorName(cVendor).Trim & "  " & cVendor.Trim
+        tbl.Rows(iRow).Style.FontBold = True
+        tbl.Rows(iRow).Style.BackColor = Color.FromArgb(225, 225, 225)
+        Return iRow + 1
+    End Function
+
+    Friend Shared Sub AddList(ByVal Pdoc As C1PrintDocument, ByVal tbl As RenderTable)
+        tbl.CellStyle.FontSize = 9
+        tbl.CellStyle.Padding.All = "1mm"
+        tbl.Style.GridLines.All = New LineDef("1pt", Color.Black)
+        Pdoc.Body.Children.Add(tbl)
     End Sub
 
 End Class

@@ -5,15 +5,7 @@ Imports C1.C1Preview
 ''' payable invoices it paid (PAYDET), and vendor and grand totals.
 ''' </summary>
 Public Class PrPayDet
-
-    Private Sub LookVendor()
-        SysVar.iStrData = " "
-        Dim LookupVend As LookVend = New LookVend(Me.txtVendor.Text.ToString)
-        If LookupVend.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Me.txtVendor.Text = SysVar.iStrData.ToString
-        End If
-        LookupVend.Dispose()
-    End Sub
+    ' The vendor look-up and check, the page header, the list's look and the preview are PrPayAge's.
 
     Private Sub PrPayDet_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Pdoc.Dispose()
@@ -55,38 +47,22 @@ Public Class PrPayDet
         End If
         Cursor.Current = Cursors.WaitCursor
         PrintPaidList()
-        Pdoc.Generate()
-        Dim PrevDlg As New PreviewNew(Pdoc, "Print Payables Paid List by Date Paid", sender Is btnPrint)
-        If sender Is btnPrint Then PrevDlg.Show(Me) Else PrevDlg.ShowDialog(Me)
-        PrevDlg.Dispose()
-        ' Cleared so the next run does not add a second table to the same document.
-        Pdoc.Clear()
-        Cursor.Current = Cursors.Default
+        PrPayAge.ShowList(Me, Pdoc, "Print Payables Paid List by Date Paid", sender Is btnPrint)
     End Sub
 
     Private Sub txtVendor_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVendor.DoubleClick
-        LookVendor()
+        PrPayAge.LookVendor(txtVendor)
     End Sub
 
     Private Sub txtVendor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVendor.KeyDown
         If e.KeyCode = Windows.Forms.Keys.F5 Then
             e.Handled = True
-            LookVendor()
+            PrPayAge.LookVendor(txtVendor)
         End If
     End Sub
 
     Private Sub txtVendor_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVendor.Validating
-        Dim TmpStr As String = SysFunc.FillInSpace(txtVendor.Text.ToString, 20)
-        Me.lblVendName.ResetText()
-        If TmpStr.Trim.Length > 0 Then
-            If SysVar.TVendorTable.Find("VENDOR:" & SysFunc.PrepareStr(TmpStr.ToString), "VENDOR_VENDOR", False, False) Then
-                lblVendName.Text = DBFOpen.GetStrData(SysVar.TVendorTable, "Name").ToString.Trim
-            Else
-                MsgBox("Vendor Code NOT on File.", MsgBoxStyle.Critical, "Vendor Code Validation")
-                txtVendor.Clear()
-                e.Cancel = True
-            End If
-        End If
+        PrPayAge.CheckVendor(txtVendor, lblVendName, e)
     End Sub
 
     ''' <summary>
@@ -111,46 +87,13 @@ Public Class PrPayDet
         Dim dTo As Date = C1DToDate.Value
         Dim cVend As String = SysFunc.FillInSpace(txtVendor.Text.ToString, 20)
         Dim cVendor As String
-        Dim tblHeader As New RenderTable(Pdoc)
         Dim tblDetail As New RenderTable(Pdoc)
 
-        Pdoc.PageLayout.PageSettings.BottomMargin = ".3in"
-        Pdoc.PageLayout.PageSettings.TopMargin = ".3in"
-        Pdoc.PageLayout.PageSettings.RightMargin = ".3in"
-        Pdoc.PageLayout.PageSettings.LeftMargin = ".3in"
-        Pdoc.Style.FontName = "Times New Roman"
-
-        SysVar.TSysValueTable.First()
-        Pdoc.PageLayout.PageHeader = tblHeader
-        tblHeader.Style.Spacing.Bottom = "2mm"
-        tblHeader.Style.FontBold = True
-        tblHeader.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Center
-        tblHeader.Cols(2).Style.TextAlignHorz = AlignHorzEnum.Right
-        tblHeader.Cells(0, 0).SpanCols = 3
-        tblHeader.Cells(0, 0).Style.TextAlignHorz = AlignHorzEnum.Center
-        tblHeader.Cells(0, 0).Text = DBFOpen.GetStrData(SysVar.TSysValueTable, "Company").ToString.Trim()
-        tblHeader.Cells(0, 0).Style.FontSize = 12
-        tblHeader.Cells(0, 0).Style.FontUnderline = True
-        tblHeader.Cells(1, 0).Text = "Date: " & Format(Now.Date, "MMM dd, yyyy")
-        tblHeader.Cells(1, 1).Text = "PAYABLES PAID LIST BY DATE PAID"
-        tblHeader.Cells(1, 2).Text = "Page: [PageNo] of  [PageCount]"
-        tblHeader.Cells(2, 0).SpanCols = 3
-        tblHeader.Cells(2, 0).Style.TextAlignHorz = AlignHorzEnum.Center
-        tblHeader.Cells(2, 0).Text = "FROM Date Paid: " & Format(dFrom, "MMM dd, yyyy") & " TO: " & Format(dTo, "MMM dd, yyyy")
+        PrPayAge.PageHeader(Pdoc, "PAYABLES PAID LIST BY DATE PAID", "FROM Date Paid: " & Format(dFrom, "MMM dd, yyyy") & " TO: " & Format(dTo, "MMM dd, yyyy"))
 
         ' Row 0 holds the column titles and repeats on every page. A payment fills columns 0-2
         ' and 6; each invoice it paid follows in columns 3-5.
-        tblDetail.RowGroups(0, 1).PageHeader = True
-        tblDetail.Cells(0, 0).Text = "DATE PAID"
-        tblDetail.Cells(0, 1).Text = "PAY TYPE"
-        tblDetail.Cells(0, 2).Text = "CHEQUE #"
-        tblDetail.Cells(0, 3).Text = "INVOICE #"
-        tblDetail.Cells(0, 4).Text = "INV. DATE"
-        tblDetail.Cells(0, 5).Text = "AMOUNT PAID"
-        tblDetail.Cells(0, 6).Text = "PAYMENT"
-        tblDetail.Rows(0).Style.FontBold = True
-        tblDetail.Rows(0).Style.TextAlignHorz = AlignHorzEnum.Center
-        tblDetail.Rows(0).Style.BackColor = Color.FromArgb(225, 225, 225)
+        PrPayAge.TitleRow(tblDetail, "DATE PAID", "PAY TYPE", "CHEQUE #", "INVOICE #", "INV. DATE", "AMOUNT PAID", "PAYMENT")
         tblDetail.Cols(5).Style.TextAlignHorz = AlignHorzEnum.Right
         tblDetail.Cols(6).Style.TextAlignHorz = AlignHorzEnum.Right
         iRow = 1
@@ -168,11 +111,7 @@ Public Class PrPayDet
         Do While Not SysVar.TPayCashTable.EndOfTable
             Array.Clear(aVnd, 0, 7)
             cVendor = DBFOpen.GetStrData(SysVar.TPayCashTable, "Vendor").ToString
-            tblDetail.Cells(iRow, 0).SpanCols = 7
-            tblDetail.Cells(iRow, 0).Text = SysFunc.GetVendorName(cVendor).Trim & "  " & cVendor.Trim
-            tblDetail.Rows(iRow).Style.FontBold = True
-            tblDetail.Rows(iRow).Style.BackColor = Color.FromArgb(225, 225, 225)
-            iRow = iRow + 1
+            iRow = PrPayAge.VendorRow(tblDetail, iRow, cVendor, 7)
 
             Do While DBFOpen.GetStrData(SysVar.TPayCashTable, "Vendor").ToString = cVendor And Not SysVar.TPayCashTable.EndOfTable
                 nTrans = DBFOpen.GetInt64Data(SysVar.TPayCashTable, "PayTrans")
@@ -205,10 +144,7 @@ Public Class PrPayDet
         Loop
         TotalRow(tblDetail, iRow, " GRAND TOTALS:", aGrand)
 
-        tblDetail.CellStyle.FontSize = 9
-        tblDetail.CellStyle.Padding.All = "1mm"
-        tblDetail.Style.GridLines.All = New LineDef("1pt", Color.Black)
-        Pdoc.Body.Children.Add(tblDetail)
+        PrPayAge.AddList(Pdoc, tblDetail)
 
         lblMsg.Visible = False
         ' reset the filtering that was done earlier

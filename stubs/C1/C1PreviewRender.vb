@@ -60,6 +60,8 @@ Namespace C1.C1Preview
                             g.DrawLine(p, CSng(o.X * k), CSng(o.Y * k), CSng((o.X + o.W) * k), CSng((o.Y + o.H) * k))
                         End Using
                     Case "I"c
+                        ' Blending with the pixels beyond the edge turns a small image dark.
+                        g.InterpolationMode = Drawing2D.InterpolationMode.NearestNeighbor
                         g.DrawImage(o.Image, CSng(o.X * k), CSng(o.Y * k), CSng(o.W * k), CSng(o.H * k))
                     Case Else
                         Dim t = Subst(o.Text)
@@ -259,7 +261,13 @@ Namespace C1.C1Preview
             End If
             Dim total = cw.Sum()
             If total > w AndAlso total > 0 Then
-                For c = 0 To nc - 1 : cw(c) *= w / total : Next
+                ' Columns sized to their content keep their width while the others give way.
+                Dim auto = Enumerable.Range(0, nc).Where(Function(c) c < t.Cols.Items.Count AndAlso If(t.Cols.Items(c).SizingMode, t.ColumnSizingMode) = TableSizingModeEnum.Auto).ToList()
+                Dim kept = auto.Sum(Function(c) cw(c))
+                If kept >= w OrElse kept >= total Then auto.Clear() : kept = 0
+                For c = 0 To nc - 1
+                    If Not auto.Contains(c) Then cw(c) *= (w - kept) / (total - kept)
+                Next
             End If
             Return cw
         End Function

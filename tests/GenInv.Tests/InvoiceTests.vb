@@ -213,11 +213,7 @@ Public Class InvoiceTests
         f.mnuPrevious.PerformClick()
         Assert.Equal(a1, CLng(f.lblInvoice.Text))
 
-        OnDialog(Sub(d As Form)
-                     CType(d, SchQInv).C1NSchInv.Value = b
-                     CType(d, SchQInv).btnOK.PerformClick()
-                 End Sub)
-        f.mnuInvFindQuickSearch.PerformClick()
+        SchQ(f, b)
         Assert.Equal("BETA", f.lblCust_ID.Text)
 
         OnDialog(Sub(d As Form)
@@ -314,10 +310,14 @@ Public Class InvoiceTests
         Dim n = Posted(f, "ACME", 2, 50)
         Dim text = ""
         OnDialog(Sub(d As Form)
-                     If TypeOf d Is PrInvoice Then CType(d, PrInvoice).btnPreview.PerformClick()
+                     If TypeOf d Is PrInvoice Then
+                         CType(d, PrInvoice).btnPreview.PerformClick()
+                         CType(d, PrInvoice).btnEMail.PerformClick()
+                     End If
                      If TypeOf d Is PreviewNew Then text = PreviewText(d)
                  End Sub)
         f.mnuPrintInvoice.PerformClick()
+        Assert.Equal({"PrInvoice", "PreviewNew", "EMail"}, Opened)
         Assert.Contains("Acme Tools", text)
         Assert.Contains("112.00", text)
         OnDialog(Sub(d As Form) Return)
@@ -373,6 +373,13 @@ Public Class InvoiceTests
         g.EditingControl.Text = "60"
         g.EndEdit()
         Assert.Contains("Amount Entered greater then Amount Outstanding!", MsgBoxes.AllText())
+
+        ' Pay Selected applies the highlighted invoice's balance; a double-click takes it off again.
+        f.DbGPay.Row = 1
+        f.btnPayOne.PerformClick()
+        Assert.Equal("$94.00", f.lblApply.Text)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DbGPay, {EventArgs.Empty})
+        Assert.Equal("$150.00", f.lblApply.Text)
 
         MsgBoxes.Answers.Enqueue(DialogResult.No)
         f.btnPost.PerformClick()
@@ -452,26 +459,43 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
-    Public Sub BadDebtListTotalsTheInvoicesMarkedInTheRange()
+    Public Sub BadDebtListTotalsTheInvoicesMarkedOrRecoveredInTheRange()
         Setup()
-        Dim n = TwoInvoices()
+        Dim fi = Shown(New FrmInv(0))
+        Dim n = {Posted(fi, "ACME", 2, 50), Posted(fi, "ACME", 1, 50), Posted(fi, "ACME", 1, 25)}
         For Each i In n
             TInvoiceTable.Find("INVOICE:" & i, "INVOICE_INVOICE", False, False)
             TInvoiceTable.PutBoolean("BadDebt", True)
-            TInvoiceTable.PutDateTime("AsOfBd", If(i = n(0), Now.Date, Now.Date.AddYears(-1)))
+            TInvoiceTable.PutDateTime("AsOfBd", If(i = n(2), Now.Date.AddYears(-1), Now.Date))
             TInvoiceTable.Post()
         Next
+        ' The first is recovered: paid in full on the invoice screen.
+        SchQ(fi, n(0))
+        MsgBoxes.Answers.Enqueue(DialogResult.Yes)
+        MsgBoxes.Answers.Enqueue(DialogResult.No)
+        OnDialog(Sub(d As Form) CType(d, OnePay).btnPost.PerformClick())
+        fi.mnuPaymentPayInvoice.PerformClick()
+        Assert.Equal(Now.Date, CDate(Inv(n(0), "BDPaid")))
+        fi.Close()
+
         Dim f = Shown(New PrBadDebt)
         Dim text = ""
         OnDialog(Sub(d As Form) text = PreviewText(d))
         f.btnPreview.PerformClick()
-        Assert.Contains(n(0).ToString, text)
-        Assert.DoesNotContain("56.00", text)
-        Assert.Matches("GRAND TOTALS:\s+\$112\.00\s+\$0\.00\s+\$112\.00", text)
+        Assert.Matches("GRAND TOTALS:\s+\$168\.00\s+\$112\.00\s+\$56\.00", text)
         f.ChkPaid.Checked = True
         f.btnPreview.PerformClick()
-        Assert.Matches("GRAND TOTALS:\s+\$0\.00\s+\$0\.00\s+\$0\.00", text)
+        Assert.Matches("GRAND TOTALS:\s+\$112\.00\s+\$112\.00\s+\$0\.00", text)
         f.Close()
+    End Sub
+
+    ''' <summary>Find › Quick Search for the invoice.</summary>
+    Private Shared Sub SchQ(f As FrmInv, n As Long)
+        OnDialog(Sub(d As Form)
+                     CType(d, SchQInv).C1NSchInv.Value = n
+                     CType(d, SchQInv).btnOK.PerformClick()
+                 End Sub)
+        f.mnuInvFindQuickSearch.PerformClick()
     End Sub
 
     <Fact>
