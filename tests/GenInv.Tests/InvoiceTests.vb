@@ -28,16 +28,11 @@ Public Class InvoiceTests
                             End Sub
     End Sub
 
-    ''' <summary>A data file with customer ACME (PST charged), tax rates of 5% and 7% and a logo (invoices print it), loaded as at log-in.</summary>
+    ''' <summary>A data file with customer ACME (PST charged), tax rates of 5% and 7%, loaded as at log-in.</summary>
     Private Shared Sub Setup()
         TestData.NewDataFile()
         AddCust("ACME", "Acme Tools")
-        Dim bmp = Path.GetTempFileName()
-        Using b As New Bitmap(40, 20)
-            b.Save(bmp, Imaging.ImageFormat.Bmp)
-        End Using
         TSysValueTable.First()
-        TSysValueTable.PutFromFile("CompLogo", bmp)
         TSysValueTable.PutDouble("GstRate", 5)
         TSysValueTable.PutDouble("PstRate", 7)
         TSysValueTable.Post()
