@@ -1,5 +1,3 @@
-Imports VistaDB.Provider
-
 Public Class FrmDet
 
     Dim nInvoice As Long
@@ -52,25 +50,7 @@ Public Class FrmDet
     End Sub
 
     Private Sub LoadData()
-        Dim bOpen As Boolean = True
-        While bOpen
-            Try
-                Dim cn As New VistaDBConnection
-                cn.ConnectionString = DBFOpen.ConStr("R")
-                cn.Open()
-                Dim adp As New VistaDBDataAdapter
-                adp.SelectCommand = New VistaDBCommand("SELECT DETID, DETTYPE, DESCRIPT, WORKDATE, QTY, EACH, PRICE, GST, PST, OTHERTAX1, LINETOTAL FROM INVDET WHERE INVOICE = @Inv ORDER BY WORKDATE", cn)
-                adp.SelectCommand.Parameters.AddWithValue("@Inv", nInvoice)
-                Dim ds As New DataSet
-                adp.Fill(ds, "INVDET")
-                DbGDet.SetDataBinding(ds, "INVDET", True)
-                bOpen = False
-                adp.Dispose()
-                cn.Close()
-            Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Detail Database Connection - SQL Error")
-            End Try
-        End While
+        LookCust.FillGrid(DbGDet, "SELECT DETID, DETTYPE, DESCRIPT, WORKDATE, QTY, EACH, PRICE, GST, PST, OTHERTAX1, LINETOTAL FROM INVDET WHERE INVOICE = @P ORDER BY WORKDATE", "INVDET", "Invoice Detail", nInvoice)
     End Sub
 
     Private Sub FrmDet_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -109,23 +109,11 @@ Public Class InvHead
     End Sub
 
     Private Sub LookCustomer()
-        SysVar.iStrData = " "
-        Dim Look As New LookCust(txtCust_Id.Text.ToString, "CUSTID")
-        If Look.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            txtCust_Id.Text = SysVar.iStrData.ToString.Trim
-            If FindCust() Then PostCust()
-        End If
-        Look.Dispose()
+        If New LookCust(txtCust_Id.Text, "CUSTID").Pick(txtCust_Id) AndAlso FindCust() Then PostCust()
     End Sub
 
     Private Sub LookEmployee()
-        SysVar.iStrData = " "
-        Dim Look As New LookEmp(txtEmpCode.Text.ToString)
-        If Look.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            txtEmpCode.Text = SysVar.iStrData.ToString.Trim
-            lblEmpName.Text = SysFunc.GetEmployeeName(txtEmpCode.Text).Trim
-        End If
-        Look.Dispose()
+        If New LookEmp(txtEmpCode.Text).Pick(txtEmpCode) Then lblEmpName.Text = SysFunc.GetEmployeeName(txtEmpCode.Text).Trim
     End Sub
 
     Private Sub txtCust_Id_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCust_Id.DoubleClick

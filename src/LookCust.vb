@@ -35,9 +35,9 @@ Public Class LookCust
                  cTable, StrConv(cTable, VbStrConv.ProperCase), cSearch.Trim.ToUpper & "%")
     End Sub
 
-    ' Fills grid with the rows of cSql (@P is cParam, if given) as table cTable. An SQL error is shown
-    ' under cWhat and the query is run again. FrmUser and Payable fill their lists here too.
-    Friend Shared Sub FillGrid(ByVal grid As C1.Win.C1TrueDBGrid.C1TrueDBGrid, ByVal cSql As String, ByVal cTable As String, ByVal cWhat As String, Optional ByVal cParam As String = Nothing)
+    ' Fills grid with the rows of cSql (@P is oParam, if given) as table cTable and returns their count.
+    ' An SQL error is shown under cWhat and the query is run again. Other forms fill their lists here too.
+    Friend Shared Function FillGrid(ByVal grid As C1.Win.C1TrueDBGrid.C1TrueDBGrid, ByVal cSql As String, ByVal cTable As String, ByVal cWhat As String, Optional ByVal oParam As Object = Nothing) As Integer
         Dim lRetry As Boolean = True
         Do While lRetry
             Try
@@ -46,10 +46,11 @@ Public Class LookCust
                 con.Open()
                 Dim da As New VistaDBDataAdapter()
                 da.SelectCommand = New VistaDBCommand(cSql, con)
-                If cParam IsNot Nothing Then da.SelectCommand.Parameters.AddWithValue("@P", cParam)
+                If oParam IsNot Nothing Then da.SelectCommand.Parameters.AddWithValue("@P", oParam)
                 Dim ds As New DataSet()
                 da.Fill(ds, cTable)
                 grid.SetDataBinding(ds, cTable, True)
+                FillGrid = ds.Tables(cTable).Rows.Count
                 lRetry = False
                 da.Dispose()
                 con.Close()
@@ -57,7 +58,7 @@ Public Class LookCust
                 MsgBox(oExcept.Message, MsgBoxStyle.Critical, cWhat & " Database Connection - SQL Error")
             End Try
         Loop
-    End Sub
+    End Function
 
     ' Shows the look-up and puts the chosen code (or name) in txt. True when a row was chosen.
     Friend Function Pick(ByVal txt As TextBox) As Boolean

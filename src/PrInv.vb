@@ -25,12 +25,7 @@ Public Class PrInv
     End Sub
 
     Private Sub LookCustomer()
-        SysVar.iStrData = " "
-        Dim Look As New LookCust(txtCust_Code.Text.ToString, "CUSTID")
-        If Look.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            txtCust_Code.Text = SysVar.iStrData.ToString.Trim
-        End If
-        Look.Dispose()
+        Call New LookCust(txtCust_Code.Text, "CUSTID").Pick(txtCust_Code)
     End Sub
 
     Private Sub txtCust_Code_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCust_Code.DoubleClick

@@ -1,14 +1,7 @@
-Imports VistaDB.Provider
-
 Public Class Reverse
 
     Private Sub LookCustomer()
-        SysVar.iStrData = " "
-        Dim Look As New LookCust(txtSchCustCode.Text.ToString, "CUSTID")
-        If Look.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            txtSchCustCode.Text = SysVar.iStrData.ToString.Trim
-        End If
-        Look.Dispose()
+        Call New LookCust(txtSchCustCode.Text, "CUSTID").Pick(txtSchCustCode)
     End Sub
 
     ''' <summary>
@@ -16,25 +9,8 @@ Public Class Reverse
     ''' invoices, which have no customer.
     ''' </summary>
     Private Sub LoadData()
-        Dim bOpen As Boolean = True
-        While bOpen
-            Try
-                Dim cn As New VistaDBConnection
-                cn.ConnectionString = DBFOpen.ConStr("R")
-                cn.Open()
-                Dim adp As New VistaDBDataAdapter
-                adp.SelectCommand = New VistaDBCommand("SELECT TRANSNO, TRANSDATE, PAYTYPE, CHEQNO, CHEQDATE, PAIDBY, AMOUNT, NOTES FROM RECEIPTS WHERE CUST_ID = @Cust ORDER BY TRANSNO DESC", cn)
-                adp.SelectCommand.Parameters.AddWithValue("@Cust", SysFunc.FillInSpace(txtSchCustCode.Text.Trim.ToUpper, 20))
-                Dim ds As New DataSet
-                adp.Fill(ds, "RECEIPTS")
-                DbGRec.SetDataBinding(ds, "RECEIPTS", True)
-                bOpen = False
-                adp.Dispose()
-                cn.Close()
-            Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Receipts Database Connection - SQL Error")
-            End Try
-        End While
+        LookCust.FillGrid(DbGRec, "SELECT TRANSNO, TRANSDATE, PAYTYPE, CHEQNO, CHEQDATE, PAIDBY, AMOUNT, NOTES FROM RECEIPTS WHERE CUST_ID = @P ORDER BY TRANSNO DESC", "RECEIPTS",
+                          "Invoice Receipts", SysFunc.FillInSpace(txtSchCustCode.Text.Trim.ToUpper, 20))
     End Sub
 
     Private Sub Reverse_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -1,5 +1,3 @@
-Imports VistaDB.Provider
-
 Public Class SchInv
 
     Dim nInvNum As Long
@@ -51,43 +49,12 @@ Public Class SchInv
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Dim cCol As String = Mode()(1)
-        Dim cSql As String = "SELECT INVOICE, INVDATE, CUST_ID, BNAME, PONUM, TOTAL, OUTSTAND, INVSTAT FROM INVOICE WHERE "
-        Dim bOpen As Boolean = True
-        While bOpen
-            Try
-                Dim cn As New VistaDBConnection
-                cn.ConnectionString = DBFOpen.ConStr("R")
-                cn.Open()
-                Dim adp As New VistaDBDataAdapter
-                If cCol = "INVOICE" Then
-                    adp.SelectCommand = New VistaDBCommand(cSql & "INVOICE = @Sch", cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@Sch", CLng(Val(txtSearch.Text)))
-                Else
-                    adp.SelectCommand = New VistaDBCommand(cSql & "Upper(" & cCol & ") LIKE @Sch ORDER BY " & cCol, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@Sch", txtSearch.Text.Trim.ToUpper & "%")
-                End If
-                Dim ds As New DataSet
-                adp.Fill(ds, "INVOICE")
-                DbGInv.SetDataBinding(ds, "INVOICE", True)
-                bOpen = False
-                adp.Dispose()
-                cn.Close()
-                If ds.Tables("INVOICE").Rows.Count = 0 Then MsgBox("No Invoice found.", MsgBoxStyle.Information, "Search Invoice")
-            Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
-            End Try
-        End While
+        Dim cSql As String = "SELECT INVOICE, INVDATE, CUST_ID, BNAME, PONUM, TOTAL, OUTSTAND, INVSTAT FROM INVOICE WHERE " & If(cCol = "INVOICE", "INVOICE = @P", "Upper(" & cCol & ") LIKE @P ORDER BY " & cCol)
+        If LookCust.FillGrid(DbGInv, cSql, "INVOICE", "Invoice", If(cCol = "INVOICE", CObj(CLng(Val(txtSearch.Text))), txtSearch.Text.Trim.ToUpper & "%")) = 0 Then MsgBox("No Invoice found.", MsgBoxStyle.Information, "Search Invoice")
     End Sub
 
     Private Sub LookCustomer()
-        If Not rbCust.Checked Then Exit Sub
-        SysVar.iStrData = " "
-        Dim Look As New LookCust(txtSearch.Text.ToString, "CUSTID")
-        If Look.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            txtSearch.Text = SysVar.iStrData.ToString.Trim
-            btnSearch.PerformClick()
-        End If
-        Look.Dispose()
+        If rbCust.Checked AndAlso New LookCust(txtSearch.Text, "CUSTID").Pick(txtSearch) Then btnSearch.PerformClick()
     End Sub
 
     Private Sub txtSearch_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearch.DoubleClick

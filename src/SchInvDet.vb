@@ -1,5 +1,3 @@
-Imports VistaDB.Provider
-
 Public Class SchInvDet
 
     Dim nInvNum As Long
@@ -29,33 +27,9 @@ Public Class SchInvDet
     End Sub
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
-        Dim cSql As String = "SELECT INVOICE, WORKDATE, DETTYPE, DESCRIPT, KEYPO, QTY, PRICE FROM INVDET WHERE "
-        Dim bOpen As Boolean = True
-        While bOpen
-            Try
-                Dim cn As New VistaDBConnection
-                cn.ConnectionString = DBFOpen.ConStr("R")
-                cn.Open()
-                Dim adp As New VistaDBDataAdapter
-                If rbWorkDate.Checked Then
-                    adp.SelectCommand = New VistaDBCommand(cSql & "WORKDATE = @Sch ORDER BY INVOICE", cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@Sch", CDate(C1DWorkDate.Value).Date)
-                Else
-                    Dim cCol As String = If(rbType.Checked, "DETTYPE", "DESCRIPT")
-                    adp.SelectCommand = New VistaDBCommand(cSql & "Upper(" & cCol & ") LIKE @Sch ORDER BY INVOICE", cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@Sch", txtSearch.Text.Trim.ToUpper & "%")
-                End If
-                Dim ds As New DataSet
-                adp.Fill(ds, "INVDET")
-                DbGDet.SetDataBinding(ds, "INVDET", True)
-                bOpen = False
-                adp.Dispose()
-                cn.Close()
-                If ds.Tables("INVDET").Rows.Count = 0 Then MsgBox("No Invoice Detail found.", MsgBoxStyle.Information, "Search Invoice Detail")
-            Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Detail Database Connection - SQL Error")
-            End Try
-        End While
+        Dim lDate As Boolean = rbWorkDate.Checked
+        Dim cSql As String = "SELECT INVOICE, WORKDATE, DETTYPE, DESCRIPT, KEYPO, QTY, PRICE FROM INVDET WHERE " & If(lDate, "WORKDATE = @P", "Upper(" & If(rbType.Checked, "DETTYPE", "DESCRIPT") & ") LIKE @P") & " ORDER BY INVOICE"
+        If LookCust.FillGrid(DbGDet, cSql, "INVDET", "Invoice Detail", If(lDate, CObj(CDate(C1DWorkDate.Value).Date), txtSearch.Text.Trim.ToUpper & "%")) = 0 Then MsgBox("No Invoice Detail found.", MsgBoxStyle.Information, "Search Invoice Detail")
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click, DbGDet.DoubleClick

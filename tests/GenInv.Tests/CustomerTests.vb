@@ -1,49 +1,18 @@
 Imports System.Text.RegularExpressions
-Imports C1.C1Preview
-Imports C1.Win.C1TrueDBGrid
 
 ''' <summary>Customer maintenance (FrmCust and the dialogs it opens), Global › Change Customer Code
 ''' and Payables › Payables Type.</summary>
 Public Class CustomerTests
-    Private Shared Function Codes(g As C1TrueDBGrid) As List(Of String)
-        Return Enumerable.Range(0, g.Splits(0).Rows.Count).Select(Function(i) g(i, 0).ToString.Trim).ToList()
-    End Function
-
-    Private Shared Function Shown(Of T As Form)(f As T) As T
-        MsgBoxes.Watch()
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
     Private Shared Sub AddCust(code As String, name As String)
-        TCustomerTable.Insert()
-        TCustomerTable.PutString("Cust_Id", code)
-        TCustomerTable.PutString("Company", name)
-        TCustomerTable.Post()
+        AddRow(TCustomerTable, "Cust_Id", code, "Company", name)
     End Sub
 
     ''' <summary>An invoice of nTotal with nPaid received, as posting and a payment leave it in INVOICE and TRANS.</summary>
     Private Shared Sub AddInv(code As String, nInv As Long, dInv As Date, nTotal As Double, nPaid As Double)
-        TInvoiceTable.Insert()
-        TInvoiceTable.PutInt64("Invoice", nInv)
-        TInvoiceTable.PutString("Cust_Id", code)
-        TInvoiceTable.PutDateTime("InvDate", dInv)
-        TInvoiceTable.PutDouble("InvTotal", nTotal)
-        TInvoiceTable.PutDouble("Total", nTotal)
-        TInvoiceTable.PutDouble("OutStand", nTotal - nPaid)
-        TInvoiceTable.PutString("Status", If(nPaid < nTotal, "DUE ", "PAID"))
-        TInvoiceTable.PutBoolean("Void", False)
-        TInvoiceTable.PutBoolean("BadDebt", False)
-        TInvoiceTable.Post()
+        AddRow(TInvoiceTable, "Invoice", nInv, "Cust_Id", code, "InvDate", dInv, "InvTotal", nTotal, "Total", nTotal, "OutStand", nTotal - nPaid,
+               "Status", If(nPaid < nTotal, "DUE ", "PAID"), "Void", False, "BadDebt", False)
         For Each tr In {("I", nTotal), ("P", -nPaid)}
-            TTransTable.Insert()
-            TTransTable.PutString("Cust_Id", code)
-            TTransTable.PutInt64("Invoice", nInv)
-            TTransTable.PutString("TransType", tr.Item1)
-            TTransTable.PutDateTime("TransDate", dInv)
-            TTransTable.PutDouble("Total", tr.Item2)
-            TTransTable.Post()
+            AddRow(TTransTable, "Cust_Id", code, "Invoice", nInv, "TransType", tr.Item1, "TransDate", dInv, "Total", tr.Item2)
         Next
     End Sub
 
@@ -64,23 +33,10 @@ Public Class CustomerTests
 
     ''' <summary>Opens the report from the menu, previews it and returns the text of its pages (through a PDF export).</summary>
     Private Shared Function Report(item As MenuItem) As String
-        Dim text = ""
-        MsgBoxes.OnDialog = Sub(d As Form)
-                                If TypeOf d Is PreviewNew Then
-                                    Dim file = Path.GetTempFileName()
-                                    CType(CType(d, PreviewNew).C1PInv.Document, C1PrintDocument).Export(file, False)
-                                    Dim pdf = IO.File.ReadAllText(file, System.Text.Encoding.GetEncoding(28591))
-                                    text = String.Join(" ", Regex.Matches(pdf, "\((.*?)\) Tj").Cast(Of Match).Select(Function(m) m.Groups(1).Value))
-                                    d.DialogResult = DialogResult.OK
-                                Else
-                                    d.BeginInvoke(New Action(Sub()
-                                                                 CType(d.Controls("btnPreview"), Button).PerformClick()
-                                                                 CType(d.Controls("btnExit"), Button).PerformClick()
-                                                             End Sub))
-                                End If
-                            End Sub
-        item.PerformClick()
-        Return text
+        Return Regex.Replace(Preview(AddressOf item.PerformClick, Sub(d) d.BeginInvoke(New Action(Sub()
+                                                                                          CType(d.Controls("btnPreview"), Button).PerformClick()
+                                                                                          CType(d.Controls("btnExit"), Button).PerformClick()
+                                                                                      End Sub))).Text, "\s+", " ")
     End Function
 
     Private Shared Function BadDebt(nInv As Long) As Boolean
@@ -89,7 +45,7 @@ Public Class CustomerTests
     End Function
 
     Private Shared Function Has(t As VistaDB.DDA.IVistaDBTable, index As String, code As String) As Boolean
-        Return t.Find("CUST_ID:" & PrepareStr(FillInSpace(code, 20)), index, True, False)
+        Return t.Find("CUST_ID:" & Key(code), index, True, False)
     End Function
 
     <Fact>
@@ -116,10 +72,7 @@ Public Class CustomerTests
     Public Sub CustomersAreAddedWithDefaultsEditedAndViewed()
         TestData.NewDataFile()
         TSysValueTable.First()
-        TSysValueTable.PutString("Province", "ON")
-        TSysValueTable.PutString("Phone", "4169990000")
-        TSysValueTable.PutDouble("DueDays", 30)
-        TSysValueTable.Post()
+        SetCols(TSysValueTable, {"Province", "ON", "Phone", "4169990000", "DueDays", 30.0})
         AddCust("ABC", "Alpha Co")
         Dim f = Shown(New FrmCust)
         MsgBoxes.OnDialog = Sub(d As CustEdit)
@@ -135,7 +88,7 @@ Public Class CustomerTests
         f.btnAdd.PerformClick()
         Assert.Contains("Customer Code Already on File", MsgBoxes.AllText())
         Assert.Equal("NEW1", f.DbGCust(f.DbGCust.Bookmark, 0).ToString.Trim)
-        Assert.True(TCustomerTable.Find("CUST_ID:" & PrepareStr(FillInSpace("NEW1", 20)), "CUSTOMER_CUSTID", False, False))
+        Assert.True(TCustomerTable.Find("CUST_ID:" & Key("NEW1"), "CUSTOMER_CUSTID", False, False))
         Assert.Equal({"New One Ltd", "ON", "Canada", "416", "4165551234"}, {"Company", "Province", "Country", "Phone", "CellNo"}.Select(Function(c) GetStrData(TCustomerTable, c).ToString.Trim))
         Assert.Equal({30.0, 2500.0}, {GetDoubleData(TCustomerTable, "DueDays"), GetDoubleData(TCustomerTable, "CrLimit")})
         Assert.True(GetBooleanData(TCustomerTable, "XMas") And GetBooleanData(TCustomerTable, "Active") And GetBooleanData(TCustomerTable, "ChgPst"))
@@ -199,13 +152,8 @@ Public Class CustomerTests
     <Fact>
     Public Sub EnvelopeIsAddressedToTheSelectedCustomer()
         Dim f = CustomersWithInvoices()
-        Dim logo = Path.GetTempFileName()
-        Call New Bitmap(40, 20).Save(logo, Imaging.ImageFormat.Bmp)
-        TSysValueTable.First()
-        TSysValueTable.PutFromFile("CompLogo", logo)
-        ' The program reads ENV.XML from its own folder, which under the test runner is the runner's.
-        Dim built = Path.GetDirectoryName(New Uri(GetType(CustomerTests).Assembly.CodeBase).LocalPath)
-        File.Copy(Path.Combine(built, "ENV.XML"), Path.Combine(Application.StartupPath, "ENV.XML"), True)
+        StoreLogo()
+        ToProgramFolder("ENV.XML")
         Dim name = ""
         MsgBoxes.OnDialog = Sub(d As Form)
                                 Dim env = TryCast(d, Envelope)
@@ -226,22 +174,16 @@ Public Class CustomerTests
     End Sub
 
     <Fact>
-    Public Sub OutstandingListTotalsTheCustomersOpenInvoices()
+    Public Sub OutstandingListsTotalTheCustomersOpenInvoicesAndByDateKeepARunningTotal()
         Dim f = CustomersWithInvoices()
         Dim text = Report(f.mnuCustPrintOutStandingList)
         Assert.Matches("1001 .*\$100\.00 \$100\.00 .*1002 .*\$80\.00 \$50\.00 +CUSTOMER TOTALS: .*\$180\.00 \$150\.00", text)
-        Assert.DoesNotContain("1003", text)
-        Assert.DoesNotContain("1004", text)
-        f.Close()
-    End Sub
-
-    <Fact>
-    Public Sub ListByInvoiceDateKeepsARunningTotal()
-        Dim f = CustomersWithInvoices()
-        Dim text = Report(f.mnuCustPrintOutStandingListByInvDate)
-        Assert.Matches("1002 +\$80\.00 \$50\.00 \$50\.00 .*1001 +\$100\.00 \$100\.00 \$150\.00 +CUSTOMER TOTALS: \$180\.00 \$150\.00", text)
-        Assert.DoesNotContain("1003", text)
-        Assert.DoesNotContain("1004", text)
+        Dim byDate = Report(f.mnuCustPrintOutStandingListByInvDate)
+        Assert.Matches("1002 +\$80\.00 \$50\.00 \$50\.00 .*1001 +\$100\.00 \$100\.00 \$150\.00 +CUSTOMER TOTALS: \$180\.00 \$150\.00", byDate)
+        For Each t In {text, byDate}
+            Assert.DoesNotContain("1003", t)
+            Assert.DoesNotContain("1004", t)
+        Next
         f.Close()
     End Sub
 
@@ -262,9 +204,7 @@ Public Class CustomerTests
     <Fact>
     Public Sub PayablesTypesAreListedAddedEditedAndDeletedUnlessInUse()
         TestData.NewDataFile()
-        TPayableTable.Insert()
-        TPayableTable.PutString("ApCode", "RENT")
-        TPayableTable.Post()
+        AddRow(TPayableTable, "ApCode", "RENT")
         Dim f = Shown(New FrmApType)
         For Each code In {"RENT", "FUEL"}
             MsgBoxes.OnDialog = Sub(d As EditApCode)
@@ -303,11 +243,8 @@ Public Class CustomerTests
         AddCust("OLD", "Old Name Ltd")
         AddCust("TAKEN", "Taken Inc")
         AddInv("OLD", 1001, #1/5/2026#, 100, 40)
-        For Each t In {TOffSetTable, TReceiptsTable}
-            t.Insert()
-            t.PutString("Cust_Id", "OLD")
-            t.Post()
-        Next
+        AddRow(TOffSetTable, "Cust_Id", "OLD")
+        AddRow(TReceiptsTable, "Cust_Id", "OLD")
         Dim f = Shown(New CustChg)
         f.txtFromCust.Text = "OLD"
         f.txtToCust.Text = "TAKEN"

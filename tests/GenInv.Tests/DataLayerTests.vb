@@ -5,34 +5,12 @@ Imports VistaDB.Provider
 
 ''' <summary>The data layer through the program's own modules (DBFOpen, SysFunc) on a fresh NEWSET.VDB5.</summary>
 Public Class DataLayerTests
-    Private Shared Function Key(code As String) As String
-        Return SysFunc.PrepareStr(SysFunc.FillInSpace(code, 20))
-    End Function
-
     Private Shared Sub AddTrans(cust As String, inv As Long, type As String, total As Double, d As Date)
-        With SysVar.TTransTable
-            .Insert()
-            .PutString("Cust_Id", cust)
-            .PutInt64("Invoice", inv)
-            .PutString("TransType", type)
-            .PutDouble("Total", total)
-            .PutDateTime("TransDate", d)
-            .Post()
-        End With
+        AddRow(SysVar.TTransTable, "Cust_Id", cust, "Invoice", inv, "TransType", type, "Total", total, "TransDate", d)
     End Sub
 
     Private Shared Sub AddInvoice(inv As Long, cust As String, d As Date, status As String, Optional invStat As String = "CLOSED", Optional void As Boolean = False, Optional badDebt As Boolean = False)
-        With SysVar.TInvoiceTable
-            .Insert()
-            .PutInt64("Invoice", inv)
-            .PutString("Cust_Id", cust)
-            .PutDateTime("InvDate", d)
-            .PutString("Status", status)
-            .PutString("InvStat", invStat)
-            .PutBoolean("Void", void)
-            .PutBoolean("BadDebt", badDebt)
-            .Post()
-        End With
+        AddRow(SysVar.TInvoiceTable, "Invoice", inv, "Cust_Id", cust, "InvDate", d, "Status", status, "InvStat", invStat, "Void", void, "BadDebt", badDebt)
     End Sub
 
     Private Shared Function WalkInvoices() As List(Of Long)
@@ -85,11 +63,8 @@ Public Class DataLayerTests
     <Fact>
     Public Sub CustomerBalanceAddsChargesLessDeductionsAndIsStored()
         TestData.NewDataFile()
-        For Each c In {"ACME", "ACMEX"}
-            SysVar.TCustomerTable.Insert()
-            SysVar.TCustomerTable.PutString("Cust_Id", c)
-            SysVar.TCustomerTable.Post()
-        Next
+        AddRow(SysVar.TCustomerTable, "Cust_Id", "ACME")
+        AddRow(SysVar.TCustomerTable, "Cust_Id", "ACMEX")
         AddTrans("ACME", 1, "I", 100, Today)
         AddTrans("ACMEX", 2, "I", 999, Today)
         AddTrans("ACME", 3, "I", 50, Today)
@@ -160,9 +135,7 @@ Public Class DataLayerTests
     <Fact>
     Public Sub LockRecordRefusesARowAnotherHandleHolds()
         TestData.NewDataFile()
-        SysVar.TCustomerTable.Insert()
-        SysVar.TCustomerTable.PutString("Cust_Id", "ACME")
-        SysVar.TCustomerTable.Post()
+        AddRow(SysVar.TCustomerTable, "Cust_Id", "ACME")
         Dim other = SysVar.VDatabase.OpenTable("CUSTOMER", False, False)
         Assert.True(other.Find("CUST_ID:" & Key("ACME"), "CUSTOMER_CUSTID", False, False))
         other.Lock(other.CurrentRow.RowId)

@@ -1,18 +1,9 @@
-Imports System.Reflection
-Imports C1.C1Preview
 Imports VistaDB.Provider
 
 ''' <summary>The Invoice screen and the dialogs it opens, Receipts (PayInv, Reverse), Print Invoices,
 ''' the Bad Debt Invoice List and Upgrade Data File.</summary>
 Public Class InvoiceTests
     Private Shared ReadOnly Opened As New List(Of String)
-
-    Private Shared Function Shown(Of T As Form)(f As T) As T
-        MsgBoxes.Watch()
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
 
     ''' <summary>Drives the dialogs that open: each is recorded, given to act, then closed with No if act left it open.</summary>
     Private Shared Sub OnDialog(act As Action(Of Form))
@@ -33,19 +24,12 @@ Public Class InvoiceTests
         TestData.NewDataFile()
         AddCust("ACME", "Acme Tools")
         TSysValueTable.First()
-        TSysValueTable.PutDouble("GstRate", 5)
-        TSysValueTable.PutDouble("PstRate", 7)
-        TSysValueTable.Post()
+        SetCols(TSysValueTable, {"GstRate", 5.0, "PstRate", 7.0})
         SysFunc.LoadDefaults()
     End Sub
 
     Private Shared Sub AddCust(code As String, name As String)
-        TCustomerTable.Insert()
-        TCustomerTable.PutString("Cust_Id", code)
-        TCustomerTable.PutString("Company", name)
-        TCustomerTable.PutBoolean("ChgPst", True)
-        TCustomerTable.PutDouble("DueDays", 30)
-        TCustomerTable.Post()
+        AddRow(TCustomerTable, "Cust_Id", code, "Company", name, "ChgPst", True, "DueDays", 30.0)
     End Sub
 
     ''' <summary>Invoice › New: the header for the customer, then one line of qty x each.</summary>
@@ -90,15 +74,6 @@ Public Class InvoiceTests
     Private Shared Function Inv(n As Long, col As String) As Object
         Assert.True(TInvoiceTable.Find("INVOICE:" & n, "INVOICE_INVOICE", False, False))
         Return TInvoiceTable.Get(col).Value
-    End Function
-
-    ''' <summary>The text of the preview that opens in the dialog d, through a PDF export.</summary>
-    Private Shared Function PreviewText(d As Form) As String
-        Dim file = Path.GetTempFileName()
-        CType(CType(d, PreviewNew).C1PInv.Document, C1PrintDocument).Export(file, False)
-        Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Return p.StandardOutput.ReadToEnd()
-        End Using
     End Function
 
     <Fact>
@@ -240,7 +215,7 @@ Public Class InvoiceTests
         Dim p = Sql("SELECT TRANSNO FROM RECEIPTS WHERE AMOUNT = @v", 50.0).Single()
         Assert.Equal({"P -50 " & p, "I 112 " & (CLng(p) - 1)}.OrderBy(Function(s) s), Sql("SELECT TRANSTYPE, TOTAL, TRANSNO FROM TRANS WHERE INVOICE = @v", n))
         Assert.Equal({"PAY 50"}, Sql("SELECT LINETYPE, AMOUNT FROM OFFSET WHERE TRANSNO = @v", CLng(p)))
-        TCustomerTable.Find("CUST_ID:" & PrepareStr(FillInSpace("ACME", 20)), "CUSTOMER_CUSTID", False, False)
+        TCustomerTable.Find("CUST_ID:" & Key("ACME"), "CUSTOMER_CUSTID", False, False)
         Assert.Equal(62.0, DBFOpen.GetDoubleData(TCustomerTable, "Balance"))
 
         f.mnuPostReOpen.PerformClick()
@@ -353,7 +328,7 @@ Public Class InvoiceTests
     End Function
 
     <Fact>
-    Public Sub ReceiptIsSpreadOverTheOpenInvoicesAndPostedWhenItBalances()
+    Public Sub ReceiptIsSpreadOverTheOpenInvoicesPostedWhenItBalancesAndReversed()
         Setup()
         Dim n = TwoInvoices()
         Dim f = Shown(New PayInv("ACME"))
@@ -362,18 +337,14 @@ Public Class InvoiceTests
         Assert.Equal(2, f.DbGPay.Splits(0).Rows.Count)
 
         ' A typed amount above what is owed is refused.
-        Dim g = f.DbGPay.Controls.OfType(Of DataGridView).First()
-        g.CurrentCell = g(4, 1)
-        g.BeginEdit(True)
-        g.EditingControl.Text = "60"
-        g.EndEdit()
+        TypeInto(f.DbGPay, 1, 4, "60")
         Assert.Contains("Amount Entered greater then Amount Outstanding!", MsgBoxes.AllText())
 
         ' Pay Selected applies the highlighted invoice's balance; a double-click takes it off again.
         f.DbGPay.Row = 1
         f.btnPayOne.PerformClick()
         Assert.Equal("$94.00", f.lblApply.Text)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DbGPay, {EventArgs.Empty})
+        Raise(f.DbGPay, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("$150.00", f.lblApply.Text)
 
         MsgBoxes.Answers.Enqueue(DialogResult.No)
@@ -392,39 +363,26 @@ Public Class InvoiceTests
         Assert.Equal({"P -112", "P -38"}, Sql("SELECT TRANSTYPE, TOTAL FROM TRANS WHERE TRANSTYPE = @v", "P"))
         Assert.Equal(18.0, SysFunc.GetCustomerBalance("ACME"))
         f.Close()
-    End Sub
 
-    <Fact>
-    Public Sub ReversingAReceiptGivesTheAmountsBackToTheInvoices()
-        Setup()
-        Dim n = TwoInvoices()
-        Dim p = Shown(New PayInv("ACME"))
-        p.C1NAmount.Value = 150.0
-        p.btnDistribute.PerformClick()
-        p.btnPayAll.PerformClick()
-        MsgBoxes.Answers.Enqueue(DialogResult.Yes)
-        MsgBoxes.Answers.Enqueue(DialogResult.No)
-        p.btnPost.PerformClick()
-        p.Close()
-
-        Dim f = Shown(New Reverse)
-        f.txtSchCustCode.Text = "ACME"
-        f.ValidateChildren()
-        Assert.Equal(1, f.DbGRec.Splits(0).Rows.Count)
+        ' Reversed, the receipt gives the amounts back to the invoices.
+        Dim r = Shown(New Reverse)
+        r.txtSchCustCode.Text = "ACME"
+        r.ValidateChildren()
+        Assert.Equal(1, r.DbGRec.Splits(0).Rows.Count)
         Dim rows = 0
         OnDialog(Sub(d As Form) rows = CType(d, VPayDet).DbGPayDet.Splits(0).Rows.Count)
-        f.btnView.PerformClick()
+        r.btnView.PerformClick()
         Assert.Equal(2, rows)
-        f.btnReverse.PerformClick()
+        r.btnReverse.PerformClick()
         Assert.Contains("Payment Reversed", MsgBoxes.AllText())
-        Assert.Equal(0, f.DbGRec.Splits(0).Rows.Count)
+        Assert.Equal(0, r.DbGRec.Splits(0).Rows.Count)
         Assert.Empty(Sql("SELECT TOTAL FROM TRANS WHERE TRANSTYPE = @v", "P"))
         Assert.Empty(Sql("SELECT AMOUNT FROM OFFSET WHERE LINETYPE = @v", "PAY"))
         Assert.Equal("DUE", Inv(n(0), "Status").ToString.Trim)
         Assert.Equal(112.0, CDbl(Inv(n(0), "OutStand")))
-        TCustomerTable.Find("CUST_ID:" & PrepareStr(FillInSpace("ACME", 20)), "CUSTOMER_CUSTID", False, False)
+        TCustomerTable.Find("CUST_ID:" & Key("ACME"), "CUSTOMER_CUSTID", False, False)
         Assert.Equal(168.0, DBFOpen.GetDoubleData(TCustomerTable, "Balance"))
-        f.Close()
+        r.Close()
     End Sub
 
     <Fact>
@@ -496,30 +454,10 @@ Public Class InvoiceTests
     <Fact>
     Public Sub UpgradeWritesTheInvoicePostingsAndTurnsThePaymentsAround()
         Setup()
-        TInvoiceTable.Insert()
-        TInvoiceTable.PutInt64("Invoice", 9)
-        TInvoiceTable.PutString("Cust_Id", "ACME")
-        TInvoiceTable.PutDateTime("InvDate", Now.Date)
-        TInvoiceTable.Post()
-        TInvDetTable.Insert()
-        TInvDetTable.PutInt64("Invoice", 9)
-        TInvDetTable.PutDouble("SubTot", 100)
-        TInvDetTable.PutDouble("Gst", 5)
-        TInvDetTable.PutDouble("LineTotal", 105)
-        TInvDetTable.Post()
-        TReceiptsTable.Insert()
-        TReceiptsTable.PutInt64("TransNo", 500)
-        TReceiptsTable.PutString("TransType", "P")
-        TReceiptsTable.PutString("Cust_Id", "ACME")
-        TReceiptsTable.PutDouble("Amount", 40)
-        TReceiptsTable.Post()
-        TTransTable.Insert()
-        TTransTable.PutInt64("TransNo", 500)
-        TTransTable.PutString("TransType", "P")
-        TTransTable.PutInt64("Invoice", 9)
-        TTransTable.PutDateTime("TransDate", Now.Date)
-        TTransTable.PutDouble("Total", 40)
-        TTransTable.Post()
+        AddRow(TInvoiceTable, "Invoice", 9L, "Cust_Id", "ACME", "InvDate", Now.Date)
+        AddRow(TInvDetTable, "Invoice", 9L, "SubTot", 100.0, "Gst", 5.0, "LineTotal", 105.0)
+        AddRow(TReceiptsTable, "TransNo", 500L, "TransType", "P", "Cust_Id", "ACME", "Amount", 40.0)
+        AddRow(TTransTable, "TransNo", 500L, "TransType", "P", "Invoice", 9L, "TransDate", Now.Date, "Total", 40.0)
         Dim f = Shown(New FrmUpdate)
         f.btnUpGrade.PerformClick()
         Assert.Contains("Upgrade Complete", MsgBoxes.AllText())

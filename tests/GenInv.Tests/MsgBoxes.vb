@@ -14,6 +14,8 @@ Public Module MsgBoxes
     Private WithEvents Ticker As Timer
     Private ReadOnly Seen As New HashSet(Of Form)
     Private ReadOnly Chosen As New Dictionary(Of Form, DialogResult)
+    ' Mono sets this once a form's Load has run and Shown is raised.
+    Private ReadOnly ShownRaised As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
 
     Public Sub Watch()
         Texts.Clear() : Answers.Clear() : Seen.Clear() : Chosen.Clear()
@@ -43,7 +45,7 @@ Public Module MsgBoxes
                 f.DialogResult = Chosen(f)
             ElseIf OnDialog Is Nothing Then
                 f.DialogResult = DialogResult.No
-            ElseIf Seen.Add(f) Then
+            ElseIf CBool(ShownRaised.GetValue(f)) AndAlso Seen.Add(f) Then
                 f.BeginInvoke(OnDialog, f)
             End If
         Next

@@ -1,37 +1,16 @@
 Imports C1.C1Preview
-Imports C1.Win.C1TrueDBGrid
 
 ''' <summary>The Payables menu (invoices, vendors, payments, cheques, reversals), the payables
 ''' reports and the fax cover sheet.</summary>
 Public Class PayablesTests
-    Private Shared Function Shown(Of T As Form)(f As T) As T
-        MsgBoxes.Watch()
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
     Private Shared Sub AddVendor(code As String, name As String)
-        TVendorTable.Insert()
-        TVendorTable.PutString("Vendor", code)
-        TVendorTable.PutString("Name", name)
-        TVendorTable.Post()
+        AddRow(TVendorTable, "Vendor", code, "Name", name)
     End Sub
 
     ''' <summary>A DUE payable invoice as the Payable form leaves it; returns its PayId.</summary>
     Private Shared Function AddPayable(vendor As String, inv As String, dInv As Date, nTotal As Double) As Long
         Dim nId = ReturnPayableId()
-        TPayableTable.Insert()
-        TPayableTable.PutInt64("PayId", nId)
-        TPayableTable.PutString("Vendor", vendor)
-        TPayableTable.PutString("InvoiceNum", inv)
-        TPayableTable.PutDateTime("InvDate", dInv)
-        TPayableTable.PutDateTime("DueDate", dInv)
-        TPayableTable.PutDouble("Total", nTotal)
-        TPayableTable.PutDouble("Amt_Paid", 0)
-        TPayableTable.PutDouble("OutStand", nTotal)
-        TPayableTable.PutString("Status", "DUE")
-        TPayableTable.Post()
+        AddRow(TPayableTable, "PayId", nId, "Vendor", vendor, "InvoiceNum", inv, "InvDate", dInv, "DueDate", dInv, "Total", nTotal, "Amt_Paid", 0.0, "OutStand", nTotal, "Status", "DUE")
         Return nId
     End Function
 
@@ -39,42 +18,6 @@ Public Class PayablesTests
         Assert.True(TPayableTable.Find("PAYID:" & nId, "PAYABLE_PAYID", False, False))
         Return (GetStrData(TPayableTable, "Status"), GetDoubleData(TPayableTable, "Amt_Paid"), GetDoubleData(TPayableTable, "OutStand"))
     End Function
-
-    Private Shared Function PdfText(doc As C1PrintDocument) As String
-        Dim file = Path.GetTempFileName()
-        doc.Export(file, False)
-        Return PdfText(file)
-    End Function
-
-    Private Shared Function PdfText(file As String) As String
-        Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Return p.StandardOutput.ReadToEnd()
-        End Using
-    End Function
-
-    ''' <summary>Runs the click and returns the text of the preview it opens, one line a row.</summary>
-    Private Shared Function Preview(click As Action) As String
-        Dim s = ""
-        MsgBoxes.OnDialog = Sub(d As Form)
-                                If TypeOf d Is PreviewNew Then s = PdfText(CType(CType(d, PreviewNew).C1PInv.Document, C1PrintDocument))
-                                d.DialogResult = DialogResult.OK
-                            End Sub
-        click()
-        Return s
-    End Function
-
-    Private Shared Function Codes(g As C1TrueDBGrid) As String
-        Return String.Join(",", Enumerable.Range(0, g.Splits(0).Rows.Count).Select(Function(i) g(i, 0).ToString.Trim))
-    End Function
-
-    ''' <summary>Types a value into a grid cell as a user would, so the grid's checks run.</summary>
-    Private Shared Sub Type(grid As C1TrueDBGrid, row As Integer, col As Integer, text As String)
-        Dim g = grid.Controls.OfType(Of DataGridView).First()
-        g.CurrentCell = g(col, row)
-        g.BeginEdit(True)
-        g.EditingControl.Text = text
-        g.EndEdit()
-    End Sub
 
     <Fact>
     Public Sub DollTextWritesTheChequeAmountInWords()
@@ -119,9 +62,7 @@ Public Class PayablesTests
         Assert.Equal(("DUE ", 0.0, 215.5), Payable(1))
 
         ' once a payment exists it can be neither changed nor deleted
-        TPayDetTable.Insert()
-        TPayDetTable.PutInt64("PayId", 1)
-        TPayDetTable.Post()
+        AddRow(TPayDetTable, "PayId", 1L)
         f.DbGPay.Row = 0
         f.btnEdit.PerformClick()
         f.btnDel.PerformClick()
@@ -145,10 +86,10 @@ Public Class PayablesTests
             f.btnSave.PerformClick()
         Next
         Assert.Contains("Duplicate Vendor Code", MsgBoxes.AllText())
-        Assert.Equal("ACME,BETA", Codes(f.DbGVend))
+        Assert.Equal({"ACME", "BETA"}, Codes(f.DbGVend))
         f.txtSchName.Text = "be"
         f.ValidateChildren()
-        Assert.Equal("BETA", Codes(f.DbGVend))
+        Assert.Equal({"BETA"}, Codes(f.DbGVend))
         f.btnBrowse.PerformClick()
 
         f.DbGVend.Row = 1
@@ -157,7 +98,7 @@ Public Class PayablesTests
         Assert.False(f.txtVendor.Enabled)
         f.txtCity.Text = "Toronto"
         f.btnSave.PerformClick()
-        Assert.True(TVendorTable.Find("VENDOR:" & PrepareStr(FillInSpace("BETA", 20)), "VENDOR_VENDOR", False, False))
+        Assert.True(TVendorTable.Find("VENDOR:" & Key("BETA"), "VENDOR_VENDOR", False, False))
         Assert.Equal("Toronto", GetStrData(TVendorTable, "City").Trim)
         ' the envelope screen reads the company logo from the user data folder
         If Not File.Exists(ReturnUserDataPath() & "Logo.Bmp") Then
@@ -179,18 +120,14 @@ Public Class PayablesTests
         Assert.Contains("Linked to Payable Records", MsgBoxes.AllText())
         f.DbGVend.Row = 1
         f.btnDel.PerformClick()
-        Assert.Equal("ACME", Codes(f.DbGVend))
+        Assert.Equal({"ACME"}, Codes(f.DbGVend))
         f.Close()
     End Sub
 
     ''' <summary>Vendor ACME owing 100 (A1) and 250 (A2) now, and 75 (A3) due in ten days.</summary>
     Private Shared Function PayScreen() As (f As APPay, a As Long, b As Long)
         TestData.NewDataFile()
-        AddVendor("ACME", "Acme Supply")
-        Assert.True(TVendorTable.Find("VENDOR:" & PrepareStr(FillInSpace("ACME", 20)), "VENDOR_VENDOR", False, False))
-        TVendorTable.PutString("Addr1", "9 Dock Road")
-        TVendorTable.PutString("City", "Hamilton")
-        TVendorTable.Post()
+        AddRow(TVendorTable, "Vendor", "ACME", "Name", "Acme Supply", "Addr1", "9 Dock Road", "City", "Hamilton")
         Dim a = AddPayable("ACME", "A1", Today.AddDays(-20), 100)
         Dim b = AddPayable("ACME", "A2", Today.AddDays(-10), 250)
         AddPayable("ACME", "A3", Today.AddDays(10), 75)
@@ -201,13 +138,13 @@ Public Class PayablesTests
     End Function
 
     <Fact>
-    Public Sub PaymentIsDistributedAndPostedOnlyWhenItBalances()
+    Public Sub PaymentIsDistributedPostedOnlyWhenItBalancesAndReversed()
         Dim p = PayScreen()
         Dim f = p.f
         Assert.Equal("Total Outstanding: $350.00", f.LblOwe.Text)
         f.C1NAmount.Text = "300"
         f.btnDistribute.PerformClick()
-        Assert.Equal("A1,A2", Codes(f.DbGPay))
+        Assert.Equal({"A1", "A2"}, Codes(f.DbGPay))
         f.btnPayAll.PerformClick()
         Assert.Equal({100.0, 200.0}, {CDbl(f.DbGPay(0, 4)), CDbl(f.DbGPay(1, 4))})
         f.DbGPay.Row = 1
@@ -217,9 +154,9 @@ Public Class PayablesTests
         Assert.Contains("do not Balance", MsgBoxes.AllText())
         Assert.False(TPayCashTable.Find("PAYTRANS:1", "PAYCASH_PAYTRANS", False, False))
 
-        Type(f.DbGPay, 1, 4, "260")
+        TypeInto(f.DbGPay, 1, 4, "260")
         Assert.Contains("greater then Amount Outstanding", MsgBoxes.AllText())
-        Type(f.DbGPay, 1, 4, "200")
+        TypeInto(f.DbGPay, 1, 4, "200")
         f.btnPost.PerformClick()
         Assert.Contains("Post Payable Payment Entered?", MsgBoxes.AllText())
         Assert.True(TPayCashTable.Find("PAYTRANS:1", "PAYCASH_PAYTRANS", False, False))
@@ -227,6 +164,27 @@ Public Class PayablesTests
         Assert.Equal(("PAID", 100.0, 0.0), Payable(p.a))
         Assert.Equal(("DUE ", 200.0, 50.0), Payable(p.b))
         f.Close()
+
+        ' Reversed, the payment makes its invoices due again.
+        Dim r = Shown(New ApRev)
+        r.txtSchVendor.Text = "ACME"
+        r.ValidateChildren()
+        Assert.Equal(1, r.DbGPayCash.Splits(0).Rows.Count)
+        Dim paid = 0
+        MsgBoxes.OnDialog = Sub(d As Form)
+                                paid = CType(d, ApVDet).DbGPayDet.Splits(0).Rows.Count
+                                d.DialogResult = DialogResult.OK
+                            End Sub
+        r.DbGPayCash.Row = 0
+        r.btnView.PerformClick()
+        Assert.Equal(2, paid)
+        r.btnReverse.PerformClick()
+        Assert.Contains("Payable Payment Reversed", MsgBoxes.AllText())
+        Assert.Equal(0, r.DbGPayCash.Splits(0).Rows.Count)
+        Assert.Equal(("DUE ", 0.0, 100.0), Payable(p.a))
+        Assert.Equal(("DUE ", 0.0, 250.0), Payable(p.b))
+        Assert.False(TPayDetTable.Find("PAYTRANS:1", "PAYDET_PAYTRANS", False, False))
+        r.Close()
     End Sub
 
     <Fact>
@@ -238,7 +196,7 @@ Public Class PayablesTests
         f.btnPayAll.PerformClick()
         ' as FrmMain leaves them for a data file without a licence, and the layout in the data folder
         SysVar.iLicCode = ""
-        File.Copy(Path.Combine(Path.GetDirectoryName(New Uri(GetType(TestData).Assembly.CodeBase).LocalPath), "CHEQ_JALDANIX.XML"), SysVar.iDataFilePath & "CHEQ_JALDANIX.XML")
+        File.Copy(Built("CHEQ_JALDANIX.XML"), SysVar.iDataFilePath & "CHEQ_JALDANIX.XML")
         Dim pdf = Path.GetTempFileName()
         ' the cheque goes to the printer: keep what it printed and cancel the print dialog
         MsgBoxes.OnDialog = Sub(d As Form)
@@ -246,52 +204,18 @@ Public Class PayablesTests
                                 d.DialogResult = DialogResult.Cancel
                             End Sub
         f.btnCheque.PerformClick()
-        Using pr = Process.Start(New ProcessStartInfo("pdftotext", "-bbox """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim html = pr.StandardOutput.ReadToEnd()
-            Dim words = Text.RegularExpressions.Regex.Matches(html, "xMin=""([\d.]+)"" yMin=""([\d.]+)""[^>]*>([^<]*)<").Cast(Of Text.RegularExpressions.Match).ToList()
-            Assert.Equal("three hundred fifty dollars and 00/100", String.Join(" ", words.SkipWhile(Function(w) w.Groups(3).Value <> "three").Take(6).Select(Function(w) w.Groups(3).Value)))
-            ' positions in the layout are twips, 575 added, printed inside .3in margins (points here)
-            Dim layout = XDocument.Load(Path.Combine(SysVar.iDataFilePath.TrimEnd("\"c), "CHEQ_JALDANIX.XML"))
-            For Each fw In {("WRITE_DOLL", "three"), ("PAYEE", "Acme")}
-                Dim fld = layout.Descendants("Field").First(Function(x) x.@Name = fw.Item1)
-                Dim w = words.First(Function(x) x.Groups(3).Value = fw.Item2)
-                Assert.InRange(CDbl(w.Groups(1).Value) - ((CDbl(fld.@Left) + 575) / 20 + 21.6), -1.0, 1.0)
-                Assert.InRange(CDbl(w.Groups(2).Value) - ((CDbl(fld.@Top) + 575) / 20 + 21.6), -1.0, 6.0)
-            Next
-        End Using
+        Dim words = Text.RegularExpressions.Regex.Matches(PdfText(pdf, "-bbox"), "xMin=""([\d.]+)"" yMin=""([\d.]+)""[^>]*>([^<]*)<").Cast(Of Text.RegularExpressions.Match).ToList()
+        Assert.Equal("three hundred fifty dollars and 00/100", String.Join(" ", words.SkipWhile(Function(w) w.Groups(3).Value <> "three").Take(6).Select(Function(w) w.Groups(3).Value)))
+        ' positions in the layout are twips, 575 added, printed inside .3in margins (points here)
+        Dim layout = XDocument.Load(Path.Combine(SysVar.iDataFilePath.TrimEnd("\"c), "CHEQ_JALDANIX.XML"))
+        For Each fw In {("WRITE_DOLL", "three"), ("PAYEE", "Acme")}
+            Dim fld = layout.Descendants("Field").First(Function(x) x.@Name = fw.Item1)
+            Dim w = words.First(Function(x) x.Groups(3).Value = fw.Item2)
+            Assert.InRange(CDbl(w.Groups(1).Value) - ((CDbl(fld.@Left) + 575) / 20 + 21.6), -1.0, 1.0)
+            Assert.InRange(CDbl(w.Groups(2).Value) - ((CDbl(fld.@Top) + 575) / 20 + 21.6), -1.0, 6.0)
+        Next
         ' printing the cheque also posts the payment
         Assert.Equal(("PAID", 250.0, 0.0), Payable(p.b))
-        f.Close()
-    End Sub
-
-    <Fact>
-    Public Sub ReversingAPaymentMakesItsInvoicesDueAgain()
-        Dim p = PayScreen()
-        p.f.C1NAmount.Text = "350"
-        p.f.btnDistribute.PerformClick()
-        p.f.btnPayAll.PerformClick()
-        p.f.btnPost.PerformClick()
-        p.f.Close()
-        Assert.Equal(("PAID", 250.0, 0.0), Payable(p.b))
-
-        Dim f = Shown(New ApRev)
-        f.txtSchVendor.Text = "ACME"
-        f.ValidateChildren()
-        Assert.Equal(1, f.DbGPayCash.Splits(0).Rows.Count)
-        Dim paid = 0
-        MsgBoxes.OnDialog = Sub(d As Form)
-                                paid = CType(d, ApVDet).DbGPayDet.Splits(0).Rows.Count
-                                d.DialogResult = DialogResult.OK
-                            End Sub
-        f.DbGPayCash.Row = 0
-        f.btnView.PerformClick()
-        Assert.Equal(2, paid)
-        f.btnReverse.PerformClick()
-        Assert.Contains("Payable Payment Reversed", MsgBoxes.AllText())
-        Assert.Equal(0, f.DbGPayCash.Splits(0).Rows.Count)
-        Assert.Equal(("DUE ", 0.0, 100.0), Payable(p.a))
-        Assert.Equal(("DUE ", 0.0, 250.0), Payable(p.b))
-        Assert.False(TPayDetTable.Find("PAYTRANS:1", "PAYDET_PAYTRANS", False, False))
         f.Close()
     End Sub
 
@@ -317,14 +241,14 @@ Public Class PayablesTests
         TPayableTable.PutString("Status", "PAID")
         TPayableTable.Post()
         Dim f = Shown(New PrPayAge)
-        Dim r = Lines(Preview(AddressOf f.btnPreview.PerformClick))
+        Dim r = Lines(Preview(AddressOf f.btnPreview.PerformClick).Text)
         Assert.Contains("VENDOR TOTALS: $600.00 $100.00 $200.00 $250.00 $0.00 $550.00", r)
         Assert.Contains("VENDOR TOTALS: $400.00 $0.00 $0.00 $0.00 $400.00 $400.00", r)
         Assert.Contains("GRAND TOTALS: $1,000.00 $100.00 $200.00 $250.00 $400.00 $950.00", r)
 
         f.txtVendor.Text = "BETA"
         f.ValidateChildren()
-        r = Lines(Preview(AddressOf f.btnPreview.PerformClick))
+        r = Lines(Preview(AddressOf f.btnPreview.PerformClick).Text)
         Assert.Contains("GRAND TOTALS: $400.00 $0.00 $0.00 $0.00 $400.00 $400.00", r)
         f.Close()
     End Sub
@@ -338,15 +262,10 @@ Public Class PayablesTests
         p.f.btnPayAll.PerformClick()
         p.f.btnPost.PerformClick()
         p.f.Close()
-        TPayCashTable.Insert()
-        TPayCashTable.PutString("Vendor", "ACME")
-        TPayCashTable.PutDateTime("PayDate", Today.AddDays(-45))
-        TPayCashTable.PutDouble("Amount", 999)
-        TPayCashTable.PutInt64("PayTrans", 9)
-        TPayCashTable.Post()
+        AddRow(TPayCashTable, "Vendor", "ACME", "PayDate", Today.AddDays(-45), "Amount", 999.0, "PayTrans", 9L)
 
         Dim f = Shown(New PrPayDet)
-        Dim r = Lines(Preview(AddressOf f.btnPreview.PerformClick))
+        Dim r = Lines(Preview(AddressOf f.btnPreview.PerformClick).Text)
         Assert.Contains(Format(Today, "MMM dd, yyyy") & " CHEQUE 1017 $300.00", r)
         Assert.Contains("A1 " & Format(Today.AddDays(-20), "MMM dd, yyyy") & " $100.00", r)
         Assert.Contains("A2 " & Format(Today.AddDays(-10), "MMM dd, yyyy") & " $200.00", r)
@@ -359,14 +278,13 @@ Public Class PayablesTests
     Public Sub FaxCoverSheetCarriesTheCompanyTheFaxDetailsAndTheMessage()
         TestData.NewDataFile()
         TSysValueTable.First()
-        TSysValueTable.PutString("Company", "Maple Leaf Supply")
-        TSysValueTable.Post()
+        SetCols(TSysValueTable, {"Company", "Maple Leaf Supply"})
         Dim f = Shown(New PrFaxCover)
         f.txtTo.Text = "Jane Roe"
         f.txtFax.Text = "416 555 0123"
         f.txtRe.Text = "Your quote"
         f.RLetter.Text = "Please call me back."
-        Dim r = Lines(Preview(AddressOf f.TBPreview.PerformClick))
+        Dim r = Lines(Preview(AddressOf f.TBPreview.PerformClick).Text)
         Assert.Contains("Maple Leaf Supply", r)
         Assert.Contains("FAX", r)
         Assert.Contains("To: Jane Roe Attn:", r)

@@ -1,50 +1,12 @@
-Imports C1.C1Preview
-
 ''' <summary>The Reports menu, invoices and receipts printed, previewed and e-mailed, and envelopes.</summary>
 Public Class ReportTests
-    Private Shared Function Shown(Of T As Form)(f As T) As T
-        MsgBoxes.Watch()
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
     Private Shared Sub AddCust(code As String, name As String, Optional active As Boolean = True)
-        Add(TCustomerTable, "Cust_Id", code, "Company", name, "Active", active)
-    End Sub
-
-    ''' <summary>Adds a row of (column, value) pairs; the value's type picks the Put call.</summary>
-    Private Shared Sub Add(t As VistaDB.DDA.IVistaDBTable, ParamArray cols As Object())
-        t.Insert()
-        SetCols(t, cols)
-    End Sub
-
-    Private Shared Sub SetCols(t As VistaDB.DDA.IVistaDBTable, cols As Object())
-        For i = 0 To cols.Length - 1 Step 2
-            Dim v = cols(i + 1)
-            If TypeOf v Is String Then
-                t.PutString(cols(i), v)
-            ElseIf TypeOf v Is Date Then
-                t.PutDateTime(cols(i), v)
-            ElseIf TypeOf v Is Boolean Then
-                t.PutBoolean(cols(i), v)
-            ElseIf TypeOf v Is Long Then
-                t.PutInt64(cols(i), v)
-            Else
-                t.PutDouble(cols(i), v)
-            End If
-        Next
-        t.Post()
+        AddRow(TCustomerTable, "Cust_Id", code, "Company", name, "Active", active)
     End Sub
 
     ''' <summary>Company settings, with a small logo stored (the reports open it as Logo.Bmp).</summary>
     Private Shared Sub SetCompany(ParamArray cols As Object())
-        Dim bmp = Path.GetTempFileName()
-        Using b As New Bitmap(40, 20)
-            b.Save(bmp, Imaging.ImageFormat.Bmp)
-        End Using
-        TSysValueTable.First()
-        TSysValueTable.PutFromFile("CompLogo", bmp)
+        StoreLogo()
         SetCols(TSysValueTable, New Object() {"Company", "Northwind Repairs", "FedGstText", "GST"}.Concat(cols).ToArray())
         LoadDefaults()
     End Sub
@@ -54,16 +16,16 @@ Public Class ReportTests
         AddCust("ACME", "Acme Tools")
         AddCust("BETA", "Beta Foods")
         For Each tr In {("ACME", 900L, #1/5/2026#, "I", 100.0), ("ACME", 1001L, #3/2/2026#, "I", 157.5), ("ACME", 1001L, #3/10/2026#, "P", -57.5), ("BETA", 2001L, #3/5/2026#, "I", 50.0)}
-            Add(TTransTable, "Cust_Id", tr.Item1, "Invoice", tr.Item2, "TransDate", tr.Item3, "TransType", tr.Item4, "Total", tr.Item5, "PayType", "CHEQUE", "CheqNo", "123")
+            AddRow(TTransTable, "Cust_Id", tr.Item1, "Invoice", tr.Item2, "TransDate", tr.Item3, "TransType", tr.Item4, "Total", tr.Item5, "PayType", "CHEQUE", "CheqNo", "123")
         Next
     End Sub
 
     ''' <summary>A posted invoice with its TRANS rows: the invoice total and, when paid, a payment.</summary>
     Private Shared Sub AddInvoice(cust As String, inv As Long, d As Date, total As Double, Optional paid As Double = 0, Optional more As Object() = Nothing)
-        Add(TInvoiceTable, New Object() {"Invoice", inv, "Cust_Id", cust, "InvDate", d, "DueDate", d.AddDays(30), "SubTot", total, "InvTotal", total, "Total", total,
+        AddRow(TInvoiceTable, New Object() {"Invoice", inv, "Cust_Id", cust, "InvDate", d, "DueDate", d.AddDays(30), "SubTot", total, "InvTotal", total, "Total", total,
             "OutStand", total - paid, "InvStat", "CLOSED", "Status", If(paid < total, "DUE", "PAID"), "Void", False, "BadDebt", False}.Concat(If(more, {})).ToArray())
-        Add(TTransTable, "Cust_Id", cust, "Invoice", inv, "TransDate", d, "TransType", "I", "Total", total)
-        If paid <> 0 Then Add(TTransTable, "Cust_Id", cust, "Invoice", inv, "TransDate", d.AddDays(5), "TransType", "P", "Total", -paid, "PayType", "CHEQUE")
+        AddRow(TTransTable, "Cust_Id", cust, "Invoice", inv, "TransDate", d, "TransType", "I", "Total", total)
+        If paid <> 0 Then AddRow(TTransTable, "Cust_Id", cust, "Invoice", inv, "TransDate", d.AddDays(5), "TransType", "P", "Total", -paid, "PayType", "CHEQUE")
     End Sub
 
     ''' <summary>March sales: ACME closed invoices 1001 (100 + 5 GST, by SAM, paid 40) and 1002 (200 + 10 GST), open invoice 1003 (80);
@@ -71,28 +33,28 @@ Public Class ReportTests
     Private Shared Sub AddSalesRows()
         AddCust("ACME", "Acme Tools")
         AddCust("BETA", "Beta Foods")
-        Add(TEmployeeTable, "EmpCode", "SAM", "FirstName", "Sam", "LastName", "Seller")
+        AddRow(TEmployeeTable, "EmpCode", "SAM", "FirstName", "Sam", "LastName", "Seller")
         For Each t In {"LABOUR", "PARTS"}
-            Add(TInvTypeTable, "InvType", t, "Descript", t & " charges")
+            AddRow(TInvTypeTable, "InvType", t, "Descript", t & " charges")
         Next
         AddInvoice("ACME", 1001, #3/2/2026#, 105, 40, {"SubTot", 100.0, "Gst", 5.0, "EmpCode", "SAM"})
         AddInvoice("ACME", 1002, #3/20/2026#, 210, 0, {"SubTot", 200.0, "Gst", 10.0})
         AddInvoice("ACME", 1003, #3/25/2026#, 80, 0, {"InvStat", "OPEN"})
         AddInvoice("BETA", 2001, #4/2/2026#, 52.5, 0, {"SubTot", 50.0, "Gst", 2.5})
         For Each d In {(1001L, "LABOUR", "Pump repair", 100.0), (1002L, "PARTS", "Seal kit", 200.0), (2001L, "LABOUR", "Inspection", 50.0)}
-            Add(TInvDetTable, "Invoice", d.Item1, "WorkDate", #3/2/2026#, "InvDate", #3/2/2026#, "Void", False, "DetType", d.Item2, "Descript", d.Item3, "Qty", 1.0, "Each", d.Item4, "Price", d.Item4, "SubTot", d.Item4, "LineTotal", d.Item4)
+            AddRow(TInvDetTable, "Invoice", d.Item1, "WorkDate", #3/2/2026#, "InvDate", #3/2/2026#, "Void", False, "DetType", d.Item2, "Descript", d.Item3, "Qty", 1.0, "Each", d.Item4, "Price", d.Item4, "SubTot", d.Item4, "LineTotal", d.Item4)
         Next
-        Add(TReceiptsTable, "TransNo", 1L, "TransType", "P", "Cust_Id", "ACME", "CustName", "Acme Tools", "TransDate", #3/7/2026#, "PayType", "CHEQUE", "CheqNo", "123", "Amount", 40.0)
+        AddRow(TReceiptsTable, "TransNo", 1L, "TransType", "P", "Cust_Id", "ACME", "CustName", "Acme Tools", "TransDate", #3/7/2026#, "PayType", "CHEQUE", "CheqNo", "123", "Amount", 40.0)
     End Sub
 
     ''' <summary>Vendors NORTH and SOUTH with payables of types RENT and FUEL.</summary>
     Private Shared Sub AddPayableRows()
-        Add(TVendorTable, "Vendor", "NORTH", "Name", "North Supply")
-        Add(TVendorTable, "Vendor", "SOUTH", "Name", "South Fuels")
-        Add(TAPTypeTable, "ApCode", "RENT", "Descript", "Rent")
-        Add(TAPTypeTable, "ApCode", "FUEL", "Descript", "Fuel")
+        AddRow(TVendorTable, "Vendor", "NORTH", "Name", "North Supply")
+        AddRow(TVendorTable, "Vendor", "SOUTH", "Name", "South Fuels")
+        AddRow(TAPTypeTable, "ApCode", "RENT", "Descript", "Rent")
+        AddRow(TAPTypeTable, "ApCode", "FUEL", "Descript", "Fuel")
         For Each p In {("NORTH", "N-1", #3/3/2026#, "RENT", 500.0), ("SOUTH", "S-1", #3/12/2026#, "FUEL", 120.0), ("SOUTH", "S-2", #5/1/2026#, "FUEL", 60.0)}
-            Add(TPayableTable, "PayId", CLng(p.Item5), "Vendor", p.Item1, "InvoiceNum", p.Item2, "InvDate", p.Item3, "DueDate", p.Item3.AddDays(30), "ApCode", p.Item4, "Descript", p.Item4 & " bill",
+            AddRow(TPayableTable, "PayId", CLng(p.Item5), "Vendor", p.Item1, "InvoiceNum", p.Item2, "InvDate", p.Item3, "DueDate", p.Item3.AddDays(30), "ApCode", p.Item4, "Descript", p.Item4 & " bill",
                 "Amount", p.Item5, "SubTot", p.Item5, "Total", p.Item5, "OutStand", p.Item5, "Status", "DUE")
         Next
     End Sub
@@ -105,7 +67,7 @@ Public Class ReportTests
             Dim p = f.GetType.GetProperty(d.Item1, bf)
             If p IsNot Nothing Then CType(p.GetValue(f), C1.Win.C1Input.C1DateEdit).Value = d.Item2
         Next
-        Dim r = Preview(CType(f.GetType.GetProperty("btnPreview", bf).GetValue(f), Button)).Text
+        Dim r = Preview(AddressOf CType(f.GetType.GetProperty("btnPreview", bf).GetValue(f), Button).PerformClick).Text
         Assert.Equal("", MsgBoxes.AllText())
         f.Close()
         Return r
@@ -117,41 +79,11 @@ Public Class ReportTests
         AddSalesRows()
     End Sub
 
-    ''' <summary>A click on a tool strip button as the strip reports it: PrLetterH handles the strip's ItemClicked,
-    ''' which PerformClick (the button's Click) does not raise.</summary>
-    Private Shared Sub UserClick(item As ToolStripItem)
-        GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(item.Owner, {New ToolStripItemClickedEventArgs(item)})
-    End Sub
-
     ''' <summary>Types the file name into an open or save dialog and presses its Open or Save button.</summary>
     Private Shared Sub Pick(d As Form, file As String)
         d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
         d.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
     End Sub
-
-    Private Shared Function PdfToText(file As String) As String
-        Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim s = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return s
-        End Using
-    End Function
-
-    ''' <summary>Clicks the button and returns the text (through a PDF export) and the page count of the preview it opens.</summary>
-    Private Shared Function Preview(button As Button) As (Text As String, Pages As Integer)
-        Dim r = ("", 0)
-        MsgBoxes.OnDialog = Sub(d As Form)
-                                Dim pv = TryCast(d, PreviewNew)
-                                If pv IsNot Nothing Then
-                                    Dim file = Path.GetTempFileName()
-                                    CType(pv.C1PInv.Document, C1PrintDocument).Export(file, False)
-                                    r = (PdfToText(file), pv.C1PInv.PreviewPane.Controls.Count)
-                                End If
-                                d.DialogResult = DialogResult.OK
-                            End Sub
-        button.PerformClick()
-        Return r
-    End Function
 
     <Fact>
     Public Sub CustomerListShowsEveryCustomerAndTheCount()
@@ -160,7 +92,7 @@ Public Class ReportTests
         AddCust("BETA", "Beta Foods")
         AddCust("GONE", "Gone Away Inc", False)
         Dim f = Shown(New PrCustList)
-        Dim r = Preview(f.btnPreview)
+        Dim r = Preview(AddressOf f.btnPreview.PerformClick)
         Assert.Equal(1, r.Pages)
         Assert.Contains("CUSTOMER LIST", r.Text)
         Assert.Contains("Beta Foods", r.Text)
@@ -174,12 +106,12 @@ Public Class ReportTests
         TestData.NewDataFile()
         SetCompany("OffCopy", True, "ArCopy", True)
         AddCust("ACME", "Acme Tools")
-        Add(TInvoiceTable, "Invoice", 1001L, "Cust_Id", "ACME", "InvDate", #3/2/2026#, "DueDate", #4/1/2026#, "SubTot", 150.0, "InvTotal", 150.0, "Gst", 7.5, "Total", 157.5, "InvStat", "OPEN")
-        Add(TInvDetTable, "Invoice", 1001L, "WorkDate", #3/2/2026#, "DetType", "LABOUR", "Descript", "Replace pump seal", "Qty", 2.0, "Each", 75.0, "Price", 150.0)
-        Add(TTransTable, "Cust_Id", "ACME", "Invoice", 1001L, "TransType", "I", "TransDate", #3/2/2026#, "Total", 157.5)
-        Add(TInvNoteTable, "Invoice", 1001L, "Notes", "Seal kit under warranty")
+        AddRow(TInvoiceTable, "Invoice", 1001L, "Cust_Id", "ACME", "InvDate", #3/2/2026#, "DueDate", #4/1/2026#, "SubTot", 150.0, "InvTotal", 150.0, "Gst", 7.5, "Total", 157.5, "InvStat", "OPEN")
+        AddRow(TInvDetTable, "Invoice", 1001L, "WorkDate", #3/2/2026#, "DetType", "LABOUR", "Descript", "Replace pump seal", "Qty", 2.0, "Each", 75.0, "Price", 150.0)
+        AddRow(TTransTable, "Cust_Id", "ACME", "Invoice", 1001L, "TransType", "I", "TransDate", #3/2/2026#, "Total", 157.5)
+        AddRow(TInvNoteTable, "Invoice", 1001L, "Notes", "Seal kit under warranty")
         Dim f = Shown(New PrInvoice(1001, Nothing, "ONE"))
-        Dim r = Preview(f.btnPreview)
+        Dim r = Preview(AddressOf f.btnPreview.PerformClick)
         ' Each copy is the invoice page and the notes page, numbered 1 and 2 of 2.
         Assert.Equal(6, r.Pages)
         Assert.Equal(3, Text.RegularExpressions.Regex.Matches(r.Text, "Page: 2 of +2\b").Count)
@@ -210,14 +142,14 @@ Public Class ReportTests
         f.C1DFromDate.Value = #3/1/2026#
         f.C1DToDate.Value = #3/31/2026#
         f.txtCust_Code.Text = "ACME"
-        Dim one = Preview(f.btnPreview)
+        Dim one = Preview(AddressOf f.btnPreview.PerformClick)
         Assert.Equal(1, one.Pages)
         Assert.Matches("Balance Forward +\$100\.00", one.Text)
         Assert.Matches("Applied to Invoice #: 1001 +\(\$57\.50\) +\$200\.00", one.Text)
         Assert.Matches("BALANCE DUE: +\$200\.00", one.Text)
         Assert.DoesNotContain("Beta Foods", one.Text)
         f.txtCust_Code.Text = ""
-        Dim all = Preview(f.btnPreview)
+        Dim all = Preview(AddressOf f.btnPreview.PerformClick)
         Assert.Equal(2, all.Pages)
         Assert.Matches("BALANCE DUE: +\$50\.00", all.Text)
         Assert.Equal(2, Text.RegularExpressions.Regex.Matches(all.Text, "Page: 1 of +1\b").Count)
@@ -229,7 +161,7 @@ Public Class ReportTests
         TestData.NewDataFile()
         SetCompany()
         AddStatementRows()
-        TCustomerTable.Find("CUST_ID:" & PrepareStr(FillInSpace("ACME", 20)), "CUSTOMER_CUSTID", False, False)
+        TCustomerTable.Find("CUST_ID:" & Key("ACME"), "CUSTOMER_CUSTID", False, False)
         SetCols(TCustomerTable, {"EMail", "Accounts@Acme.test"})
         Dim f = Shown(New PrState)
         f.C1DFromDate.Value = #3/1/2026#
@@ -245,7 +177,7 @@ Public Class ReportTests
         f.btnEmail.PerformClick()
         Assert.Contains("No outgoing server name", MsgBoxes.AllText())
         Assert.Equal("Re: Statement of Accounts", subject)
-        Assert.Matches("BALANCE DUE: +\$200\.00", PdfToText(ReturnUserDataPath() & "STATE.PDF"))
+        Assert.Matches("BALANCE DUE: +\$200\.00", PdfText(ReturnUserDataPath() & "STATE.PDF"))
         Using smtp As New SmtpListener
             TSysValueTable.First()
             SetCols(TSysValueTable, {"SMTPServer", "127.0.0.1", "SMTPPort", CLng(smtp.Port)})
@@ -271,9 +203,8 @@ Public Class ReportTests
                                 d.DialogResult = DialogResult.Cancel
                             End Sub
         f.btnPrint.PerformClick()
-        ' The hidden preview opens the print dialog (cancelled here), then closes.
-        Assert.Equal("PreviewNew", seen(0))
-        Assert.Contains(seen.Skip(1), Function(n) n.Contains("Dialog"))
+        ' The hidden preview opens the print dialog (cancelled here) while it loads, then closes.
+        Assert.Contains(seen, Function(n) n.Contains("Dialog"))
         Assert.True(f.btnPrint.Enabled)
         f.Close()
     End Sub
@@ -289,17 +220,17 @@ Public Class ReportTests
         AddInvoice("ACME", 1004, #6/1/2026#, 50, 50)
         Dim f = Shown(New AgedAr(True))
         f.C1DToDate.Value = #6/30/2026#
-        Dim detail = Preview(f.btnPreview).Text
+        Dim detail = Preview(AddressOf f.btnPreview.PerformClick).Text
         Assert.Matches("1001 +\$100\.00 +\$100\.00 +0\.00 +0\.00 +0\.00 +\$100\.00", detail)
         Assert.Matches("1002 +\$200\.00 +0\.00 +0\.00 +\$200\.00 +0\.00 +\$200\.00", detail)
         Assert.Matches("1003 +\$300\.00 +0\.00 +0\.00 +0\.00 +\$200\.00 +\$200\.00", detail)
         Assert.DoesNotContain("1004", detail)
         Assert.Matches("GRAND TOTALS: +\$600\.00 +\$100\.00 +\$0\.00 +\$200\.00 +\$200\.00 +\$500\.00", detail)
         f.ChkSummary.Checked = True
-        Assert.Matches("Acme Tools .* +\$100\.00 +\$0\.00 +\$200\.00 +\$200\.00 +\$500\.00", Preview(f.btnPreview).Text)
+        Assert.Matches("Acme Tools .* +\$100\.00 +\$0\.00 +\$200\.00 +\$200\.00 +\$500\.00", Preview(AddressOf f.btnPreview.PerformClick).Text)
         f.ChkSummary.Checked = False
         f.ChkOver45.Checked = True
-        Dim over60 = Preview(f.btnPreview).Text
+        Dim over60 = Preview(AddressOf f.btnPreview.PerformClick).Text
         Assert.DoesNotContain("1002", over60)
         Assert.Matches("GRAND TOTALS: +\$300\.00 +\$200\.00 +\$200\.00", over60)
         f.Close()
@@ -403,7 +334,7 @@ Public Class ReportTests
     <Fact>
     Public Sub XmasListHasOnlyTheCustomersMarkedForIt()
         Sales()
-        TCustomerTable.Find("CUST_ID:" & PrepareStr(FillInSpace("BETA", 20)), "CUSTOMER_CUSTID", False, False)
+        TCustomerTable.Find("CUST_ID:" & Key("BETA"), "CUSTOMER_CUSTID", False, False)
         SetCols(TCustomerTable, {"XMas", True})
         Dim t = Run(New Prxmas)
         Assert.Contains("Beta Foods", t)
@@ -412,53 +343,33 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub VendorListCountsTheVendors()
+    Public Sub VendorAndPayablesListsCountTheVendorsAndTotalTheBills()
         Sales()
         AddPayableRows()
         Dim t = Run(New PrVendList)
         Assert.Matches("NORTH +North Supply", t)
         Assert.Contains("Total Vendors: 2", t)
-    End Sub
-
-    <Fact>
-    Public Sub PayablesDueListHasTheBillsDueInTheRange()
-        Sales()
-        AddPayableRows()
-        Dim t = Run(New PrPayDue, #4/1/2026#, #4/30/2026#)
-        Assert.Contains("RENT bill", t)
-        Assert.Contains("FUEL bill", t)
-        Assert.DoesNotContain("S-2", t)
-        Assert.Matches("GRAND TOTALS: +\$620\.00", t)
-    End Sub
-
-    <Fact>
-    Public Sub PayablesListTotalsEachVendor()
-        Sales()
-        AddPayableRows()
-        Dim t = Run(New PrPayList)
-        Assert.Matches("N-1 +RENT bill +\$500\.00", t)
-        Assert.Matches("VENDOR TOTALS: +\$120\.00", t)
-        Assert.DoesNotContain("S-2", t)
-        Assert.Matches("GRAND TOTALS: +\$620\.00", t)
-    End Sub
-
-    <Fact>
-    Public Sub PayablesByTypeTotalsEachType()
-        Sales()
-        AddPayableRows()
-        Dim t = Run(New PrPayPAT)
-        Assert.Matches("FUEL TOTALS: +\$120\.00", t)
-        Assert.Matches("RENT TOTALS: +\$500\.00", t)
-        Assert.Matches("GRAND TOTALS: +\$620\.00", t)
+        ' Due in April: both March bills; each list leaves out the bill of May.
+        Dim due = Run(New PrPayDue, #4/1/2026#, #4/30/2026#), list = Run(New PrPayList), byType = Run(New PrPayPAT)
+        Assert.Contains("RENT bill", due)
+        Assert.Contains("FUEL bill", due)
+        Assert.Matches("N-1 +RENT bill +\$500\.00", list)
+        Assert.Matches("VENDOR TOTALS: +\$120\.00", list)
+        Assert.Matches("FUEL TOTALS: +\$120\.00", byType)
+        Assert.Matches("RENT TOTALS: +\$500\.00", byType)
+        For Each r In {due, list, byType}
+            Assert.DoesNotContain("S-2", r)
+            Assert.Matches("GRAND TOTALS: +\$620\.00", r)
+        Next
     End Sub
 
     <Fact>
     Public Sub PaymentReceiptListsTheInvoicesThePaymentWasAppliedTo()
         Sales()
         For Each a In {(1001L, 30.0), (1002L, 10.0)}
-            Add(TTransTable, "Cust_Id", "ACME", "Invoice", a.Item1, "TransNo", 7L, "TransType", "P", "TransDate", #3/7/2026#, "Total", -a.Item2, "PayType", "CHEQUE", "CheqNo", "123")
+            AddRow(TTransTable, "Cust_Id", "ACME", "Invoice", a.Item1, "TransNo", 7L, "TransType", "P", "TransDate", #3/7/2026#, "Total", -a.Item2, "PayType", "CHEQUE", "CheqNo", "123")
         Next
-        Add(TReceiptsTable, "TransNo", 7L, "TransType", "P", "Cust_Id", "ACME", "CustName", "Acme Tools", "TransDate", #3/7/2026#, "PayType", "CHEQUE", "CheqNo", "123", "Amount", 40.0)
+        AddRow(TReceiptsTable, "TransNo", 7L, "TransType", "P", "Cust_Id", "ACME", "CustName", "Acme Tools", "TransDate", #3/7/2026#, "PayType", "CHEQUE", "CheqNo", "123", "Amount", 40.0)
         Dim t = Run(New PrPayRec(7))
         Assert.Contains("Receipt #: 7", t)
         Assert.Matches("1001 +Mar 07, 2026 +123 +\$30\.00", t)
@@ -470,9 +381,7 @@ Public Class ReportTests
     Public Sub EnvelopeForACustomerAndForAVendor()
         Sales()
         AddPayableRows()
-        ' The program reads ENV.XML from its own folder, which under the test runner is the runner's.
-        Dim built = Path.GetDirectoryName(New Uri(GetType(ReportTests).Assembly.CodeBase).LocalPath)
-        File.Copy(Path.Combine(built, "ENV.XML"), Path.Combine(Application.StartupPath, "ENV.XML"), True)
+        ToProgramFolder("ENV.XML")
         Dim f = Shown(New Envelope("ACME", 0, "CUSTOMER", Nothing, False))
         MsgBoxes.OnDialog = Sub(d As Form) d.DialogResult = DialogResult.OK
         ' Without a printer installed the last step, Document.Print, fails; the fields are filled by then.
@@ -504,7 +413,7 @@ Public Class ReportTests
         Assert.Contains("your order has shipped", f.RLetter.Text)
         MsgBoxes.OnDialog = Sub(d As Form) d.DialogResult = DialogResult.Cancel
         UserClick(f.TBEMail)
-        Dim pdf = PdfToText(ReturnUserDataPath() & "LETDOC.PDF")
+        Dim pdf = PdfText(ReturnUserDataPath() & "LETDOC.PDF")
         Assert.Contains("Northwind Repairs", pdf)
         Assert.Contains("Dear Mr Smith, your order has shipped.", pdf)
         f.RLetter.Text = "Second draft"

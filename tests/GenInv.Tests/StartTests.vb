@@ -6,8 +6,7 @@ Public Class StartTests
     Public Sub StartOpensTheLastDataFileLogsInAndShowsCompanyAndUser()
         Dim folder = Path.Combine(Path.GetTempPath(), "GenInv" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        Dim built = Path.GetDirectoryName(New Uri(GetType(StartTests).Assembly.CodeBase).LocalPath)
-        File.Copy(Path.Combine(built, "SAMPLE.VDB5"), Path.Combine(folder, "SAMPLE.VDB5"))
+        File.Copy(Built("SAMPLE.VDB5"), Path.Combine(folder, "SAMPLE.VDB5"))
         FileOpen(1, SysFunc.ReturnUserDataPath() & "PATH.TXT", OpenMode.Output)
         Write(1, folder & "\", "SAMPLE.VDB5")
         FileClose(1)
@@ -31,8 +30,7 @@ Public Class StartTests
         Dim main As New FrmMain
         main.Show()
         Assert.Equal({"SelVdb", "LoginForm", "FrmSetup"}, seen.ToArray())
-        Assert.Contains("Sample Company", main.Text)
-        Assert.Contains(SysVar.iUserName, main.Text)
+        Assert.True(main.Text.Contains("Sample Company") AndAlso main.Text.Contains(SysVar.iUserName), main.Text & "|" & SysVar.iUserName)
         Assert.NotEqual("", SysVar.iUserName.Trim())
         Assert.False(main.GMSystemUpGrade.Visible)
         main.GMFileExit.PerformClick()
@@ -67,8 +65,7 @@ Public Class StartTests
                                 f.DialogResult = DialogResult.No
                             End Sub
         If TypeOf entry Is ToolStripButton Then
-            ' A mouse click on the toolbar raises ItemClicked, which PerformClick does not under Mono.
-            GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(entry.Owner, {New ToolStripItemClickedEventArgs(entry)})
+            UserClick(entry)
         Else
             entry.PerformClick()
         End If
@@ -96,6 +93,60 @@ Public Class StartTests
             Assert.True(Click(entry).Count = 0, entry.Name & " opened a form without rights")
             Assert.Contains("Access Denied", MsgBoxes.AllText())
         Next
+        main.Dispose()
+    End Sub
+    <Fact>
+    Public Sub FileMenuCompactsBacksUpAndSwitchesToAnotherDataFileWithANewLogIn()
+        Dim folder = TestData.NewDataFile()
+        AddRow(TCustomerTable, "Cust_Id", "ACME", "Balance", 999.0)
+        AddRow(TTransTable, "Cust_Id", "ACME", "TransType", "I", "Total", 80.0)
+        MsgBoxes.Watch()
+        Dim main As New FrmMain
+        ' Compact: the indexes are rebuilt and every customer balance is worked out again from TRANS.
+        Dim err = ""
+        MsgBoxes.OnDialog = Sub(f)
+                                Try
+                                    DirectCast(f, ReIndex).btnIndex.PerformClick()
+                                Catch ex As Exception
+                                    err = ex.ToString()
+                                End Try
+                                If f.Visible Then f.DialogResult = DialogResult.OK
+                            End Sub
+        main.GMFileReIndex.PerformClick()
+        Assert.True(err = "", err)
+        Assert.True(TCustomerTable.Find("CUST_ID:" & Key("ACME"), "CUSTOMER_CUSTID", False, False))
+        Assert.Equal(80, DBFOpen.GetDoubleData(TCustomerTable, "Balance"))
+        ' Backup: a copy of the open data file in the folder the user gives.
+        Dim target = Path.Combine(folder, "Backups")
+        Directory.CreateDirectory(target)
+        MsgBoxes.OnDialog = Sub(f)
+                                DirectCast(f, Backup).txtPath.Text = target
+                                DirectCast(f, Backup).btnSave.PerformClick()
+                            End Sub
+        main.GMFileBackup.PerformClick()
+        Assert.Single(Directory.GetFiles(target, "NEWSET_*.VDB5"))
+        Assert.True(SysVar.TCustomerTable IsNot Nothing AndAlso TCustomerTable.Find("CUST_ID:" & Key("ACME"), "CUSTOMER_CUSTID", False, False))
+        ' Open an existing file: another file means a new log-in, and the title follows.
+        File.Copy(Built("SAMPLE.VDB5"), Path.Combine(folder, "SAMPLE.VDB5"))
+        Dim seen As New List(Of String)
+        MsgBoxes.OnDialog = Sub(f)
+                                seen.Add(f.GetType.Name)
+                                If TypeOf f Is DataPath Then
+                                    DirectCast(f, DataPath).txtPath.Text = folder
+                                    DirectCast(f, DataPath).txtFileName.Text = "SAMPLE.VDB5"
+                                    DirectCast(f, DataPath).btnSave.PerformClick()
+                                ElseIf TypeOf f Is LoginForm Then
+                                    DirectCast(f, LoginForm).txtUserId.Text = "ADMINSYS"
+                                    DirectCast(f, LoginForm).txtPassword.Text = "ADMINSYS"
+                                    DirectCast(f, LoginForm).btnLogin.PerformClick()
+                                Else
+                                    f.DialogResult = DialogResult.No
+                                End If
+                            End Sub
+        main.GMFileOpenExisting.PerformClick()
+        Assert.Equal({"DataPath", "LoginForm", "FrmSetup"}, seen.ToArray())
+        Assert.Equal("SAMPLE.VDB5", SysVar.iDataFileName)
+        Assert.Contains("Sample Company", main.Text)
         main.Dispose()
     End Sub
 End Class

@@ -20,8 +20,7 @@ Public Class SystemTests
     End Function
 
     Private Shared Function Login(id As String, pwd As String) As LoginForm
-        Dim f As New LoginForm
-        f.Show()
+        Dim f = Shown(New LoginForm)
         f.txtUserId.Text = id
         f.txtPassword.Text = pwd
         f.btnLogin.PerformClick()
@@ -30,18 +29,27 @@ Public Class SystemTests
 
     ''' <summary>
     ''' Closes the tables as FrmMain does before start-up, then shows SelVdb on the last file. The
-    ''' program copies its shipped data files from its own folder, which under the test runner is the runner's.
+    ''' program copies its shipped data files from its own folder.
     ''' </summary>
     Private Shared Function StartUp() As SelVdb
-        Dim built = Path.GetDirectoryName(New Uri(GetType(SystemTests).Assembly.CodeBase).LocalPath)
         For Each f In {"NEWSET.VDB5", "BLANK.VDB5", "SAMPLE.VDB5"}
-            File.Copy(Path.Combine(built, f), Path.Combine(Application.StartupPath, f), True)
+            ToProgramFolder(f)
         Next
         DBFOpen.CloseAllFiles()
         Dim s As New SelVdb(SysVar.iDataFilePath)
         s.Show()
         Return s
     End Function
+
+    ''' <summary>Start-up with the choice ticked (drive fills the dialog it opens): SelVdb ends with OK and the chosen file opens.</summary>
+    Private Shared Sub StartWith(choice As Func(Of SelVdb, CheckBox), Optional drive As Action(Of Form) = Nothing)
+        MsgBoxes.OnDialog = drive
+        Dim s = StartUp()
+        choice(s).Checked = True
+        s.btnNext.PerformClick()
+        Assert.Equal(DialogResult.OK, s.DialogResult)
+        Assert.True(DBFOpen.OpenAllDbf())
+    End Sub
 
     <Fact>
     Public Sub LoginAsAdminsysAfterAWrongPassword()
@@ -75,10 +83,8 @@ Public Class SystemTests
     <Fact>
     Public Sub DataPathSelectsAnExistingFileAndRefusesAMissingOne()
         Dim folder = TestData.NewDataFile()
-        MsgBoxes.Watch()
         SysVar.iDataFilePath = " " : SysVar.iDataFileName = " "
-        Dim f As New DataPath
-        f.Show()
+        Dim f = Shown(New DataPath)
         f.txtPath.Text = folder
         f.txtFileName.Text = "NONE.VDB5"
         f.btnSave.PerformClick()
@@ -96,48 +102,31 @@ Public Class SystemTests
     <Fact>
     Public Sub StartUpOpensTheLastFile()
         TestData.NewDataFile()
-        MsgBoxes.Watch()
-        Dim s = StartUp()
-        s.ChkCurr.Checked = True
-        s.btnNext.PerformClick()
-        Assert.Equal(DialogResult.OK, s.DialogResult)
-        Assert.True(DBFOpen.OpenAllDbf())
+        StartWith(Function(s) s.ChkCurr)
     End Sub
 
     <Fact>
     Public Sub StartUpSelectsAnExistingFile()
         Dim folder = TestData.NewDataFile()
         File.Copy(folder & "/NEWSET.VDB5", folder & "/OTHER.VDB5")
-        MsgBoxes.Watch()
-        MsgBoxes.OnDialog = Sub(f)
-                                Dim d = CType(f, DataPath)
-                                d.txtFileName.Text = "OTHER.VDB5"
-                                d.btnSave.PerformClick()
-                            End Sub
-        Dim s = StartUp()
-        s.ChkExisting.Checked = True
-        s.btnNext.PerformClick()
-        Assert.Equal(DialogResult.OK, s.DialogResult)
+        StartWith(Function(s) s.ChkExisting, Sub(f)
+                                                 Dim d = CType(f, DataPath)
+                                                 d.txtFileName.Text = "OTHER.VDB5"
+                                                 d.btnSave.PerformClick()
+                                             End Sub)
         Assert.Equal("OTHER.VDB5", SysVar.iDataFileName)
-        Assert.True(DBFOpen.OpenAllDbf())
     End Sub
 
     <Fact>
     Public Sub StartUpCreatesANewFile()
         Dim folder = TestData.NewDataFile()
-        MsgBoxes.Watch()
-        MsgBoxes.OnDialog = Sub(f)
-                                Dim d = CType(f, NewSet)
-                                d.txtPath.Text = folder
-                                d.txtFileName.Text = "ACME"
-                                d.btnSave.PerformClick()
-                            End Sub
-        Dim s = StartUp()
-        s.ChkNew.Checked = True
-        s.btnNext.PerformClick()
-        Assert.Equal(DialogResult.OK, s.DialogResult)
+        StartWith(Function(s) s.ChkNew, Sub(f)
+                                            Dim d = CType(f, NewSet)
+                                            d.txtPath.Text = folder
+                                            d.txtFileName.Text = "ACME"
+                                            d.btnSave.PerformClick()
+                                        End Sub)
         Assert.Equal(folder & "\ACME.VDB5", LastPath())
-        Assert.True(DBFOpen.OpenAllDbf())
         Assert.True(SysVar.TPassWdTable.Find("LOGINID:'ADMINSYS  '", "LOGINID", False, False))
     End Sub
 
@@ -146,14 +135,9 @@ Public Class SystemTests
         TestData.NewDataFile()
         Dim sample = Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "/VSIDATA/SAMPLE.VDB5"
         If File.Exists(sample) Then File.Delete(sample)
-        MsgBoxes.Watch()
-        Dim s = StartUp()
-        s.ChkSample.Checked = True
-        s.btnNext.PerformClick()
-        Assert.Equal(DialogResult.OK, s.DialogResult)
+        StartWith(Function(s) s.ChkSample)
         Assert.True(File.Exists(sample))
         Assert.Equal("SAMPLE.VDB5", SysVar.iDataFileName)
-        Assert.True(DBFOpen.OpenAllDbf())
     End Sub
 
     <Fact>
@@ -192,9 +176,7 @@ Public Class SystemTests
     Public Sub BackupCopiesTheDataFileToAnExistingFolder()
         Dim folder = TestData.NewDataFile()
         DBFOpen.CloseAllFiles()
-        MsgBoxes.Watch()
-        Dim f As New Backup
-        f.Show()
+        Dim f = Shown(New Backup)
         f.txtPath.Text = folder & "/none"
         f.btnSave.PerformClick()
         Assert.Contains("Folder Does Not Exist", MsgBoxes.AllText())
@@ -210,9 +192,7 @@ Public Class SystemTests
     <Fact>
     Public Sub CompanyProfileIsSavedAndNamesTheTitle()
         TestData.NewDataFile()
-        MsgBoxes.Watch()
-        Dim f As New SysValue
-        f.Show()
+        Dim f = Shown(New SysValue)
         f.txtCompany.Text = "Acme Repairs"
         f.txtCity.Text = "Toronto"
         f.C1NDueDays.Value = 30
@@ -230,9 +210,7 @@ Public Class SystemTests
     <Fact>
     Public Sub EMailDefaultsAreSaved()
         TestData.NewDataFile()
-        MsgBoxes.Watch()
-        Dim f As New FrmSMTP
-        f.Show()
+        Dim f = Shown(New FrmSMTP)
         f.txtSMTPServer.Text = "smtp.example.com"
         f.txtSMTPUser.Text = "me"
         f.txtSMTPPass.Text = "secret"
@@ -248,15 +226,13 @@ Public Class SystemTests
     <Fact>
     Public Sub LogoIsStoredAndWrittenToTheLogoFile()
         Dim folder = TestData.NewDataFile()
-        MsgBoxes.Watch()
         Dim pic = folder & "/logo.bmp"
         Using b As New Bitmap(8, 4)
             b.SetPixel(1, 1, Color.Red)
             b.Save(pic, Imaging.ImageFormat.Bmp)
         End Using
         File.Delete(SysFunc.ReturnUserDataPath & "Logo.Bmp")
-        Dim f As New Logo
-        f.Show()
+        Dim f = Shown(New Logo)
         f.txtFile.Text = pic
         f.btnSave.PerformClick()
         f.Dispose()
@@ -267,8 +243,7 @@ Public Class SystemTests
     Public Sub LogoCannotBeSavedByAViewOnlyUser()
         TestData.NewDataFile()
         SysVar.iUserRight = "V"
-        Dim f As New Logo
-        f.Show()
+        Dim f = Shown(New Logo)
         Assert.False(f.btnSave.Enabled)
         f.Dispose()
     End Sub
@@ -276,9 +251,7 @@ Public Class SystemTests
     <Fact>
     Public Sub UserWithViewOnlyInvoiceRightsMayViewButNotWrite()
         TestData.NewDataFile()
-        MsgBoxes.Watch()
-        Dim f As New FrmUser
-        f.Show()
+        Dim f = Shown(New FrmUser)
         f.btnAdd.PerformClick()
         f.txtLoginId.Text = "clerk"
         f.txtUserName.Text = "Invoice Clerk"
@@ -297,9 +270,7 @@ Public Class SystemTests
     <Fact>
     Public Sub LoggedInUserCannotBeDeleted()
         TestData.NewDataFile()
-        MsgBoxes.Watch()
-        Dim f As New FrmUser
-        f.Show()
+        Dim f = Shown(New FrmUser)
         f.DbGUser.Row = 0
         f.btnDel.PerformClick()
         f.Dispose()
@@ -310,8 +281,7 @@ Public Class SystemTests
     <Fact>
     Public Sub AboutShowsTheProgramAndTheDataFile()
         Dim folder = TestData.NewDataFile()
-        Dim f As New AboutBox
-        f.Show()
+        Dim f = Shown(New AboutBox)
         Assert.Equal("GenInv", f.lblTitle.Text)
         Assert.Equal("Data File: " & folder & "\NEWSET.VDB5", f.lblDataFile.Text)
         f.Dispose()
@@ -321,8 +291,7 @@ Public Class SystemTests
     Public Sub TipsWindowCanBeSwitchedOff()
         TestData.NewDataFile()
         SysVar.TSysValueTable.First()
-        SysVar.TSysValueTable.PutBoolean("OpenHelp", True)
-        SysVar.TSysValueTable.Post()
+        SetCols(SysVar.TSysValueTable, {"OpenHelp", True})
         MsgBoxes.Watch()
         MsgBoxes.OnDialog = Sub(f)
                                 Dim d = CType(f, FrmSetup)

@@ -1,35 +1,11 @@
-Imports System.Reflection
 Imports C1.Win.C1TrueDBGrid
 
 ''' <summary>Tables and System jobs: detail types, payment types, employees, password, taxes, licence,
 ''' new data file, compact, and the global code changes with their look-ups.</summary>
 Public Class TablesTests
-    Private Shared Function Codes(g As C1TrueDBGrid) As List(Of String)
-        Return Enumerable.Range(0, g.Splits(0).Rows.Count).Select(Function(i) g(i, 0).ToString.Trim).ToList()
-    End Function
-
     Private Shared Sub Pick(g As C1TrueDBGrid, code As String)
         g.Row = Codes(g).IndexOf(code)
     End Sub
-
-    Private Shared Function Shown(Of T As Form)(f As T) As T
-        MsgBoxes.Watch()
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Private Shared Sub AddRow(t As VistaDB.DDA.IVistaDBTable, ParamArray cols() As String)
-        t.Insert()
-        For i = 0 To cols.Length - 1 Step 2
-            t.PutString(cols(i), cols(i + 1))
-        Next
-        t.Post()
-    End Sub
-
-    Private Shared Function Key(code As String) As String
-        Return SysFunc.PrepareStr(SysFunc.FillInSpace(code, 20))
-    End Function
 
     ' Shows the dialog modally while drive fills it in, as the user would.
     Private Shared Function Dialog(Of T As Form)(f As T, drive As Action(Of T)) As DialogResult
@@ -37,11 +13,6 @@ Public Class TablesTests
         MsgBoxes.OnDialog = Sub(d) drive(CType(d, T))
         Return f.ShowDialog()
     End Function
-
-    ' Raises an event on a control through its On... method, as the user's double-click would.
-    Private Shared Sub Raise(c As Control, name As String, e As EventArgs)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
 
     Private Shared Function Columns(g As C1TrueDBGrid) As String
         Dim inner = g.Controls.OfType(Of DataGridView).First()
@@ -307,6 +278,20 @@ Public Class TablesTests
         Assert.True(DBFOpen.OpenAllDbf())
     End Sub
 
+    ''' <summary>A Global › Change screen with codes p1 and p2 on file: a To code on file and a From code not on file are refused, then p1 becomes p9.</summary>
+    Private Shared Sub ChangeCode(from As TextBox, [to] As TextBox, merge As Button, p As String, what As String)
+        [to].Text = p & "2"
+        merge.PerformClick()
+        Assert.Contains("To " & what & " already on file.", MsgBoxes.AllText())
+        from.Text = p & "7"
+        merge.PerformClick()
+        Assert.Contains("FROM " & what & " NOT on File.", MsgBoxes.AllText())
+        from.Text = p & "1"
+        [to].Text = p & "9"
+        merge.PerformClick()
+        Assert.Contains(what & " Change Complete", MsgBoxes.AllText())
+    End Sub
+
     <Fact>
     Public Sub SalesmanIdChangesEverywhere()
         TestData.NewDataFile()
@@ -322,16 +307,7 @@ Public Class TablesTests
                             End Sub
         Raise(f.txtFromEmpId, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("E1", f.txtFromEmpId.Text)
-        f.txtToEmpId.Text = "E2"
-        f.btnMerge.PerformClick()
-        Assert.Contains("To Employee ID already on file.", MsgBoxes.AllText())
-        f.txtFromEmpId.Text = "E7"
-        f.btnMerge.PerformClick()
-        Assert.Contains("FROM Employee ID NOT on File.", MsgBoxes.AllText())
-        f.txtFromEmpId.Text = "E1"
-        f.txtToEmpId.Text = "E9"
-        f.btnMerge.PerformClick()
-        Assert.Contains("Employee ID Change Complete", MsgBoxes.AllText())
+        ChangeCode(f.txtFromEmpId, f.txtToEmpId, f.btnMerge, "E", "Employee ID")
         Assert.True(SysVar.TEmployeeTable.Find("EMPCODE:" & Key("E9"), "EMPLOYEE_EMPCODE", False, False))
         Assert.False(SysVar.TEmployeeTable.Find("EMPCODE:" & Key("E1"), "EMPLOYEE_EMPCODE", False, False))
         Assert.True(SysVar.TCustomerTable.Find("EMPCODE:" & Key("E9"), "CUSTOMER_EMPID", False, False))
@@ -354,16 +330,7 @@ Public Class TablesTests
                             End Sub
         Raise(f.txtFromVendor, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("V1", f.txtFromVendor.Text)
-        f.txtToVendor.Text = "V2"
-        f.btnMerge.PerformClick()
-        Assert.Contains("To Vendor Code already on file.", MsgBoxes.AllText())
-        f.txtFromVendor.Text = "V7"
-        f.btnMerge.PerformClick()
-        Assert.Contains("FROM Vendor Code NOT on File.", MsgBoxes.AllText())
-        f.txtFromVendor.Text = "V1"
-        f.txtToVendor.Text = "V9"
-        f.btnMerge.PerformClick()
-        Assert.Contains("Vendor Code Change Complete", MsgBoxes.AllText())
+        ChangeCode(f.txtFromVendor, f.txtToVendor, f.btnMerge, "V", "Vendor Code")
         Assert.True(SysVar.TVendorTable.Find("VENDOR:" & Key("V9"), "VENDOR_VENDOR", False, False))
         Assert.False(SysVar.TVendorTable.Find("VENDOR:" & Key("V1"), "VENDOR_VENDOR", False, False))
         Assert.True(SysVar.TPayableTable.Find("VENDOR:" & Key("V9"), "PAYABLE_VENDOR", True, False))
