@@ -18,6 +18,10 @@ Public Module MsgBoxes
     Private ReadOnly ShownRaised As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
 
     Public Sub Watch()
+        ' What earlier tests left is finalized now, while nothing draws: the native drawing and X
+        ' libraries are not safe to use from the finalizer thread and this one at the same time.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Texts.Clear() : Answers.Clear() : Seen.Clear() : Chosen.Clear()
         OnDialog = Nothing
         If Ticker IsNot Nothing Then Ticker.Dispose()
