@@ -1,9 +1,7 @@
 ' Stands in for ComponentOne C1Input (C1.Win.C1Input): a text box with an edit mask (C1TextBox), a
 ' date box with a drop-down calendar (C1DateEdit) and a number box (C1NumericEdit), on TextBox.
 Imports System.ComponentModel
-Imports System.Drawing
 Imports System.Globalization
-Imports System.Windows.Forms
 
 Namespace C1.Win.C1Input
     Public Enum FormatTypeEnum

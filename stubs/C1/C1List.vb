@@ -1,8 +1,6 @@
 ' Stands in for ComponentOne C1List (C1.Win.C1List.C1Combo): a drop-down list of rows given as
 ' separated strings (AddItem); Text is the first column of the chosen row.
 Imports System.ComponentModel
-Imports System.Drawing
-Imports System.Windows.Forms
 
 Namespace C1.Win.C1List
     Public Enum ComboStyleEnum

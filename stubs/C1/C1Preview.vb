@@ -1,7 +1,6 @@
 ' Stands in for the object model of the ComponentOne print engine (C1.C1Preview): units, line
 ' definitions, styles and the render objects (tables, images, paragraphs, rich text) that the
 ' reports build. C1PrintDocument.vb lays them out on pages.
-Imports System.Drawing
 Imports System.Globalization
 
 Namespace C1.C1Preview

@@ -1,7 +1,6 @@
 ' Stands in for the page layout of the ComponentOne print engine (C1.C1Preview): it turns render
 ' objects into bands (a table row, a line of text, an image), puts the bands on pages with the
 ' page header and footer, and draws a page on a Graphics. Sizes are in inches.
-Imports System.Drawing
 
 Namespace C1.C1Preview
     ' One drawing on a page, from the page's top-left corner: T a text line in the box X..X+W

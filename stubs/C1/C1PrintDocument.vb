@@ -4,7 +4,6 @@
 ' on each page, fills in [PageNo]/[PageCount], and draws the pages on a Graphics or into a PDF.
 ' Tables wider than the page are narrowed to fit.
 Imports System.ComponentModel
-Imports System.Drawing
 Imports System.Drawing.Printing
 
 Namespace C1.C1Preview

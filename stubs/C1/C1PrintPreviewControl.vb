@@ -2,8 +2,6 @@
 ' bar and a pane showing the pages of a C1PrintDocument one under the other. Print asks for a
 ' printer and prints the pages; zoom in/out and first/last page work; the other buttons are there.
 Imports System.ComponentModel
-Imports System.Drawing
-Imports System.Windows.Forms
 Imports C1.C1Preview
 
 Namespace C1.Win.C1Preview

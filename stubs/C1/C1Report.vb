@@ -4,7 +4,6 @@
 '   (twips) Text FontName FontSize Bold Italic Underline /></Report></Reports>
 ' and its Document prints the fields (text or picture) at their places on a page of the report's size.
 Imports System.ComponentModel
-Imports System.Drawing
 Imports System.Drawing.Printing
 Imports System.Xml.Linq
 

@@ -1,8 +1,6 @@
 ' Stands in for ComponentOne C1Sizer (C1.Win.C1Sizer.C1SizerLight): when the form is resized, its
 ' controls are scaled in position, size and font from the layout the form had when it loaded.
 Imports System.ComponentModel
-Imports System.Drawing
-Imports System.Windows.Forms
 
 Namespace C1.Win.C1Sizer
     Public Class C1SizerLight

@@ -2,10 +2,8 @@
 ' DataGridView whose columns come from the bound table, with a caption, a filter bar, a text
 ' layout file and the grid events the program handles.
 Imports System.ComponentModel
-Imports System.Drawing
 Imports System.Drawing.Printing
 Imports System.IO
-Imports System.Windows.Forms
 
 Namespace C1.Win.C1TrueDBGrid
     Public Enum MarqueeEnum

@@ -1,6 +1,5 @@
 ' Stands in for the PDF export of the ComponentOne print engine (C1.C1Preview.Export): writes laid-out
 ' pages as a plain PDF 1.4 file with the standard Type1 fonts (text), lines, boxes and images.
-Imports System.Drawing
 Imports System.Globalization
 Imports System.Text
 
