@@ -1,6 +1,22 @@
 ''' <summary>The program's start (FrmMain as the start code runs it) and every menu entry of FrmMain.</summary>
 Public Class StartTests
-    Private Shared ReadOnly Opened As New List(Of Form)
+    ''' <summary>Drives the data-file dialog T with choose, then logs in as adminsys; other dialogs are
+    ''' closed with No. The names of the dialogs go into seen.</summary>
+    Private Shared Function LogInAfter(Of T As Form)(seen As List(Of String), choose As Action(Of T)) As Action(Of Form)
+        Return Sub(f)
+                   seen.Add(f.GetType.Name)
+                   If TypeOf f Is T Then
+                       choose(DirectCast(f, T))
+                   ElseIf TypeOf f Is LoginForm Then
+                       Dim l = DirectCast(f, LoginForm)
+                       l.txtUserId.Text = "adminsys"
+                       l.txtPassword.Text = "ADMINSYS"
+                       l.btnLogin.PerformClick()
+                   Else
+                       f.DialogResult = DialogResult.No
+                   End If
+               End Sub
+    End Function
 
     <Fact>
     Public Sub StartOpensTheLastDataFileLogsInAndShowsCompanyAndUser()
@@ -14,19 +30,7 @@ Public Class StartTests
         SysVar.iLoginSuccess = False
         MsgBoxes.Watch()
         Dim seen As New List(Of String)
-        MsgBoxes.OnDialog = Sub(f)
-                                seen.Add(f.GetType.Name)
-                                If TypeOf f Is SelVdb Then
-                                    DirectCast(f, SelVdb).btnNext.PerformClick()
-                                ElseIf TypeOf f Is LoginForm Then
-                                    Dim l = DirectCast(f, LoginForm)
-                                    l.txtUserId.Text = "adminsys"
-                                    l.txtPassword.Text = "ADMINSYS"
-                                    l.btnLogin.PerformClick()
-                                Else
-                                    f.DialogResult = DialogResult.No
-                                End If
-                            End Sub
+        MsgBoxes.OnDialog = LogInAfter(Of SelVdb)(seen, Sub(d) d.btnNext.PerformClick())
         Dim main As New FrmMain
         main.Show()
         Assert.Equal({"SelVdb", "LoginForm", "FrmSetup"}, seen.ToArray())
@@ -129,20 +133,11 @@ Public Class StartTests
         ' Open an existing file: another file means a new log-in, and the title follows.
         File.Copy(Built("SAMPLE.VDB5"), Path.Combine(folder, "SAMPLE.VDB5"))
         Dim seen As New List(Of String)
-        MsgBoxes.OnDialog = Sub(f)
-                                seen.Add(f.GetType.Name)
-                                If TypeOf f Is DataPath Then
-                                    DirectCast(f, DataPath).txtPath.Text = folder
-                                    DirectCast(f, DataPath).txtFileName.Text = "SAMPLE.VDB5"
-                                    DirectCast(f, DataPath).btnSave.PerformClick()
-                                ElseIf TypeOf f Is LoginForm Then
-                                    DirectCast(f, LoginForm).txtUserId.Text = "ADMINSYS"
-                                    DirectCast(f, LoginForm).txtPassword.Text = "ADMINSYS"
-                                    DirectCast(f, LoginForm).btnLogin.PerformClick()
-                                Else
-                                    f.DialogResult = DialogResult.No
-                                End If
-                            End Sub
+        MsgBoxes.OnDialog = LogInAfter(Of DataPath)(seen, Sub(d)
+                                                                d.txtPath.Text = folder
+                                                                d.txtFileName.Text = "SAMPLE.VDB5"
+                                                                d.btnSave.PerformClick()
+                                                            End Sub)
         main.GMFileOpenExisting.PerformClick()
         Assert.Equal({"DataPath", "LoginForm", "FrmSetup"}, seen.ToArray())
         Assert.Equal("SAMPLE.VDB5", SysVar.iDataFileName)
