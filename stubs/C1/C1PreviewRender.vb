@@ -44,10 +44,12 @@ Namespace C1.C1Preview
             Return o.X + If(o.Align = AlignHorzEnum.Center, free / 2, If(o.Align = AlignHorzEnum.Right, free, 0))
         End Function
 
-        ' In pixels of the Graphics (its page units are not used for text everywhere).
-        Friend Sub Draw(g As Graphics)
-            g.PageUnit = GraphicsUnit.Pixel
-            Dim k = g.DpiX
+        ' In pixels of a bitmap (its page units are not used for text everywhere). On a printer in
+        ' points, with fonts sized in them: there text is placed in points whatever the page unit,
+        ' and a font given in points prints a third too large.
+        Friend Sub Draw(g As Graphics, Optional onPrinter As Boolean = False)
+            g.PageUnit = If(onPrinter, GraphicsUnit.Point, GraphicsUnit.Pixel)
+            Dim k = If(onPrinter, 72, g.DpiX)
             For Each o In Ops
                 Select Case o.Kind
                     Case "F"c
@@ -64,8 +66,8 @@ Namespace C1.C1Preview
                         g.DrawImage(o.Image, CSng(o.X * k), CSng(o.Y * k), CSng(o.W * k), CSng(o.H * k))
                     Case Else
                         Dim t = Subst(o.Text)
-                        Using b As New SolidBrush(o.Color)
-                            g.DrawString(t, o.Font, b, CSng(TextX(o, t) * k), CSng(o.Y * k), StringFormat.GenericTypographic)
+                        Using b As New SolidBrush(o.Color), f = If(onPrinter, New Font(o.Font.FontFamily, o.Font.SizeInPoints, o.Font.Style, GraphicsUnit.World), Nothing)
+                            g.DrawString(t, If(f, o.Font), b, CSng(TextX(o, t) * k), CSng(o.Y * k), StringFormat.GenericTypographic)
                         End Using
                 End Select
             Next

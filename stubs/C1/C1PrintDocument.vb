@@ -144,11 +144,12 @@ Namespace C1.C1Preview
         Friend Function MakePrintDocument() As PrintDocument
             Dim pd As New PrintDocument With {.DocumentName = "C1PrintDocument"}
             Dim n = 0
-            If Pages.Count > 0 Then pd.DefaultPageSettings.Landscape = Pages(0).W > Pages(0).H
+            ' The paper is the page's size (in hundredths of an inch), whatever the printer's default.
+            If Pages.Count > 0 Then pd.DefaultPageSettings.PaperSize = New PaperSize("Page", CInt(Pages(0).W * 100), CInt(Pages(0).H * 100))
             AddHandler pd.BeginPrint, Sub() n = 0
             AddHandler pd.PrintPage,
                 Sub(s, e)
-                    If n < Pages.Count Then Pages(n).Draw(e.Graphics)
+                    If n < Pages.Count Then Pages(n).Draw(e.Graphics, True)
                     n += 1
                     e.HasMorePages = n < Pages.Count
                 End Sub

@@ -1,6 +1,7 @@
 ' Stands in for the ComponentOne preview control (C1.Win.C1Preview.C1PrintPreviewControl): a tool
-' bar and a pane showing the pages of a C1PrintDocument one under the other. Print asks for a
-' printer and prints the pages; zoom in/out and first/last page work; the other buttons are there.
+' bar and a pane showing the pages of a C1PrintDocument one under the other. The bar holds what
+' works: print (asks for a printer and prints the pages), zoom in/out (and its menu) and first/last
+' page; the other buttons are members for the designer code only.
 Imports System.ComponentModel
 Imports C1.C1Preview
 
@@ -101,10 +102,7 @@ Namespace C1.Win.C1Preview
         Public Sub New()
             Dim strip As New ToolStrip With {.Dock = DockStyle.Top}
             With ToolBars
-                strip.Items.AddRange(New ToolStripItem() {.File.Open, .File.Save, .File.PageSetup, .File.Print, .File.Reflow,
-                    .Navigation.GoFirst, .Navigation.GoPrev, .Navigation.GoNext, .Navigation.GoLast, .Navigation.HistoryPrev, .Navigation.HistoryNext,
-                    .Page.Single, .Page.Continuous, .Page.Facing, .Page.FacingContinuous, .Text.Hand, .Text.SelectText, .Text.Find,
-                    .Zoom.ZoomIn, .Zoom.ZoomOut, .Zoom.ZoomTool})
+                strip.Items.AddRange(New ToolStripItem() {.File.Print, .Navigation.GoFirst, .Navigation.GoLast, .Zoom.ZoomIn, .Zoom.ZoomOut, .Zoom.ZoomTool})
                 AddHandler .File.Print.Click, AddressOf PrintPages
                 AddHandler .Zoom.ZoomIn.Click, Sub() ShowPages(Zoom * 1.25)
                 AddHandler .Zoom.ZoomInTool.Click, Sub() ShowPages(Zoom * 1.25)

@@ -91,8 +91,10 @@ Namespace C1.C1Report
 
         Private Sub PrintFields(sender As Object, e As PrintPageEventArgs)
             Dim g = e.Graphics
-            g.PageUnit = GraphicsUnit.Pixel
-            Dim k = g.DpiX / 1440
+            ' In points, with fonts sized in them: a printer places text in points whatever the page
+            ' unit, and a font given in points prints a third too large.
+            g.PageUnit = GraphicsUnit.Point
+            Dim k = 1 / 20
             For Each f In Fields.Items.Values
                 Dim box As New RectangleF(CSng(f.Left * k), CSng(f.Top * k), CSng(f.Width * k), CSng(f.Height * k))
                 Dim img = TryCast(f.Picture, Image)
@@ -101,7 +103,7 @@ Namespace C1.C1Report
                     g.DrawImage(img, box.X, box.Y, CSng(img.Width * z), CSng(img.Height * z))
                 ElseIf f.Text <> "" Then
                     Dim st = If(f.Font.Bold, FontStyle.Bold, 0) Or If(f.Font.Italic, FontStyle.Italic, 0) Or If(f.Font.Underline, FontStyle.Underline, 0)
-                    Using fnt As New System.Drawing.Font(f.Font.Name, f.Font.Size, CType(st, FontStyle)), b As New SolidBrush(f.ForeColor)
+                    Using fnt As New System.Drawing.Font(f.Font.Name, f.Font.Size, CType(st, FontStyle), GraphicsUnit.World), b As New SolidBrush(f.ForeColor)
                         g.DrawString(f.Text, fnt, b, box)
                     End Using
                 End If

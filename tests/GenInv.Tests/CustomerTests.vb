@@ -162,8 +162,7 @@ Public Class CustomerTests
                                     Return
                                 End If
                                 env.BeginInvoke(New Action(Sub()
-                                                               ' Without a printer installed the last step, Document.Print, fails (and leaves Exit disabled).
-                                                               Record.Exception(Sub() env.btnPrint.PerformClick())
+                                                               env.btnPrint.PerformClick()
                                                                name = env.C1RepEnv.Fields("Name").Text
                                                                env.DialogResult = DialogResult.OK
                                                            End Sub))

@@ -59,15 +59,16 @@ Public Class ReportTests
         Next
     End Sub
 
-    ''' <summary>Opens a report form, sets its date range (when it has one), previews it, closes it and returns the text.</summary>
-    Private Shared Function Run(f As Form, Optional fromDate As Date = #3/1/2026#, Optional toDate As Date = #3/31/2026#) As String
+    ''' <summary>Opens a report form, sets its date range (when it has one), previews (or prints) it, closes it and returns the text.</summary>
+    Private Shared Function Run(f As Form, Optional fromDate As Date = #3/1/2026#, Optional toDate As Date = #3/31/2026#, Optional print As Boolean = False) As String
         If f.Visible = False Then Shown(f)
         Dim bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         For Each d In {("C1DFromDate", fromDate), ("C1DToDate", toDate)}
             Dim p = f.GetType.GetProperty(d.Item1, bf)
             If p IsNot Nothing Then CType(p.GetValue(f), C1.Win.C1Input.C1DateEdit).Value = d.Item2
         Next
-        Dim r = Preview(AddressOf CType(f.GetType.GetProperty("btnPreview", bf).GetValue(f), Button).PerformClick).Text
+        Dim r = If(print, Printed(AddressOf CType(f.GetType.GetProperty("btnPrint", bf).GetValue(f), Button).PerformClick),
+                   Preview(AddressOf CType(f.GetType.GetProperty("btnPreview", bf).GetValue(f), Button).PerformClick).Text)
         Assert.Equal("", MsgBoxes.AllText())
         f.Close()
         Return r
@@ -193,23 +194,6 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub PrintGoesThroughThePreviewPrintButtonToAPrintDialog()
-        TestData.NewDataFile()
-        AddCust("ACME", "Acme Tools")
-        Dim f = Shown(New PrCustList)
-        Dim seen As New List(Of String)
-        MsgBoxes.OnDialog = Sub(d As Form)
-                                seen.Add(d.GetType.Name)
-                                d.DialogResult = DialogResult.Cancel
-                            End Sub
-        f.btnPrint.PerformClick()
-        ' The hidden preview opens the print dialog (cancelled here) while it loads, then closes.
-        Assert.Contains(seen, Function(n) n.Contains("Dialog"))
-        Assert.True(f.btnPrint.Enabled)
-        f.Close()
-    End Sub
-
-    <Fact>
     Public Sub AgingListPutsEachOutstandingAmountInItsBucket()
         TestData.NewDataFile()
         SetCompany()
@@ -314,6 +298,15 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub PrintedReportHasTheAmountsAndTotalsOfItsPreview()
+        Sales()
+        Dim t = Run(New PrCustOut, print:=True)
+        Assert.Matches("ACME +Acme Tools +\$275\.00", t)
+        Assert.Matches("BETA +Beta Foods +\$52\.50", t)
+        Assert.Matches("TOTAL Outstanding: +\$327\.50", t)
+    End Sub
+
+    <Fact>
     Public Sub CustomerOutstandingInvoiceListStartsEachCustomerOnANewPage()
         Sales()
         Dim t = Run(New PrCustSales)
@@ -382,19 +375,20 @@ Public Class ReportTests
         Sales()
         AddPayableRows()
         ToProgramFolder("ENV.XML")
+        TCustomerTable.Find("CUST_ID:" & Key("ACME"), "CUSTOMER_CUSTID", False, False)
+        SetCols(TCustomerTable, {"Addr1", "12 Mill Road", "City", "Greenwood"})
         Dim f = Shown(New Envelope("ACME", 0, "CUSTOMER", Nothing, False))
-        MsgBoxes.OnDialog = Sub(d As Form) d.DialogResult = DialogResult.OK
-        ' Without a printer installed the last step, Document.Print, fails; the fields are filled by then.
-        Dim ex = Record.Exception(Sub() f.btnPrint.PerformClick())
-        Assert.True(ex Is Nothing OrElse TypeOf ex Is Printing.InvalidPrinterException, ex?.ToString)
-        Assert.Equal("Acme Tools", f.C1RepEnv.Fields("Name").Text)
+        Dim t = Printed(AddressOf f.btnPrint.PerformClick)
+        Assert.Contains("Acme Tools", t)
+        Assert.Contains("12 Mill Road", t)
+        Assert.Contains("Greenwood", t)
         Assert.Equal("Northwind Repairs", f.C1RepEnv.Fields("CompAddr1").Text)
         Assert.True(f.C1RepEnv.Fields("CompAddr1").Font.Bold)
         f.Close()
         f = Shown(New Envelope("SOUTH", 0, "VENDOR", Nothing, False))
         MsgBoxes.OnDialog = Sub(d As Form) d.DialogResult = DialogResult.OK
         f.ChkB5.Checked = True
-        Record.Exception(Sub() f.btnPrint.PerformClick())
+        f.btnPrint.PerformClick()
         Assert.Equal("South Fuels", f.C1RepEnv.Fields("Name").Text)
         Assert.Equal("B5", f.C1RepEnv.ReportName)
         f.Close()

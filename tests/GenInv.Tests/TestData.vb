@@ -135,6 +135,28 @@ Public Module TestData
         Return r
     End Function
 
+    ''' <summary>Runs the click, which prints to the default printer (the CUPS PDF queue), answering the print dialog with OK,
+    ''' and returns the text of the PDFs that have come into ~/PDF once the queue is empty again.</summary>
+    Public Function Printed(click As Action) As String
+        Dim folder = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Directory.CreateDirectory(folder)
+        Dim before As String() = {}
+        ' Waits (a minute at most) for an empty queue and, when asked, a new file.
+        Dim wait = Sub(newFile As Boolean)
+                       For i = 1 To 240
+                           Dim jobs = Process.Start(New ProcessStartInfo("lpstat", "-o") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+                           If jobs = "" AndAlso (Not newFile OrElse Directory.GetFiles(folder).Except(before).Any()) Then Return
+                           Threading.Thread.Sleep(250)
+                       Next
+                   End Sub
+        wait(False)
+        before = Directory.GetFiles(folder)
+        MsgBoxes.OnDialog = Sub(d As Form) d.DialogResult = DialogResult.OK
+        click()
+        wait(True)
+        Return String.Join("", Directory.GetFiles(folder).Except(before).OrderBy(Function(f) File.GetLastWriteTime(f)).Select(Function(f) PdfText(f)))
+    End Function
+
     ''' <summary>The text of the document a preview dialog shows, through a PDF export.</summary>
     Public Function PreviewText(d As Form) As String
         Dim file = Path.GetTempFileName()
