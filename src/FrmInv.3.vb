@@ -467,6 +467,9 @@ Partial Public Class FrmInv
                 MsgBox("Invoice Record locked by another user. Cannot Post", MsgBoxStyle.Critical, "Post Invoice")
                 Exit Do
             End If
+            ' The header's handling / shipping charge is posted with the lines.
+            nSubTot = Round(nSubTot + DBFOpen.GetDoubleData(SysVar.TInvoiceTable, "HandShip"), 2)
+            nLineTot = Round(nLineTot + DBFOpen.GetDoubleData(SysVar.TInvoiceTable, "HandShip"), 2)
 
             SysVar.TTransTable.Insert()
             SysVar.TTransTable.PutString("Cust_ID", lblCust_ID.Text.ToString.Trim.ToUpper)
@@ -476,8 +479,8 @@ Partial Public Class FrmInv
             SysVar.TTransTable.PutInt64("Invoice", nInv)
             SysVar.TTransTable.PutDouble("Amount", nSubTot)
             SysVar.TTransTable.PutDouble("Gst", nLineGst)
-            ' Total holds the summed LineTotal. This is the amount LoadInvRec adds to the
-            ' outstanding balance for this non-'D' row.
+            ' Total holds the summed LineTotal plus the handling charge. This is the amount
+            ' LoadInvRec adds to the outstanding balance for this non-'D' row.
             SysVar.TTransTable.PutDouble("Total", nLineTot)
             SysVar.TTransTable.PutDouble("Pst", nLinePst)
             SysVar.TTransTable.PutString("PayType", " ")

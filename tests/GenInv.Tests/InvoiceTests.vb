@@ -198,6 +198,41 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub HandlingChargeIsPostedSoPayingTheInvoiceInFullLeavesNothingOwing()
+        Setup()
+        Dim f = Shown(New FrmInv(0))
+        NewInv(f, "ACME", 2, 50)
+        Dim n = CLng(f.lblInvoice.Text)
+        OnDialog(Sub(d As Form)
+                     Dim det = CType(d, FrmDet)
+                     det.txtDescript.Text = "Parts"
+                     det.C1NQty.Value = 1
+                     det.C1NEach.Value = 20
+                     det.btnAdd.PerformClick()
+                     det.btnSave.PerformClick()
+                 End Sub)
+        f.mnuEditInvDetail.PerformClick()
+        OnDialog(Sub(d As Form)
+                     CType(d, HandShip).C1NHandShip.Value = 15.0
+                     CType(d, HandShip).btnSave.PerformClick()
+                 End Sub)
+        f.mnuHandShip.PerformClick()
+        Assert.Equal("$149.40", f.lblTotal.Text)
+        f.mnuPostInvoice.PerformClick()
+        Assert.Equal({"I 135 149.4"}, Sql("SELECT TRANSTYPE, AMOUNT, TOTAL FROM TRANS WHERE INVOICE = @v", n))
+        Assert.Equal({"GST -6", "INV -135", "PST -8.4"}, Sql("SELECT LINETYPE, AMOUNT FROM OFFSET WHERE INVOICE = @v", n))
+        MsgBoxes.Answers.Enqueue(DialogResult.Yes)
+        MsgBoxes.Answers.Enqueue(DialogResult.No)
+        OnDialog(Sub(d As Form) CType(d, OnePay).btnPost.PerformClick())
+        f.mnuPaymentPayInvoice.PerformClick()
+        Assert.Equal("PAID", f.lblPaid.Text)
+        Assert.Equal("$0.00", f.lblOutStand.Text)
+        TCustomerTable.Find("CUST_ID:" & Key("ACME"), "CUSTOMER_CUSTID", False, False)
+        Assert.Equal(0.0, DBFOpen.GetDoubleData(TCustomerTable, "Balance"))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub PayingTheDisplayedInvoiceBlocksReopenAndVoidAndShowsItsReceipt()
         Setup()
         Dim f = Shown(New FrmInv(0))
