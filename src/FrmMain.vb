@@ -158,7 +158,8 @@ Public Class FrmMain
         If lTipPopUp Then
             ChkPopUp()
         End If
-        ' This runs on every path through Load, including after Application.Exit.
+        ' This runs on every path through Load, including after Application.Exit, when no data
+        ' file is open and it copies nothing.
         SysFunc.LoadSysLogoFile()
         lTipPopUp = False
     End Sub

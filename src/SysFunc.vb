@@ -149,10 +149,10 @@ Module SysFunc
     ''' the result is always True.
     ''' </summary>
     Public Function LoadSysLogoFile() As Boolean
-        TSysValueTable.First()
         If File.Exists(ReturnUserDataPath.ToString & "Logo.Bmp") Then
         End If
         Try
+            TSysValueTable.First()
             TSysValueTable.GetToFile("CompLogo", ReturnUserDataPath.ToString & "Logo.Bmp")
         Catch ex As Exception
         End Try

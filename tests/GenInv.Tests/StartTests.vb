@@ -40,6 +40,34 @@ Public Class StartTests
         main.GMFileExit.PerformClick()
     End Sub
 
+    <Fact>
+    Public Sub ExitOnTheDataFileChoiceEndsTheStartWithoutAnError()
+        If SysVar.VDatabase IsNot Nothing Then DBFOpen.CloseAllFiles()
+        SysVar.iLoginSuccess = False
+        Dim seen As New List(Of String)
+        Dim err As Exception = Nothing
+        ' Application.Exit ends the message loop of its thread, so this start runs on a thread of its own;
+        ' an error in Load reaches the thread's exception handler.
+        Dim caught As Threading.ThreadExceptionEventHandler = Sub(s, e) err = e.Exception
+        Dim t As New Threading.Thread(Sub()
+                                          AddHandler Application.ThreadException, caught
+                                          MsgBoxes.Watch()
+                                          MsgBoxes.OnDialog = Sub(f)
+                                                                  seen.Add(f.GetType.Name)
+                                                                  DirectCast(f, SelVdb).btnExit.PerformClick()
+                                                              End Sub
+                                          Using main As New FrmMain
+                                              main.Show()
+                                          End Using
+                                          RemoveHandler Application.ThreadException, caught
+                                      End Sub)
+        t.SetApartmentState(Threading.ApartmentState.STA)
+        t.Start()
+        t.Join()
+        Assert.Equal({"SelVdb"}, seen.ToArray())
+        Assert.True(err Is Nothing, err?.ToString)
+    End Sub
+
     ''' <summary>Entries that check no rights, or that manage the data file itself.</summary>
     Private Shared ReadOnly Unchecked As String() = {"GMFileOpenExisting", "GMFileCreateNew", "GMFileReIndex",
         "GMFileBackup", "GMFileExit", "GMReportsTableMiscLetterhead", "GMReportsTableMiscFaxCover",
