@@ -24,8 +24,9 @@ Public Class FrmUser
 
     Private Sub FrmUser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         For i As Integer = 0 To 8
-            Controls.Add(New Label With {.Text = aRight(i) & ":", .Location = New Point(408, 192 + 26 * i), .Size = New Size(150, 21), .TextAlign = ContentAlignment.MiddleRight})
-            cboRight(i) = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Location = New Point(562, 192 + 26 * i), .Size = New Size(120, 21)}
+            ' In the column of the designer's labels and boxes, as the form's scaling left them.
+            Controls.Add(New Label With {.Text = aRight(i) & ":", .Location = New Point(Label6.Left, 192 + 26 * i), .Size = New Size(Label6.Width, 21), .TextAlign = ContentAlignment.MiddleRight})
+            cboRight(i) = New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Location = New Point(txtLoginId.Left, 192 + 26 * i), .Size = New Size(120, 21)}
             cboRight(i).Items.AddRange(New Object() {"W - Write", "V - View", "N - None"})
             Controls.Add(cboRight(i))
         Next

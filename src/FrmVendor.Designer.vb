@@ -240,7 +240,7 @@ Partial Class FrmVendor
         '
         'lblProvince
         '
-        Me.lblProvince.Location = New System.Drawing.Point(370, 22)
+        Me.lblProvince.Location = New System.Drawing.Point(420, 22)
         Me.lblProvince.Name = "lblProvince"
         Me.lblProvince.Size = New System.Drawing.Size(100, 18)
         Me.lblProvince.Text = "Province:"
@@ -249,7 +249,7 @@ Partial Class FrmVendor
         'txtProvince
         '
         Me.txtProvince.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtProvince.Location = New System.Drawing.Point(475, 20)
+        Me.txtProvince.Location = New System.Drawing.Point(525, 20)
         Me.txtProvince.MaxLength = 20
         Me.txtProvince.Name = "txtProvince"
         Me.txtProvince.Size = New System.Drawing.Size(200, 21)
@@ -258,7 +258,7 @@ Partial Class FrmVendor
         '
         'lblPostalCode
         '
-        Me.lblPostalCode.Location = New System.Drawing.Point(370, 49)
+        Me.lblPostalCode.Location = New System.Drawing.Point(420, 49)
         Me.lblPostalCode.Name = "lblPostalCode"
         Me.lblPostalCode.Size = New System.Drawing.Size(100, 18)
         Me.lblPostalCode.Text = "Postal Code:"
@@ -267,7 +267,7 @@ Partial Class FrmVendor
         'txtPostalCode
         '
         Me.txtPostalCode.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.txtPostalCode.Location = New System.Drawing.Point(475, 47)
+        Me.txtPostalCode.Location = New System.Drawing.Point(525, 47)
         Me.txtPostalCode.MaxLength = 11
         Me.txtPostalCode.Name = "txtPostalCode"
         Me.txtPostalCode.Size = New System.Drawing.Size(120, 21)
@@ -276,7 +276,7 @@ Partial Class FrmVendor
         '
         'lblPhone
         '
-        Me.lblPhone.Location = New System.Drawing.Point(370, 76)
+        Me.lblPhone.Location = New System.Drawing.Point(420, 76)
         Me.lblPhone.Name = "lblPhone"
         Me.lblPhone.Size = New System.Drawing.Size(100, 18)
         Me.lblPhone.Text = "Phone:"
@@ -284,7 +284,7 @@ Partial Class FrmVendor
         '
         'txtPhone
         '
-        Me.txtPhone.Location = New System.Drawing.Point(475, 74)
+        Me.txtPhone.Location = New System.Drawing.Point(525, 74)
         Me.txtPhone.MaxLength = 14
         Me.txtPhone.Name = "txtPhone"
         Me.txtPhone.Size = New System.Drawing.Size(150, 21)
@@ -293,7 +293,7 @@ Partial Class FrmVendor
         '
         'lblFax
         '
-        Me.lblFax.Location = New System.Drawing.Point(370, 103)
+        Me.lblFax.Location = New System.Drawing.Point(420, 103)
         Me.lblFax.Name = "lblFax"
         Me.lblFax.Size = New System.Drawing.Size(100, 18)
         Me.lblFax.Text = "Fax:"
@@ -301,7 +301,7 @@ Partial Class FrmVendor
         '
         'txtFax
         '
-        Me.txtFax.Location = New System.Drawing.Point(475, 101)
+        Me.txtFax.Location = New System.Drawing.Point(525, 101)
         Me.txtFax.MaxLength = 14
         Me.txtFax.Name = "txtFax"
         Me.txtFax.Size = New System.Drawing.Size(150, 21)
@@ -310,7 +310,7 @@ Partial Class FrmVendor
         '
         'lblCellNo
         '
-        Me.lblCellNo.Location = New System.Drawing.Point(370, 130)
+        Me.lblCellNo.Location = New System.Drawing.Point(420, 130)
         Me.lblCellNo.Name = "lblCellNo"
         Me.lblCellNo.Size = New System.Drawing.Size(100, 18)
         Me.lblCellNo.Text = "Cell No:"
@@ -318,7 +318,7 @@ Partial Class FrmVendor
         '
         'txtCellNo
         '
-        Me.txtCellNo.Location = New System.Drawing.Point(475, 128)
+        Me.txtCellNo.Location = New System.Drawing.Point(525, 128)
         Me.txtCellNo.MaxLength = 14
         Me.txtCellNo.Name = "txtCellNo"
         Me.txtCellNo.Size = New System.Drawing.Size(150, 21)
@@ -327,7 +327,7 @@ Partial Class FrmVendor
         '
         'lblContact
         '
-        Me.lblContact.Location = New System.Drawing.Point(370, 157)
+        Me.lblContact.Location = New System.Drawing.Point(420, 157)
         Me.lblContact.Name = "lblContact"
         Me.lblContact.Size = New System.Drawing.Size(100, 18)
         Me.lblContact.Text = "Contact:"
@@ -335,7 +335,7 @@ Partial Class FrmVendor
         '
         'txtContact
         '
-        Me.txtContact.Location = New System.Drawing.Point(475, 155)
+        Me.txtContact.Location = New System.Drawing.Point(525, 155)
         Me.txtContact.MaxLength = 40
         Me.txtContact.Name = "txtContact"
         Me.txtContact.Size = New System.Drawing.Size(200, 21)

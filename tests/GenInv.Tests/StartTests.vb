@@ -46,8 +46,8 @@ Public Class StartTests
         SysVar.iLoginSuccess = False
         Dim seen As New List(Of String)
         Dim err As Exception = Nothing
-        ' Application.Exit ends the message loop of its thread, so this start runs on a thread of its own;
-        ' an error in Load reaches the thread's exception handler.
+        ' The start as the program runs it, on a thread of its own, whose message loop Application.Exit
+        ' ends; an error in Load reaches the thread's exception handler.
         Dim caught As Threading.ThreadExceptionEventHandler = Sub(s, e) err = e.Exception
         Dim t As New Threading.Thread(Sub()
                                           AddHandler Application.ThreadException, caught
@@ -56,14 +56,12 @@ Public Class StartTests
                                                                   seen.Add(f.GetType.Name)
                                                                   DirectCast(f, SelVdb).btnExit.PerformClick()
                                                               End Sub
-                                          Using main As New FrmMain
-                                              main.Show()
-                                          End Using
+                                          Application.Run(New FrmMain)
                                           RemoveHandler Application.ThreadException, caught
                                       End Sub)
         t.SetApartmentState(Threading.ApartmentState.STA)
         t.Start()
-        t.Join()
+        Assert.True(t.Join(60000), "the program did not end")
         Assert.Equal({"SelVdb"}, seen.ToArray())
         Assert.True(err Is Nothing, err?.ToString)
     End Sub
