@@ -113,7 +113,12 @@ Public Module TestData
 
     ''' <summary>The text of a PDF file, through pdftotext (-layout unless told otherwise).</summary>
     Public Function PdfText(file As String, Optional how As String = "-layout") As String
-        Using p = Process.Start(New ProcessStartInfo("pdftotext", how & " """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Return Output("pdftotext", how & " """ & file & """ -")
+    End Function
+
+    ''' <summary>What a command prints.</summary>
+    Private Function Output(command As String, args As String) As String
+        Using p = Process.Start(New ProcessStartInfo(command, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Return p.StandardOutput.ReadToEnd()
         End Using
     End Function
@@ -144,8 +149,7 @@ Public Module TestData
         ' Waits (a minute at most) for an empty queue and, when asked, a new file.
         Dim wait = Sub(newFile As Boolean)
                        For i = 1 To 240
-                           Dim jobs = Process.Start(New ProcessStartInfo("lpstat", "-o") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
-                           If jobs = "" AndAlso (Not newFile OrElse Directory.GetFiles(folder).Except(before).Any()) Then Return
+                           If Output("lpstat", "-o") = "" AndAlso (Not newFile OrElse Directory.GetFiles(folder).Except(before).Any()) Then Return
                            Threading.Thread.Sleep(250)
                        Next
                    End Sub
