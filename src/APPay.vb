@@ -747,22 +747,22 @@ Public Class APPay
                     If cAmt < dRowAmt Then
                         MsgBox("Amount Entered greater then Amount Outstanding!", 16, "Amount Entered Validation")
                         e.Cancel = True
-                    ElseIf cAmt > nToApply Then
+                    ElseIf cAmt > nToApply + dnAmt Then
                         MsgBox("Amount Entered greater then Amount left to apply!", 16, "Amount Entered Validation")
                         e.Cancel = True
                     Else
-                        nToApply = nToApply - cAmt
-                        nApplied = nApplied + cAmt
+                        nToApply = nToApply - cAmt + dnAmt
+                        nApplied = nApplied + cAmt - dnAmt
                     End If
                 ElseIf cAmt > dRowAmt Then
                     MsgBox("Amount Entered greater then Amount Outstanding!", 16, "Amount Entered Validation")
                     e.Cancel = True
-                ElseIf cAmt > nToApply Then
+                ElseIf cAmt > nToApply + dnAmt Then
                     MsgBox("Amount Entered greater then Amount left to apply!", 16, "Amount Entered Validation")
                     e.Cancel = True
                 Else
-                    nToApply = nToApply - cAmt
-                    nApplied = nApplied + cAmt
+                    nToApply = nToApply - cAmt + dnAmt
+                    nApplied = nApplied + cAmt - dnAmt
                 End If
 
                 cAmt = 0.0

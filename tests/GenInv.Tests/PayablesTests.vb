@@ -157,6 +157,10 @@ Public Class PayablesTests
         TypeInto(f.DbGPay, 1, 4, "260")
         Assert.Contains("greater then Amount Outstanding", MsgBoxes.AllText())
         TypeInto(f.DbGPay, 1, 4, "200")
+        ' An applied amount changed to another gives its old amount back first.
+        TypeInto(f.DbGPay, 1, 4, "150")
+        Assert.Equal("$50.00", f.lblApply.Text)
+        TypeInto(f.DbGPay, 1, 4, "200")
         f.btnPost.PerformClick()
         Assert.Contains("Post Payable Payment Entered?", MsgBoxes.AllText())
         Assert.True(TPayCashTable.Find("PAYTRANS:1", "PAYCASH_PAYTRANS", False, False))
