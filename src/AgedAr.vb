@@ -1331,6 +1331,10 @@ Public Class AgedAr
                         ValidInv = False
                     End If
 
+                    If GetBooleanData(SysVar.TInvoiceTable, "Void") = True Then
+                        ValidInv = False
+                    End If
+
                     If ValidInv = True Then
 
                         CurrInv = GetInt64Data(SysVar.TInvoiceTable, "Invoice")
