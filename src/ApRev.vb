@@ -31,11 +31,11 @@ Public Class ApRev
 
         Dim SearchVOwner As String = Me.txtSchVendor.Text.ToString.Trim.ToUpper
 
-        ' A failed open or query shows the error and tries again. The loop leaves only after the
-        ' grid has been bound.
+        ' A failed open or query shows the error, closes the connection and leaves the grid
+        ' as it was.
         While bOpen = True
+            Dim conPayCash As VistaDBConnection = Nothing
             Try
-                Dim conPayCash As VistaDBConnection
                 Dim aPayCash As VistaDBDataAdapter
                 Dim strSQL As String
 
@@ -58,6 +58,8 @@ Public Class ApRev
                 conPayCash = Nothing
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Paybale Payments Database Connection - SQL Error")
+                If conPayCash IsNot Nothing Then conPayCash.Close()
+                bOpen = False
             End Try
         End While
         SearchVOwner = Nothing
@@ -131,7 +133,8 @@ Public Class ApRev
                     While NotOut = True
                         ' Each pass finds the first remaining detail row of this payment. Deleting
                         ' it lets the next Find reach the next row, and the loop ends when none
-                        ' are left. A row that cannot be locked is found again on the next pass.
+                        ' are left. A row that cannot be locked stops the reversal, leaving the
+                        ' payment and its remaining rows in place.
                         If SysVar.TPayDetTable.Find("PAYTRANS" & ":" & SCash, "PAYDET_PAYTRANS", False, False) Then
 
                             If (DBFOpen.LockRecord(SysVar.TPayDetTable, "Payable Payment Detail Record")) Then
@@ -162,6 +165,16 @@ Public Class ApRev
                                     SysVar.TPayableTable.Post()
                                     SysVar.TPayableTable.Unlock(SysVar.TPayableTable.CurrentRow.RowId)
                                 End If
+                            Else
+                                SysVar.TPayCashTable.Unlock(SysVar.TPayCashTable.CurrentRow.RowId)
+                                Cursor.Current = Cursors.Default
+                                MsgBox("Payable Payment Detail Record locked by Another User. Reversal NOT completed - try again once the lock is released!", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Reverse Payable Payment")
+                                Me.btnReverse.Enabled = True
+                                Me.btnView.Enabled = True
+                                Me.DbGPayCash.Enabled = True
+                                Me.txtSchVendor.Enabled = True
+                                LoadData()
+                                Exit Sub
                             End If
                         Else
                             NotOut = False
