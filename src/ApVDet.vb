@@ -18,12 +18,13 @@ Public Class ApVDet
         CMnt = "SELECT * FROM PayDet Where PAYTRANS = @PayTrans"
         'Open VistaDB database connection for Invoice Payment Detail file
         While bResult = True
+            Dim CNSys As VistaDBConnection = Nothing
+            Dim CmdSys As VistaDBDataAdapter = Nothing
             Try
-                Dim CNSys As VistaDBConnection
                 CNSys = New VistaDBConnection
                 CNSys.ConnectionString = GenInv.DBFOpen.ConStr("R")
                 CNSys.Open()
-                Dim CmdSys As New VistaDBDataAdapter
+                CmdSys = New VistaDBDataAdapter
                 CmdSys.SelectCommand = New VistaDBCommand(CMnt, CNSys)
                 CmdSys.SelectCommand.Parameters.AddWithValue("@PayTrans", nTransNo)
                 Dim CAPays As New DataSet
@@ -39,7 +40,12 @@ Public Class ApVDet
                 CNSys.Close()
                 CNSys = Nothing
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payable Invoice payment Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payable Invoice payment Database Connection - SQL Error") <> MsgBoxResult.Retry Then
+                    bResult = False
+                End If
+            Finally
+                If CmdSys IsNot Nothing Then CmdSys.Dispose()
+                If CNSys IsNot Nothing Then CNSys.Dispose()
             End Try
         End While
         bResult = False
