@@ -88,11 +88,14 @@ Public Class BadDebt
                 ' Puts the shared invoice table back on this invoice after the credit update, so
                 ' callers find it on the edited row.
                 SysVar.TInvoiceTable.Find("INVOICE:" & nInvoice, "INVOICE_INVOICE", False, False)
+                DialogResult = Windows.Forms.DialogResult.OK
             Else
                 MsgBox("Invoice Locked by Another User. CANNOT Save Record.", MsgBoxStyle.Critical, "Mark/Remove Invoice as Bad Debt")
+                DialogResult = Windows.Forms.DialogResult.No
             End If
+        Else
+            DialogResult = Windows.Forms.DialogResult.No
         End If
         Cursor.Current = Cursors.Default
-        DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 End Class
