@@ -142,38 +142,46 @@ Public Class ChgEmp
         btnExit.Enabled = False
         txtFromEmpId.Enabled = False
         txtToEmpId.Enabled = False
-        ' Each UPDATE runs as its own statement; if one throws, the ones before it stay applied
-        ' and the ones after it are skipped.
+        ' The UPDATEs run in one transaction; if one throws, closing the connection rolls back
+        ' the ones before it.
+        Dim cnConnection As New VistaDBConnection
+        Dim oDA As VistaDBDataAdapter = Nothing
         Try
-            Dim cnConnection As New VistaDBConnection
-            Dim oDA As VistaDBDataAdapter
             cnConnection.ConnectionString = ConStr("W")
             cnConnection.Open()
+            Dim oTran As VistaDBTransaction = cnConnection.BeginTransaction()
             'Updating Invoice Table
             oDA = New VistaDBDataAdapter
             oDA.UpdateCommand = New VistaDBCommand("UPDATE INVOICE SET EMPCODE = @ToEmpCode WHERE EMPCODE = @FromEmpCode", cnConnection)
+            oDA.UpdateCommand.Transaction = oTran
             oDA.UpdateCommand.Parameters.AddWithValue("@ToEmpCode", sToString.ToString)
             oDA.UpdateCommand.Parameters.AddWithValue("@FromEmpCode", sFrmString.ToString)
             oDA.UpdateCommand.ExecuteNonQuery()
             'Updating Customer Table
             oDA = New VistaDBDataAdapter
             oDA.UpdateCommand = New VistaDBCommand("UPDATE CUSTOMER SET EMPCODE = @ToEmpCode WHERE EMPCODE = @FromEmpCode", cnConnection)
+            oDA.UpdateCommand.Transaction = oTran
             oDA.UpdateCommand.Parameters.AddWithValue("@ToEmpCode", sToString.ToString)
             oDA.UpdateCommand.Parameters.AddWithValue("@FromEmpCode", sFrmString.ToString)
             oDA.UpdateCommand.ExecuteNonQuery()
             'Updating Employee Table
             oDA = New VistaDBDataAdapter
             oDA.UpdateCommand = New VistaDBCommand("UPDATE EMPLOYEE SET EMPCODE = @ToEmpCode WHERE EMPCODE = @FromEmpCode", cnConnection)
+            oDA.UpdateCommand.Transaction = oTran
             oDA.UpdateCommand.Parameters.AddWithValue("@ToEmpCode", sToString.ToString)
             oDA.UpdateCommand.Parameters.AddWithValue("@FromEmpCode", sFrmString.ToString)
             oDA.UpdateCommand.ExecuteNonQuery()
+            oTran.Commit()
             cnConnection.Close()
             oDA.Dispose()
             cnConnection.Dispose()
+            MsgBox("Employee ID Change Complete", MsgBoxStyle.OkOnly, "Change Employee ID")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Employee Database Connection - SQL Error")
+        Finally
+            If oDA IsNot Nothing Then oDA.Dispose()
+            cnConnection.Dispose()
         End Try
-        MsgBox("Employee ID Change Complete", MsgBoxStyle.OkOnly, "Change Employee ID")
         btnMerge.Enabled = True
         btnExit.Enabled = True
         txtFromEmpId.Enabled = True
