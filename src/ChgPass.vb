@@ -51,6 +51,7 @@ Public Class ChgPass
                         TPassWdTable.Post()
                         TPassWdTable.Unlock(TPassWdTable.CurrentRow.RowId)
                         iPassword = sNewPwd.ToString
+                        Me.DialogResult = Windows.Forms.DialogResult.OK
                     Else
                         MsgBox("User Record Locked by Another User Cannot Update User File!", MsgBoxStyle.Critical, "Change Password")
                     End If
@@ -59,7 +60,6 @@ Public Class ChgPass
                 End If
             End If
         End If
-        Me.DialogResult = Windows.Forms.DialogResult.OK
 
     End Sub
 

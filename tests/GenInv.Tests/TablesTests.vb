@@ -195,9 +195,15 @@ Public Class TablesTests
                        d.txtRetype.Text = "secret"
                        d.btnLogin.PerformClick()
                    End Sub
-        Dialog(New ChgPass, Sub(d) fill(d, "wrong"))
+        Dim afterWrong As DialogResult
+        Dialog(New ChgPass, Sub(d)
+                                fill(d, "wrong")
+                                afterWrong = d.DialogResult
+                                d.btnExit.PerformClick()
+                            End Sub)
         Assert.Contains("Error in User Password", MsgBoxes.AllText())
-        Dialog(New ChgPass, Sub(d) fill(d, "adminsys"))
+        Assert.Equal(DialogResult.None, afterWrong)
+        Assert.Equal(DialogResult.OK, Dialog(New ChgPass, Sub(d) fill(d, "adminsys")))
         Assert.Empty(MsgBoxes.Texts)
         Assert.True(SysVar.TPassWdTable.Find("LOGINID:" & SysFunc.PrepareStr(SysFunc.FillInSpace("ADMINSYS", 10)), "LOGINID", False, False))
         Assert.Equal("SECRET", DBFOpen.GetStrData(SysVar.TPassWdTable, "Password").Trim)
