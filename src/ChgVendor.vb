@@ -132,19 +132,24 @@ Public Class ChgVendor
             txtFromVendor.Enabled = False
             txtToVendor.Enabled = False
 
-            Dim vcon As VistaDBConnection
+            Dim vcon As VistaDBConnection = Nothing
+            Dim vcmd As VistaDBDataAdapter = Nothing
+            Dim vtran As VistaDBTransaction = Nothing
+            Dim Changed As Boolean = False
             Try
 
                 vcon = New VistaDBConnection
                 vcon.ConnectionString = ConStr("W")
                 vcon.Open()
-                Dim vcmd As New VistaDBDataAdapter
+                vcmd = New VistaDBDataAdapter
+                vtran = vcon.BeginTransaction()
 
-                ' PAYABLE and PAYCASH are renamed before the VENDOR row, and each UPDATE runs on
-                ' its own. If a later statement throws, the earlier ones stay applied.
+                ' PAYABLE and PAYCASH are renamed before the VENDOR row, and all UPDATEs run in
+                ' one transaction. If a later statement throws, the earlier ones are rolled back.
                 vcmd.UpdateCommand = New VistaDBCommand("UPDATE PAYABLE " & _
                         "SET VENDOR = @ToVendor" & _
                         " WHERE VENDOR = @FromVendor", vcon)
+                vcmd.UpdateCommand.Transaction = vtran
                 vcmd.UpdateCommand.Parameters.AddWithValue("@ToVendor", UpperTo.ToString)
                 vcmd.UpdateCommand.Parameters.AddWithValue("@FromVendor", UpperFrom.ToString)
                 vcmd.UpdateCommand.ExecuteNonQuery()
@@ -152,6 +157,7 @@ Public Class ChgVendor
                 vcmd.UpdateCommand = New VistaDBCommand("UPDATE PAYCASH " & _
                         "SET VENDOR = @ToVendor" & _
                         " WHERE VENDOR = @FromVendor", vcon)
+                vcmd.UpdateCommand.Transaction = vtran
                 vcmd.UpdateCommand.Parameters.AddWithValue("@ToVendor", UpperTo.ToString)
                 vcmd.UpdateCommand.Parameters.AddWithValue("@FromVendor", UpperFrom.ToString)
                 vcmd.UpdateCommand.ExecuteNonQuery()
@@ -161,22 +167,35 @@ Public Class ChgVendor
                 vcmd.UpdateCommand = New VistaDBCommand("UPDATE VENDOR " & _
                         "SET VENDOR = @ToVendor" & _
                         " WHERE VENDOR = @FromVendor", vcon)
+                vcmd.UpdateCommand.Transaction = vtran
                 vcmd.UpdateCommand.Parameters.AddWithValue("@ToVendor", UpperTo.ToString)
                 vcmd.UpdateCommand.Parameters.AddWithValue("@FromVendor", UpperFrom.ToString)
                 vcmd.UpdateCommand.ExecuteNonQuery()
 
+                vtran.Commit()
+                vtran = Nothing
+                Changed = True
                 vcon.Close()
                 vcmd.Dispose()
                 vcon.Dispose()
             Catch ex As Exception
+                If vtran IsNot Nothing Then
+                    Try
+                        vtran.Rollback()
+                    Catch
+                    End Try
+                End If
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
+            Finally
+                If vcmd IsNot Nothing Then vcmd.Dispose()
+                If vcon IsNot Nothing Then vcon.Dispose()
             End Try
 
             UpperFrom = Nothing
             UpperTo = Nothing
             vcon = Nothing
 
-            MsgBox("Vendor Code Change Complete", MsgBoxStyle.OkOnly, "Change Vendor Code")
+            If Changed Then MsgBox("Vendor Code Change Complete", MsgBoxStyle.OkOnly, "Change Vendor Code")
             ' This re-enables the controls on both the success path and the error path.
             btnMerge.Enabled = True
             btnExit.Enabled = True

@@ -43,6 +43,7 @@ Namespace VistaDB.Provider
     Public Class VistaDBConnection
         Implements IDisposable
         Friend File As DataFile
+        Friend Pending As VistaDBTransaction
         Public Property ConnectionString As String
 
         Public Sub Open()
@@ -52,7 +53,14 @@ Namespace VistaDB.Provider
             File = DataFile.Open(CStr(b("Data Source")), CStr(mode) = VistaDBDatabaseOpenMode.ExclusiveReadWrite.ToString)
         End Sub
 
+        ''' <summary>SQL on this connection joins the transaction until Commit or Rollback; Close rolls back one still open.</summary>
+        Public Function BeginTransaction() As VistaDBTransaction
+            Pending = New VistaDBTransaction(Me)
+            Return Pending
+        End Function
+
         Public Sub Close()
+            If Pending IsNot Nothing Then Pending.Rollback()
             If File IsNot Nothing Then File.Release()
             File = Nothing
         End Sub
@@ -63,6 +71,26 @@ Namespace VistaDB.Provider
 
         ''' <summary>Nothing is pooled: Close already releases the file.</summary>
         Public Shared Sub ClearAllPools()
+        End Sub
+    End Class
+
+    Public Class VistaDBTransaction
+        Private ReadOnly Connection As VistaDBConnection
+
+        Friend Sub New(connection As VistaDBConnection)
+            Me.Connection = connection
+            connection.File.Exec("BEGIN")
+        End Sub
+
+        Public Sub Commit()
+            Connection.File.Exec("COMMIT")
+            Connection.Pending = Nothing
+        End Sub
+
+        Public Sub Rollback()
+            Connection.File.Exec("ROLLBACK")
+            Connection.File.Invalidate()
+            Connection.Pending = Nothing
         End Sub
     End Class
 
@@ -77,6 +105,7 @@ Namespace VistaDB.Provider
     Public Class VistaDBCommand
         Public Property CommandText As String
         Public Property Connection As VistaDBConnection
+        Public Property Transaction As VistaDBTransaction
         Public ReadOnly Property Parameters As New VistaDBParameterCollection
 
         Public Sub New()
