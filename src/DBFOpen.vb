@@ -90,10 +90,9 @@ Module DBFOpen
         Try
             tTable.Lock(tTable.CurrentRow.RowId)
         Catch ex As VistaDB.Diagnostic.VistaDBException
-            ' Only error 164 sets the result to False and shows a message. Any other VistaDB error
-            ' is ignored and the result stays True.
+            ' Any VistaDB error sets the result to False. Only error 164 shows a message.
+            ReturnValue = False
             If ex.ErrorId = 164 Then
-                ReturnValue = False
                 MsgBox(ex.Message & " Lock failed", MsgBoxStyle.Critical, "Record lock failed")
             End If
         End Try
