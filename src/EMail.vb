@@ -105,14 +105,17 @@ Public Class EMail
                     Dim sMsg As String = ""
                     sMsg = Me.txtFrom.Text.ToString.Trim
                     Dim mailMsg As System.Net.Mail.MailMessage = New System.Net.Mail.MailMessage()
-                    Dim attachment As System.Net.Mail.Attachment = New System.Net.Mail.Attachment(Me.txtAttach.Text.ToString.Trim)
+                    Dim attachment As System.Net.Mail.Attachment = Nothing
                     Dim mailClient As System.Net.Mail.SmtpClient = New System.Net.Mail.SmtpClient()
                     ' Create the msg object to be sent
-                    Dim fromAddress As System.Net.Mail.MailAddress = New System.Net.Mail.MailAddress(sMsg.ToString)
+                    Dim fromAddress As System.Net.Mail.MailAddress = Nothing
                     Dim nPos As Integer = 0
                     Dim lCont As Boolean = True
                     Dim cCompare As String = Me.txtCc1.Text.ToString.Trim & Space(10)
                     Dim sMailItem As String = ""
+                    Try
+                    attachment = New System.Net.Mail.Attachment(Me.txtAttach.Text.ToString.Trim)
+                    fromAddress = New System.Net.Mail.MailAddress(sMsg.ToString)
                     mailClient.Host = cServer.ToString.Trim
                     mailClient.Port = nPort
                     With mailMsg
@@ -172,10 +175,17 @@ Public Class EMail
                     Catch ex As Exception
                         MsgBox("There was an error sending the message: " & ex.ToString)
                     End Try
+                    Catch ex As Exception
+                        MsgBox("There was an error sending the message: " & ex.ToString)
+                    Finally
+                        mailMsg.Dispose()
+                        If attachment IsNot Nothing Then attachment.Dispose()
+                        mailClient.Dispose()
+                    End Try
                     mailMsg = Nothing
                     cServer = Nothing
                     sMsg = Nothing
-                    attachment.Dispose()
+                    attachment = Nothing
                     mailClient = Nothing
                     fromAddress = Nothing
                     nPos = Nothing
