@@ -40,7 +40,7 @@ Public Class Envelope
         If cWhich = "CUSTOMER" Then
             If lM = True Then
                 dvInv = New DataView
-                dvInv = dsInv.Tables("INVOICE").DefaultView
+                dvInv = New DataView(dsInv.Tables("INVOICE"), dsInv.Tables("INVOICE").DefaultView.RowFilter, dsInv.Tables("INVOICE").DefaultView.Sort, dsInv.Tables("INVOICE").DefaultView.RowStateFilter)
             End If
 
         End If
@@ -78,8 +78,13 @@ Public Class Envelope
         TSysValueTable.First()
         LoadSysLogoFile()
         logoFile = New FileStream(PFileName.ToString + "Logo.Bmp", FileMode.Open, FileAccess.Read)
-        Me.PBox.Image = Image.FromStream(logoFile)
-        logoFile.Close()
+        Try
+            Using logoImage As Image = Image.FromStream(logoFile)
+                Me.PBox.Image = New Bitmap(logoImage)
+            End Using
+        Finally
+            logoFile.Close()
+        End Try
         logoFile = Nothing
 
         PFileName = Nothing
@@ -128,7 +133,6 @@ Public Class Envelope
             Me.C1RepEnv.Load(Application.StartupPath & "\ENV.XML", "XMAS")
         End If
 
-        rptEnv = New C1.C1Report.C1Report
         ' rptEnv refers to the form's C1RepEnv, so field changes apply to the report that was just
         ' loaded.
         rptEnv = Me.C1RepEnv
