@@ -6,17 +6,18 @@ Partial Public Class FrmApType
 
     Private Sub OpenDatabases()
         Dim lPass As Boolean = True
-        Dim ApCon As VistaDBConnection
+        Dim ApCon As VistaDBConnection = Nothing
+        Dim APDA As VistaDBDataAdapter = Nothing
         Dim Ap As New DataSet()
-        ' Retries until the fill and bind succeed: after any error the message is shown and
-        ' the whole open is repeated, so the form cannot carry on with an unbound grid.
+        ' Retries until the fill and bind succeed or the user cancels: after any error the message
+        ' is shown and Retry repeats the whole open.
         While lPass
             Try                ' Open Payable Type Table
                 ApCon = New VistaDBConnection
                 ApCon.ConnectionString = DBFOpen.ConStr("R")
                 ApCon.Open()
                 Dim APSQLCmd As New VistaDBCommand("SELECT * FROM APTYPE ORDER BY APCODE", ApCon)
-                Dim APDA As New VistaDBDataAdapter With {
+                APDA = New VistaDBDataAdapter With {
                     .SelectCommand = APSQLCmd}
                 APDA.Fill(Ap, "APTYPE")
                 ' The True keeps the grid's existing column layout when the fresh DataSet is
@@ -27,8 +28,12 @@ Partial Public Class FrmApType
                 ApCon.Close()
                 ApCon = Nothing
             Catch Ex As Exception
+                If APDA IsNot Nothing Then APDA.Dispose()
+                APDA = Nothing
+                If ApCon IsNot Nothing Then ApCon.Dispose()
+                ApCon = Nothing
                 Dim ErrorMessage As String = Ex.Message
-                MsgBox(ErrorMessage, MsgBoxStyle.Critical, "Payables Type Database Connection - SQL Error")
+                If MsgBox(ErrorMessage, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then lPass = False
             End Try
         End While
         lPass = False
