@@ -43,7 +43,8 @@ Public Class FrmCust
         ' comparison are both case-insensitive.
         cCriteria = cSearch.ToString.Trim.ToUpper
         ' Each pass opens a fresh connection and runs the query; after an error the message is
-        ' shown and the whole pass repeats, and only a successful fill and bind ends the loop.
+        ' shown and the whole pass repeats, and only a successful fill and bind, or choosing Cancel
+        ' on the error message, ends the loop.
         Do While lLoop = True
             Try
                 con = New VistaDBConnection()
@@ -83,7 +84,14 @@ Public Class FrmCust
                 da = Nothing
 
             Catch oExcept As System.Exception
-                MsgBox(oExcept.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If MsgBox(oExcept.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lLoop = False
+                End If
+            Finally
+                If con IsNot Nothing Then
+                    con.Close()
+                    con = Nothing
+                End If
             End Try
         Loop
         cCriteria = Nothing
@@ -122,8 +130,9 @@ Public Class FrmCust
     End Sub
     'Direct To Next Control when press Enter key
     Private Sub FrmCust_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        ' KeyPreview is on, so the form sees Enter before its controls and turns it into a Tab.
-        If e.KeyCode = Keys.Enter Then
+        ' KeyPreview is on, so the form sees Enter before its controls and, outside the grid,
+        ' turns it into a Tab.
+        If e.KeyCode = Keys.Enter AndAlso Not DbGCust.ContainsFocus Then
             e.Handled = True
             SendKeys.Send("{Tab}")
         End If

@@ -69,6 +69,24 @@ Public Class CustomerTests
     End Sub
 
     <Fact>
+    Public Sub CancelOnTheListsDatabaseErrorEndsTheRetries()
+        TestData.NewDataFile()
+        Dim cName = SysVar.iDataFileName
+        SysVar.iDataFileName = "MISSING.VDB5"
+        ' Should the retries go on, the file comes back after the third error, so the test ends.
+        Dim t As New Timer With {.Interval = 50, .Enabled = True}
+        AddHandler t.Tick, Sub() If MsgBoxes.Texts.Count >= 3 Then SysVar.iDataFileName = cName
+        MsgBoxes.Watch()
+        MsgBoxes.Answers.Enqueue(DialogResult.Cancel)
+        Dim f As New FrmCust
+        f.Show()
+        t.Dispose()
+        SysVar.iDataFileName = cName
+        Assert.Single(MsgBoxes.Texts)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub CustomersAreAddedWithDefaultsEditedAndViewed()
         TestData.NewDataFile()
         TSysValueTable.First()
