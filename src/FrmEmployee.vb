@@ -14,17 +14,19 @@ Public Class FrmEmployee
 
         cCode = cSearch.ToString.Trim.ToUpper
 
-        ' The whole connect-and-fill repeats after each error message and stops only once the grid
-        ' has been bound.
+        ' The whole connect-and-fill repeats after each error message when Retry is chosen, and
+        ' stops once the grid has been bound or Cancel is chosen.
         While lOkay
+            Dim Connection As VistaDBConnection = Nothing
+            Dim VistaDs As VistaDBDataAdapter = Nothing
             Try
                 'Create the Connection Object
-                Dim Connection As New VistaDBConnection()
+                Connection = New VistaDBConnection()
                 Connection.ConnectionString = DBFOpen.ConStr("R")
                 Connection.Open()
 
                 'Create the Adapter Object
-                Dim VistaDs As New VistaDBDataAdapter()
+                VistaDs = New VistaDBDataAdapter()
                 'Create the Select command object
                 If cCode.ToString.Trim.Length > 0 Then
                     ' The trailing % turns LIKE into a prefix match, so "SM" becomes "SM%" and
@@ -58,7 +60,9 @@ Public Class FrmEmployee
                 Connection = Nothing
                 VistaDs = Nothing
             Catch oExcept As Exception
-                MsgBox(oExcept.Message, MsgBoxStyle.Critical, "Employee Database Connection - SQL Error")
+                If VistaDs IsNot Nothing Then VistaDs.Dispose()
+                If Connection IsNot Nothing Then Connection.Dispose()
+                If MsgBox(oExcept.Message, MsgBoxStyle.RetryCancel Or MsgBoxStyle.Critical, "Employee Database Connection - SQL Error") = MsgBoxResult.Cancel Then lOkay = False
             End Try
         End While
         cCode = Nothing
