@@ -1530,7 +1530,7 @@ Partial Public Class FrmInv
         Me.lblPaid.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblPaid.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblPaid.ForeColor = System.Drawing.Color.MidnightBlue
-        Me.CNetHelpProvider.SetHelpKeyword(Me.lblPaid, "GenInv_Form_FrmInv.htm#FrmInv_lblBadDebt")
+        Me.CNetHelpProvider.SetHelpKeyword(Me.lblPaid, "GenInv_Form_FrmInv.htm#FrmInv_lblPaid")
         Me.CNetHelpProvider.SetHelpNavigator(Me.lblPaid, System.Windows.Forms.HelpNavigator.Topic)
         Me.lblPaid.Location = New System.Drawing.Point(813, 654)
         Me.lblPaid.Name = "lblPaid"
