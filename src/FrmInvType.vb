@@ -11,11 +11,11 @@ Public Class FrmInvType
     Private Sub OpenDatabases()
 
         Dim lRetry As Boolean = True
-        Dim TInvTypeTable As VistaDB.Provider.VistaDBConnection
+        Dim TInvTypeTable As VistaDB.Provider.VistaDBConnection = Nothing
         Dim tempds As New DataSet
 
-        ' The loop ends only after the fill and binding succeed. Each failure shows the error and
-        ' tries again.
+        ' The loop ends after the fill and binding succeed or the user cancels. Each failure shows
+        ' the error and asks whether to try again.
         Do While lRetry = True
             Try
                 TInvTypeTable = New VistaDB.Provider.VistaDBConnection
@@ -38,7 +38,14 @@ Public Class FrmInvType
                 TInvTypeTable = Nothing
 
             Catch Ex As Exception
-                MsgBox(Ex.Message, MsgBoxStyle.Critical, "Invoice Detail Type Database Connection - SQL Error")
+                If MsgBox(Ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Detail Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                End If
+            Finally
+                If TInvTypeTable IsNot Nothing Then
+                    TInvTypeTable.Dispose()
+                    TInvTypeTable = Nothing
+                End If
             End Try
         Loop
         lRetry = False
@@ -70,9 +77,9 @@ Public Class FrmInvType
 
 
     Private Sub FrmInvType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGInvType.ContainsFocus Then
             e.Handled = True
-            ' KeyPreview is on, so Enter moves focus to the next control as Tab would.
+            ' KeyPreview is on, so outside the grid Enter moves focus to the next control as Tab would.
             SendKeys.Send("{Tab}")
         End If
     End Sub

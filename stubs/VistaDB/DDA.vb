@@ -577,7 +577,8 @@ Namespace VistaDB.DDA
             Walk()
             Pending.Clear()
             Inserting = False
-            If CurId <> 0 Then File.DeleteRow(Data(), CurId)
+            ' A deleted row's lock goes with it; the Unlock that follows is on the next row.
+            If CurId <> 0 Then File.Unlock(Name, CurId, Me) : File.DeleteRow(Data(), CurId)
         End Sub
 
         Public Sub Lock(rowId As Long) Implements IVistaDBTable.Lock
