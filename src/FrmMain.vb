@@ -349,10 +349,9 @@ Public Class FrmMain
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         iODPath = New NewSet
         If iODPath.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            ' cSavedPath is replaced by the path GetDataPath reads back from Path.Txt in that
-            ' folder. This may be "" if no such file exists there. The comparison below uses this
-            ' value.
-            cSavedPath = GetDataPath(cSavedPath.ToString)
+            ' GetDataPath reads Path.Txt from the user data folder again, so the globals hold the
+            ' new selection. cSavedPath keeps the old path for the comparison below.
+            GetDataPath(SysFunc.ReturnUserDataPath.ToString)
             If cSavedPath.ToString <> SysVar.iDataFilePath.ToString.Trim.ToUpper Or cSavedFile.ToString <> SysVar.iDataFileName.ToString.Trim.ToUpper Then
                 If DBFOpen.OpenAllDbf Then
                     Dim OnLoad As New LoginForm
@@ -462,7 +461,7 @@ Public Class FrmMain
     End Sub
     Private Sub GMSystemGridSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GMSystemGridSet.Click
         ' Only the current user's layout rows are removed. Find is run again from the start after
-        ' each delete, until no row for the user remains.
+        ' each delete, until no row for the user remains or a row cannot be locked.
         If MsgBox("Reset all Grid Layout to Default Settings?", MsgBoxStyle.YesNo, "Reset Grid Layout") = MsgBoxResult.Yes Then
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             Dim lAllSet As Boolean = True
@@ -475,6 +474,8 @@ Public Class FrmMain
                         SysVar.TGrLayOutTable.Delete()
                         SysVar.TGrLayOutTable.Post()
                         SysVar.TGrLayOutTable.Unlock(SysVar.TGrLayOutTable.CurrentRow.RowId)
+                    Else
+                        lAllSet = False
                     End If
                 Else
                     lAllSet = False
