@@ -9,12 +9,12 @@ Public Class FrmPayType
 #Region "Open Databases"
     Private Sub OpenDatabases()
         Dim lTryAgain As Boolean = True
-        Dim conA2k As VistaDBConnection
+        Dim conA2k As VistaDBConnection = Nothing
         Dim dtsAP As DataSet = New DataSet
         Dim sdaAP As VistaDBDataAdapter
 
-        ' Retry until the table is read and bound. Any error shows its message and starts the
-        ' whole open again, so the form never goes on with an unbound grid.
+        ' Retry until the table is read and bound or the user cancels. Any error shows its message
+        ' and lets the user start the whole open again or go on without a bound grid.
         Do While lTryAgain
             Try
                 conA2k = New VistaDBConnection
@@ -36,7 +36,14 @@ Public Class FrmPayType
                 conA2k.Close()
                 conA2k = Nothing
             Catch mye As Exception
-                MsgBox(mye.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If conA2k IsNot Nothing Then
+                    conA2k.Close()
+                    conA2k.Dispose()
+                    conA2k = Nothing
+                End If
+                If MsgBox(mye.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") <> MsgBoxResult.Retry Then
+                    lTryAgain = False
+                End If
             End Try
         Loop
         lTryAgain = False
@@ -67,10 +74,10 @@ Public Class FrmPayType
 #Region "Form Key Down"
     Private Sub FrmPayType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPType.ContainsFocus Then
             e.Handled = True
-            ' KeyPreview is on, so Enter anywhere on the form is turned into Tab and moves focus
-            ' to the next control.
+            ' KeyPreview is on, so Enter anywhere on the form but the grid is turned into Tab and
+            ' moves focus to the next control.
             SendKeys.Send("{Tab}")
         End If
 
