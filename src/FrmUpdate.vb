@@ -66,7 +66,7 @@ Public Class FrmUpdate
         ' creates, so calling it first, or calling it alone, gives different signs.
         SecUpdate()
 
-        btnUpGrade.Enabled = True
+        btnUpGrade.Enabled = False
         BtnExit.Enabled = True
 
     End Sub
@@ -118,7 +118,7 @@ Public Class FrmUpdate
 
     Private Sub UpdateDataFiles()
 
-        Dim zPrinted As Integer = 1
+        Dim zPrinted As Integer = 0
         Dim zInvDetId As Long = 1
         Dim zInvoice As Long = 0
         Dim zSubTot As Double = 0
@@ -130,8 +130,8 @@ Public Class FrmUpdate
         Dim zTransNo As Long = 0
         Dim zDo As Integer = 1
 
-        ' Both buttons stay disabled until the click handler re-enables them after SecUpdate, so
-        ' the upgrade cannot be started twice while it runs.
+        ' Both buttons are disabled here. The click handler re-enables only the exit button after
+        ' SecUpdate, so the upgrade cannot be started twice.
         btnUpGrade.Enabled = False
         BtnExit.Enabled = False
 
@@ -170,6 +170,7 @@ Public Class FrmUpdate
             '***********************************
             'Receipts Transaction File file update 
             '***********************************
+            zPrinted = 0
             SysVar.TReceiptsTable.ActiveIndex = "RECEIPTS_TRANSNO"
             SysVar.TReceiptsTable.First()
 
@@ -342,7 +343,9 @@ Public Class FrmUpdate
                     SysVar.TTransTable.PutString("Cust_ID", DBFOpen.GetStrData(SysVar.TInvoiceTable, "Cust_Id").ToString.Trim)
                     SysVar.TTransTable.PutInt64("TransNo", zTransNo)
                     SysVar.TTransTable.PutString("TransType", "I")
-                    SysVar.TTransTable.PutDateTime("TransDate", SysVar.TInvoiceTable.Get("InvDate").Value)
+                    If Not SysVar.TInvoiceTable.Get("InvDate").IsNull Then
+                        SysVar.TTransTable.PutDateTime("TransDate", SysVar.TInvoiceTable.Get("InvDate").Value)
+                    End If
                     SysVar.TTransTable.PutInt64("Invoice", zInvoice)
                     SysVar.TTransTable.PutDouble("Amount", zSubTot)
                     SysVar.TTransTable.PutDouble("Gst", zGst)
@@ -362,7 +365,9 @@ Public Class FrmUpdate
                     SysVar.TOffSetTable.PutString("Cust_ID", DBFOpen.GetStrData(SysVar.TInvoiceTable, "Cust_Id").ToString.Trim)
                     SysVar.TOffSetTable.PutInt64("TransNo", zTransNo)
                     SysVar.TOffSetTable.PutString("TransType", "I")
-                    SysVar.TOffSetTable.PutDateTime("TransDate", SysVar.TInvoiceTable.Get("InvDate").Value)
+                    If Not SysVar.TInvoiceTable.Get("InvDate").IsNull Then
+                        SysVar.TOffSetTable.PutDateTime("TransDate", SysVar.TInvoiceTable.Get("InvDate").Value)
+                    End If
                     SysVar.TOffSetTable.PutInt64("Invoice", zInvoice)
                     ' All offset rows share the trans row's TransNo and carry negated amounts. For
                     ' example, SubTot 100, GST 5 and PST 7 give offsets INV -100, GST -5 and PST
@@ -380,7 +385,9 @@ Public Class FrmUpdate
                         SysVar.TOffSetTable.PutString("Cust_ID", DBFOpen.GetStrData(SysVar.TInvoiceTable, "Cust_Id").ToString.Trim)
                         SysVar.TOffSetTable.PutInt64("TransNo", zTransNo)
                         SysVar.TOffSetTable.PutString("TransType", "I")
-                        SysVar.TOffSetTable.PutDateTime("TransDate", SysVar.TInvoiceTable.Get("InvDate").Value)
+                        If Not SysVar.TInvoiceTable.Get("InvDate").IsNull Then
+                            SysVar.TOffSetTable.PutDateTime("TransDate", SysVar.TInvoiceTable.Get("InvDate").Value)
+                        End If
                         SysVar.TOffSetTable.PutInt64("Invoice", zInvoice)
                         SysVar.TOffSetTable.PutDouble("Amount", CDec(zGst * -1))
                         SysVar.TOffSetTable.PutBoolean("Posted", False)
@@ -396,7 +403,9 @@ Public Class FrmUpdate
                         SysVar.TOffSetTable.PutString("Cust_ID", DBFOpen.GetStrData(SysVar.TInvoiceTable, "Cust_Id").ToString.Trim)
                         SysVar.TOffSetTable.PutInt64("TransNo", zTransNo)
                         SysVar.TOffSetTable.PutString("TransType", "I")
-                        SysVar.TOffSetTable.PutDateTime("TransDate", SysVar.TInvoiceTable.Get("InvDate").Value)
+                        If Not SysVar.TInvoiceTable.Get("InvDate").IsNull Then
+                            SysVar.TOffSetTable.PutDateTime("TransDate", SysVar.TInvoiceTable.Get("InvDate").Value)
+                        End If
                         SysVar.TOffSetTable.PutInt64("Invoice", zInvoice)
                         SysVar.TOffSetTable.PutDouble("Amount", CDec(zPst * -1))
                         SysVar.TOffSetTable.PutBoolean("Posted", False)
@@ -412,7 +421,9 @@ Public Class FrmUpdate
                         SysVar.TOffSetTable.PutString("Cust_ID", DBFOpen.GetStrData(SysVar.TInvoiceTable, "Cust_Id").ToString.Trim)
                         SysVar.TOffSetTable.PutInt64("TransNo", zTransNo)
                         SysVar.TOffSetTable.PutString("TransType", "I")
-                        SysVar.TOffSetTable.PutDateTime("TransDate", SysVar.TInvoiceTable.Get("InvDate").Value)
+                        If Not SysVar.TInvoiceTable.Get("InvDate").IsNull Then
+                            SysVar.TOffSetTable.PutDateTime("TransDate", SysVar.TInvoiceTable.Get("InvDate").Value)
+                        End If
                         SysVar.TOffSetTable.PutInt64("Invoice", zInvoice)
                         SysVar.TOffSetTable.PutDouble("Amount", CDec(zOtherTax * -1))
                         SysVar.TOffSetTable.PutBoolean("Posted", False)

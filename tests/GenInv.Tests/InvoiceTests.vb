@@ -499,6 +499,9 @@ Public Class InvoiceTests
         Assert.Equal({"I 105", "P -40"}, Sql("SELECT TRANSTYPE, TOTAL FROM TRANS WHERE INVOICE = @v", 9))
         Assert.Equal({"GST -5", "INV -100", "PAY 40"}, Sql("SELECT LINETYPE, AMOUNT FROM OFFSET WHERE INVOICE = @v", 9))
         Assert.Equal("CLOSED", Inv(9, "InvStat").ToString.Trim)
+        ' A second press neither posts again nor turns the payments back.
+        f.btnUpGrade.PerformClick()
+        Assert.Equal({"I 105", "P -40"}, Sql("SELECT TRANSTYPE, TOTAL FROM TRANS WHERE INVOICE = @v", 9))
         f.Close()
     End Sub
 End Class
