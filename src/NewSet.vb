@@ -43,6 +43,7 @@ Public Class NewSet
                 Me.txtPath.Text = cDataPath.ToString
             End If
         Catch ex As Exception
+            FileClose(1)
             MsgBox("Cannot Find System Data File Path:" + ex.ToString, MsgBoxStyle.Critical, "Set Data File Path")
         End Try
         ' Returns the path even when the folder is missing. Only an empty first field in Path.Txt
@@ -70,7 +71,7 @@ Public Class NewSet
         End If
 
         ' This local shadows the field and receives the data folder from GetDataPath.
-        cSysPath = GetDataPath(cPath.ToString)
+        cSysPath = GetDataPath(Me.cSysPath.ToString)
 
         ' An empty result falls back to the user's Personal folder plus VSIDATA.
         If cSysPath.ToString.Trim.Length = 0 Then
