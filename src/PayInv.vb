@@ -332,7 +332,7 @@ Public Class PayInv
                     If nInvBal > 0 And nInvBal <= 0.01 Then
                         nInvBal = 0
                     End If
-                    If nInvBal < 0 And nInvBal >= -0.1 Then
+                    If nInvBal < 0 And nInvBal >= -0.01 Then
                         nInvBal = 0
                     End If
 
@@ -1110,6 +1110,10 @@ Public Class PayInv
                                 nApplied += nPayAmt
                             End If
                         End If
+                    End If
+                    If e.Cancel Then
+                        nToApply -= Val(e.OldValue)
+                        nApplied += Val(e.OldValue)
                     End If
                     nPayAmt = Nothing
                     nBalAmt = Nothing
