@@ -313,12 +313,12 @@ Public Class PrCustSales
                         CustIdCmp = ""
                         If SysVar.TCustomerTable.Find("CUST_ID:" & PrepareStr(CurCustId.ToString), "CUSTOMER_CUSTID", False, False) = True Then
                             CustIdCmp = GetStrData(SysVar.TCustomerTable, "Company").ToString.Trim & "  " & CurCustId.ToString.Trim
+                            If GetStrData(SysVar.TCustomerTable, "Contact").ToString.Trim.Length > 0 Then
+                                CustIdCmp = CustIdCmp.ToString & "   " & GetStrData(SysVar.TCustomerTable, "Contact").ToString.Trim
+                            End If
+                            CustIdCmp = CustIdCmp.ToString & "   TELEPHONE: " & ReturnPhoneFormat(GetStrData(SysVar.TCustomerTable, "Phone").ToString) & "   FAX: " & ReturnPhoneFormat(GetStrData(SysVar.TCustomerTable, "Fax").ToString) & _
+                                "   CELL: " & ReturnPhoneFormat(GetStrData(SysVar.TCustomerTable, "CellNo").ToString)
                         End If
-                        If GetStrData(SysVar.TCustomerTable, "Contact").ToString.Trim.Length > 0 Then
-                            CustIdCmp = CustIdCmp.ToString & "   " & GetStrData(SysVar.TCustomerTable, "Contact").ToString.Trim
-                        End If
-                        CustIdCmp = CustIdCmp.ToString & "   TELEPHONE: " & ReturnPhoneFormat(GetStrData(SysVar.TCustomerTable, "Phone").ToString) & "   FAX: " & ReturnPhoneFormat(GetStrData(SysVar.TCustomerTable, "Fax").ToString) & _
-                            "   CELL: " & ReturnPhoneFormat(GetStrData(SysVar.TCustomerTable, "CellNo").ToString)
                         prTable.Cells(TempLine, 0).Text = CustIdCmp.ToString
                         TempLine = TempLine + 1
                     End If
@@ -415,7 +415,7 @@ Public Class PrCustSales
         ' Grand totals are printed only for the all-customer report, where they are the sum of the
         ' rounded customer subtotals.
         If CustCode.ToString.Trim.Length = 0 Then
-            prTable.Cells(TempLine, 0).SpanCols = 11
+            prTable.Cells(TempLine, 0).SpanCols = 8
             TempLine = TempLine + 1
             prTable.Rows(TempLine).Style.Font = New Font("TIMES NEW ROMAN", 8, FontStyle.Bold)
             prTable.Cells(TempLine, 0).SpanCols = 2
