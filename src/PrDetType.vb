@@ -301,7 +301,7 @@ Public Class PrDetType
                 End If
 
                 ''''Start Date
-                If SysVar.TInvDetTable.Get("InvDate").IsNull Then
+                If SysVar.TInvDetTable.Get("WorkDate").IsNull Then
                     hTable.Cells(tRowCnt, 0).Text = " "
                 Else
                     hTable.Cells(tRowCnt, 0).Text = Format(SysVar.TInvDetTable.Get("WorkDate").Value, "MMM dd, yyyy")
