@@ -6,6 +6,7 @@ Public Class PrInvoice
     Private cWhich As String
     Private dvInv As DataView
     Private nTotLine As Integer
+    Private imgLogo As Image
 
     Public Sub New()
         MyBase.New()
@@ -80,6 +81,7 @@ Public Class PrInvoice
         Pdoc.PageLayout.PageSettings.BottomMargin = ".35in"
         Pdoc.Style.FontName = "Times New Roman"
         Pdoc.Style.TextColor = Color.Blue
+        cWhich = ""
         ' The checks run accounting, office, then customer, so the last checked box wins: customer
         ' beats office, which beats accounting. This only names the copy for the header and footer
         ' set before StartDoc; each copy below sets its own.
@@ -268,6 +270,10 @@ Public Class PrInvoice
             dvInv.Dispose()
         End If
         Pdoc.Dispose()
+        If imgLogo IsNot Nothing Then
+            imgLogo.Dispose()
+            imgLogo = Nothing
+        End If
         nInvoice = 0
         lNotes = Nothing
         cStat = Nothing
@@ -763,6 +769,7 @@ retLine:
         '1-6 address line items
         rCust.Cells(1, 0).Text = mAddr(1).ToString & vbCrLf & mAddr(2).ToString & vbCrLf & mAddr(3).ToString & vbCrLf & mAddr(4).ToString & vbCrLf & mAddr(5).ToString & vbCrLf
 
+        cCity = ""
         If cPhone.ToString.ToString.Trim.Length > 0 Then
             cCity = "Telephone: " & cPhone.ToString.Trim & vbCrLf
         End If
@@ -942,7 +949,10 @@ retLine:
         Dim logoPic As New C1.C1Preview.RenderImage()
         ' The logo file must exist in the user data path. Image.FromFile throws if it is missing,
         ' which stops the whole print run.
-        logoPic.Image = Image.FromFile(cXPath.ToString & "Logo.Bmp", True)
+        If imgLogo Is Nothing Then
+            imgLogo = Image.FromFile(cXPath.ToString & "Logo.Bmp", True)
+        End If
+        logoPic.Image = imgLogo
         logoPic.Height = "3.00cm"
 
         'Set Column titles to repeat at top of page as detail rows grow to subsequent pages.
