@@ -31,7 +31,9 @@ Public Class PrLetterH
         LoadSysLogoFile()
         ' FileMode.Open throws if Logo.Bmp is missing from the user data folder.
         FsLImage = New FileStream(cLogoFilePath.ToString & "Logo.Bmp", FileMode.Open, FileAccess.Read)
-        PBox.Image = System.Drawing.Bitmap.FromStream(FsLImage)
+        Using imgTmp As System.Drawing.Image = System.Drawing.Image.FromStream(FsLImage)
+            PBox.Image = New System.Drawing.Bitmap(imgTmp)
+        End Using
         FsLImage.Close()
         Cursor.Current = Cursors.Default
 
