@@ -81,7 +81,9 @@ Public Class PrPayRec
 
         '... get the Logo filename from the Systems File
         Dim fs As New System.IO.FileStream(path.ToString & "Logo.Bmp", System.IO.FileMode.Open, System.IO.FileAccess.Read)
-        PBox.Image = Bitmap.FromStream(fs)
+        Using img As System.Drawing.Image = Bitmap.FromStream(fs)
+            PBox.Image = New Bitmap(img)
+        End Using
         fs.Close()
 
         '... tooltip initialization
@@ -550,6 +552,7 @@ Public Class PrPayRec
             j = j + 1
         End If
 
+        strCity = ""
         If strPhone.ToString.ToString.Trim.Length > 0 Then
             strCity = "Telephone: " & strPhone.ToString.Trim & vbCrLf
         End If
