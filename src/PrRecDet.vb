@@ -257,6 +257,7 @@ Public Class PrRecDet
         ' table still gets rowscount 1, so slot 1 exists.
         ReDim PType(rowscount)
         ReDim PTTotal(rowscount)
+        PType(1) = ""
 
         p = 1
         SysVar.TPayTypeTable.First()
