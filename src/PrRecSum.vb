@@ -228,6 +228,7 @@ Public Class PrRecSum
 
         For i = 1 To CCnt
             TRecTot(i) = 0
+            If TRec(i) Is Nothing Then TRec(i) = ""
         Next
 
         Dim RowTb1 As New C1.C1Preview.RenderTable(Pdoc)

@@ -274,6 +274,14 @@ Public Class ReportTests
             Assert.Matches("CHEQUE +\$40\.00", t)
             Assert.Matches("TOTAL RECEIPT: +\$40\.00", t)
         Next
+        ' With no payment types on file the receipts are still listed and totalled.
+        TPayTypeTable.First()
+        Do Until TPayTypeTable.EndOfTable
+            TPayTypeTable.Delete()
+        Loop
+        For Each f As Form In {New PrRecSum, New PrRecDet}
+            Assert.Matches("TOTAL RECEIPT: +\$40\.00", Run(f))
+        Next
     End Sub
 
     <Fact>
