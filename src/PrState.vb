@@ -5,6 +5,8 @@ Public Class PrState
 
 #Region "                Class Level Declaration                        "
 
+    Private oLogoImage As Image = Nothing
+
     Private Sub LookCustomer()
         iStrData = " "
         Dim dlg As New LookCust(txtCust_Code.Text.ToString, "CUSTID")
@@ -32,6 +34,10 @@ Public Class PrState
     Private Sub PrState_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Pdoc is a designer component; it is disposed here when the form closes.
         Pdoc.Dispose()
+        If oLogoImage IsNot Nothing Then
+            oLogoImage.Dispose()
+            oLogoImage = Nothing
+        End If
         GC.Collect()
     End Sub
 
@@ -587,7 +593,7 @@ Public Class PrState
                         If TInvoiceTable.Find("INVOICE:" & GetInt64Data(TTransTable, "Invoice"), "INVOICE_INVOICE", False, False) Then
                             cP_O = GetStrData(TInvoiceTable, "PONum").ToString.Trim
                         End If
-                        If CDate(.Get("TransDate").Value).Date >= dFromDate.Date And CDate(.Get("TransDate").Value).Date <= dToDate.Date Then
+                        If Not .Get("TransDate").IsNull AndAlso (CDate(.Get("TransDate").Value).Date >= dFromDate.Date And CDate(.Get("TransDate").Value).Date <= dToDate.Date) Then
                             ' Invoices and payments are both added with their stored sign. A
                             ' payment lowers the balance only when its Total is negative. For
                             ' example, 100.00 forward plus an invoice of 50.00 and a payment
@@ -697,7 +703,12 @@ Public Class PrState
         Dim oLogo As RenderImage = New RenderImage()
         ' Image.FromFile throws if Logo.Bmp is missing from the user data folder, which stops the
         ' statement run.
-        oLogo.Image = Image.FromFile(cPath.ToString & "Logo.Bmp", True)
+        If oLogoImage Is Nothing Then
+            Using oImg As Image = Image.FromFile(cPath.ToString & "Logo.Bmp", True)
+                oLogoImage = New Bitmap(oImg)
+            End Using
+        End If
+        oLogo.Image = oLogoImage
         oLogo.Height = "2.25cm"
         oHeadTop.RowGroups(0, 2).Header = TableHeaderEnum.Page
 
