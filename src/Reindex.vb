@@ -235,7 +235,7 @@ Partial Public Class ReIndex
     End Sub
     ''' <summary>
     ''' Opens the database exclusively and fills the date and user boxes from INDDATE. Returns False
-    ''' only when the exclusive open fails with ErrorId 117. In that case lClosed is True and vDb
+    ''' when the exclusive open fails. In that case lClosed is True and vDb
     ''' was never opened.
     ''' </summary>
     Private Function LoadIndFile() As Boolean
@@ -250,12 +250,13 @@ Partial Public Class ReIndex
             If ex.ErrorId = 117 Then
 
                 MsgBox("CANNOT Open Database in exclusive Mode. Log all the users out of the system before proceeding.", vbCritical, "System Data File Access")
-                ' Setting lClosed stops FormClosing from closing a vDb that was never opened.
-                lClosed = True
-
-                Exit Function
-
+            Else
+                MsgBox(ex.Message, vbCritical, "System Data File Access")
             End If
+            ' Setting lClosed stops FormClosing from closing a vDb that was never opened.
+            lClosed = True
+
+            Exit Function
         End Try
 
         ' The INDDATE index is dropped and rebuilt on every load, before the Finds below that
@@ -474,11 +475,20 @@ Partial Public Class ReIndex
             If ex.ErrorId = 117 Then
 
                 MsgBox("CANNOT Open Database in Exclusive Mode. Data file open by another user.  Please log all the users out of the G/I System before proceeding.", vbCritical, "System Data File Access")
-                lClosed = True
-
-                Exit Sub
-
+            Else
+                MsgBox(ex.Message, vbCritical, "System Data File Access")
             End If
+            lClosed = True
+
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+            btnIndex.Enabled = True
+            btnExit.Enabled = True
+
+            If lIndexAllNow Then
+                btnExit_Click(sender, e)
+            End If
+
+            Exit Sub
         End Try
 
         If ChkPassWd.Checked Then
