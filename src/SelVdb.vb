@@ -94,6 +94,9 @@ Public Class SelVdb
         If CreateTransferXML() = True Then
           ImportToNewStruXML()
         End If
+        If bVal = False Then
+          Exit Sub
+        End If
       End If
     End If
     If ChkNew.Checked Then
@@ -213,7 +216,7 @@ Public Class SelVdb
       Write(1, iDataFileName.ToString)
       FileClose(1)
       FileOpen(1, cPath.ToString + "DataFile.TXT", OpenMode.Output)
-      Write(1, iDataFileName.ToString)
+      Write(1, iDataFilePath.ToString)
       Write(1, iDataFileName.ToString)
       FileClose(1)
       If iDataFilePath.ToString.Trim.Length > 0 Then
@@ -310,7 +313,8 @@ Public Class SelVdb
   Private Function CreateTransferXML() As Boolean
     Dim bRetVal As Boolean = True
     Dim sPName As String = iDataFileName.ToString()
-    Dim objDB As IVistaDBDatabase
+    Dim objDB As IVistaDBDatabase = Nothing
+    Dim frmST As frmStatus = Nothing
     Dim nPos As Integer = 0
     'change name of xml file to remove extension
     '=================================================================================================================================
@@ -336,7 +340,6 @@ Public Class SelVdb
       Dim oSchema As IVistaDBTableSchema = objDB.TableSchema("SYSVALUE")
       nPos = oSchema.ColumnCount - 1
       Dim nCol As Integer = 1
-      Dim frmST As frmStatus
       For nCol = 0 To nPos
         If oSchema(nCol).Name.ToString.Trim.ToUpper = "SYSUPDATE" Then
           bFieldFound = True
@@ -387,6 +390,7 @@ Public Class SelVdb
           frmST = Nothing
           Return False
         End If
+        Throw
       End Try
       ' The transfer list takes aFile(1) to aFile(19); export and import must use the same list.
       objDB.ClearXmlTransferList()
@@ -402,6 +406,14 @@ Public Class SelVdb
       System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     Catch ex As VistaDBException
       bRetVal = False
+      If objDB IsNot Nothing Then
+        objDB.Dispose()
+      End If
+      If frmST IsNot Nothing Then
+        frmST.Dispose()
+        frmST = Nothing
+      End If
+      System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
       MsgBox("CANNOT Open Database. Database locked by Another User. " + ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "System Data File Access")
     End Try
     objDB = Nothing
@@ -422,7 +434,7 @@ Public Class SelVdb
     '***********Copy from existing data file********************
     '*********************************************************
     Dim sPName As String = iDataFileName.ToString()
-    Dim objDB As IVistaDBDatabase
+    Dim objDB As IVistaDBDatabase = Nothing
     Dim nPos As Integer = 0
     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
     Dim frmST As New frmStatus
@@ -444,6 +456,16 @@ Public Class SelVdb
       objDB.Close()
     Catch ex As VistaDBException
       MsgBox("CANNOT Open Database. Database locked by Another User." + ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "System Data File Access")
+      If objDB IsNot Nothing Then
+        objDB.Dispose()
+      End If
+      If File.Exists(iDataFilePath.ToString + "BLANK.VDB5") = True Then
+        File.Delete(iDataFilePath.ToString + "BLANK.VDB5")
+      End If
+      frmST.Dispose()
+      frmST = Nothing
+      Cursor.Current = Cursors.Default
+      Exit Sub
     End Try
     objDB = Nothing
     sPName = Nothing
