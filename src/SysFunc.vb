@@ -408,8 +408,8 @@ Module SysFunc
     Public Function ReturnNextInvDetId() As Long
         Dim nRet As Long = 0
         TSysValueTable.First()
-        nRet = DBFOpen.GetInt64Data(TSysValueTable, "DetId") + 1
         DBFOpen.LockRecord(TSysValueTable, "System Defaults Record")
+        nRet = DBFOpen.GetInt64Data(TSysValueTable, "DetId") + 1
         TSysValueTable.PutInt64("DetId", nRet)
         TSysValueTable.Post()
         TSysValueTable.Unlock(TSysValueTable.CurrentRow.RowId)
@@ -419,8 +419,8 @@ Module SysFunc
     Public Function ReturnNextTransNo() As Long
         Dim nRet As Long = 0
         TSysValueTable.First()
-        nRet = DBFOpen.GetInt64Data(TSysValueTable, "TransNo") + 1
         DBFOpen.LockRecord(TSysValueTable, "System Defaults Record")
+        nRet = DBFOpen.GetInt64Data(TSysValueTable, "TransNo") + 1
         TSysValueTable.PutInt64("TransNo", nRet)
         TSysValueTable.Post()
         TSysValueTable.Unlock(TSysValueTable.CurrentRow.RowId)
@@ -431,8 +431,8 @@ Module SysFunc
     Public Function ReturnNextInvNo() As Long
         Dim nRet As Long = 0
         TSysValueTable.First()
-        nRet = DBFOpen.GetInt64Data(TSysValueTable, "Invoice") + 1
         DBFOpen.LockRecord(TSysValueTable, "System Defaults Record")
+        nRet = DBFOpen.GetInt64Data(TSysValueTable, "Invoice") + 1
         TSysValueTable.PutInt64("Invoice", nRet)
         TSysValueTable.Post()
         TSysValueTable.Unlock(TSysValueTable.CurrentRow.RowId)
@@ -443,8 +443,8 @@ Module SysFunc
     Public Function ReturnPayableId() As Long
         Dim nRet As Long = 0
         TSysValueTable.First()
-        nRet = DBFOpen.GetInt64Data(TSysValueTable, "PayId") + 1
         DBFOpen.LockRecord(TSysValueTable, "System Defaults Record")
+        nRet = DBFOpen.GetInt64Data(TSysValueTable, "PayId") + 1
         TSysValueTable.PutInt64("PayId", nRet)
         TSysValueTable.Post()
         TSysValueTable.Unlock(TSysValueTable.CurrentRow.RowId)
@@ -455,8 +455,8 @@ Module SysFunc
     Public Function ReturnPayTransId() As Long
         Dim nRet As Long = 0
         TSysValueTable.First()
-        nRet = DBFOpen.GetInt64Data(TSysValueTable, "PayTrans") + 1
         DBFOpen.LockRecord(TSysValueTable, "System Defaults Record")
+        nRet = DBFOpen.GetInt64Data(TSysValueTable, "PayTrans") + 1
         TSysValueTable.PutInt64("PayTrans", nRet)
         TSysValueTable.Post()
         TSysValueTable.Unlock(TSysValueTable.CurrentRow.RowId)
