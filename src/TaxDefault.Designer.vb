@@ -483,7 +483,7 @@ Partial Class TaxDefault
         Me.CNetHelpProvider.SetShowHelp(Me.C1NOtherTax1, True)
         Me.C1NOtherTax1.Size = New System.Drawing.Size(136, 21)
         Me.C1NOtherTax1.TabIndex = 10
-        Me.C1NOtherTax1.Tag = "PSTRATE"
+        Me.C1NOtherTax1.Tag = "OTHERTAX1"
         Me.C1NOtherTax1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'GroupBox1
