@@ -207,7 +207,7 @@ Public Class TaxDefault
         If txtOtherTax1Text.Text.ToString.Trim.Length > 0 Then
             lblOtherTax1.Text = txtOtherTax1Text.Text.ToString.Trim & " Rate %:"
         Else
-            txtOtherTax1Text.Text = "PST"
+            txtOtherTax1Text.Text = "Other Tax"
             lblOtherTax1.Text = txtOtherTax1Text.Text.ToString.Trim & " Rate %:"
         End If
     End Sub
