@@ -34,14 +34,16 @@ Public Class VPayDet
         Dim MyDsTrans As New DataSet()
 
         ' Repeats the open, fill and bind until one pass runs without an exception. After each
-        ' error the message is shown and the attempt starts again.
+        ' error the message is shown and the attempt starts again if the user chooses Retry.
         Do While GoodDbFlag = True
+            Dim VDbCon As VistaDBConnection = Nothing
+            Dim GetRecCnt As VistaDBDataAdapter = Nothing
             Try
-                Dim VDbCon As New VistaDBConnection()
+                VDbCon = New VistaDBConnection()
                 VDbCon.ConnectionString = DBFOpen.ConStr("R")
                 VDbCon.Open()
 
-                Dim GetRecCnt As New VistaDBDataAdapter With _
+                GetRecCnt = New VistaDBDataAdapter With _
                         {.SelectCommand = New VistaDBCommand("SELECT * FROM Trans Where TRANSNO = @TransNo", VDbCon)}
                 GetRecCnt.SelectCommand.Parameters.AddWithValue("@TransNo", nTransNo)
                 GetRecCnt.Fill(MyDsTrans, "TRANS")
@@ -51,11 +53,14 @@ Public Class VPayDet
                 DbGPayDet.SetDataBinding(MyDsTrans, "TRANS", True)
 
                 GoodDbFlag = False
-                GetRecCnt.Dispose()
-                VDbCon.Close()
-                VDbCon = Nothing
             Catch SQLex As Exception
-                MsgBox(SQLex.Message, MsgBoxStyle.Critical, "Invoice Receipts Database Connection - SQL Error")
+                If MsgBox(SQLex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Receipts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    GoodDbFlag = False
+                End If
+            Finally
+                If GetRecCnt IsNot Nothing Then GetRecCnt.Dispose()
+                If VDbCon IsNot Nothing Then VDbCon.Close()
+                VDbCon = Nothing
             End Try
         Loop
         GoodDbFlag = Nothing
