@@ -37,16 +37,16 @@ Public Class ViewReceipt
         Dim bTryAgain As Boolean = True
         'Establishing a new dataset object to be read and loaded in the grid properly.
         Dim dSet As New DataSet
-        ' Repeats the connect-and-fill steps after each error message, and stops only once a pass
-        ' completes.
+        ' Repeats the connect-and-fill steps after each error message the user chooses to retry,
+        ' and stops once a pass completes or the user cancels.
         While bTryAgain = True
+            Dim cn As New VistaDBConnection
+            Dim adpTransRecp As New VistaDBDataAdapter
             Try
-                Dim cn As New VistaDBConnection
                 ' Open CONNECTION to TRANS Receipts for the specific invoice 
                 cn.ConnectionString = DBFOpen.ConStr("R")
                 cn.Open()
                 ' Open specific TRANS Receipt database
-                Dim adpTransRecp As New VistaDBDataAdapter
                 With adpTransRecp
                     ' bound the selecting command to the data adapter using the cn connection
                     .SelectCommand = New VistaDBCommand("SELECT * FROM Trans Where " & _
@@ -63,8 +63,13 @@ Public Class ViewReceipt
                 cn.Close()
                 cn = Nothing
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, _
-                       "Invoice Receipts Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, _
+                       "Invoice Receipts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bTryAgain = False
+                End If
+            Finally
+                adpTransRecp.Dispose()
+                If cn IsNot Nothing Then cn.Close()
             End Try
         End While
         bTryAgain = False
