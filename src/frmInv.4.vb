@@ -96,6 +96,11 @@ Partial Public Class FrmInv
                                     TOffSetTable.Delete()
                                     TOffSetTable.Post()
                                     TOffSetTable.Unlock(TOffSetTable.CurrentRow.RowId)
+                                Else
+                                    TTransTable.Unlock(TTransTable.CurrentRow.RowId)
+                                    TInvoiceTable.Unlock(TInvoiceTable.CurrentRow.RowId)
+                                    Cursor.Current = Cursors.Default
+                                    Exit Sub
                                 End If
                             Else
                                 OFFTransFound = False
@@ -106,6 +111,10 @@ Partial Public Class FrmInv
                         TTransTable.Delete()
                         TTransTable.Post()
                         TTransTable.Unlock(TTransTable.CurrentRow.RowId)
+                    Else
+                        TInvoiceTable.Unlock(TInvoiceTable.CurrentRow.RowId)
+                        Cursor.Current = Cursors.Default
+                        Exit Sub
                     End If
                 Else
                     TransFound = False
@@ -488,12 +497,19 @@ Partial Public Class FrmInv
                                         TOffSetTable.Delete()
                                         TOffSetTable.Post()
                                         TOffSetTable.Unlock(TOffSetTable.CurrentRow.RowId)
+                                    Else
+                                        TransFound = False
+                                        Exit Do
                                     End If
                                 Else
                                     TransFound = False
                                     Exit Do
                                 End If
                             Loop
+                        Else
+                            TInvoiceTable.Unlock(TInvoiceTable.CurrentRow.RowId)
+                            Cursor.Current = Cursors.Default
+                            Exit Sub
                         End If
                     Else
                         Exit Do

@@ -288,6 +288,20 @@ Public Class InvoiceTests
         Setup()
         Dim f = Shown(New FrmInv(0))
         Dim n = Posted(f, "ACME", 2, 50)
+        ' A posting row locked by another user stops the re-open, with nothing deleted or left locked.
+        Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
+        Dim trans = other.OpenTable("TRANS", False, False)
+        trans.Find("INVOICE:" & n, "TRANS_INVOICE", False, False)
+        trans.Lock(trans.CurrentRow.RowId)
+        ' Should the re-open keep trying, the lock goes after the fourth message, so the test ends.
+        Dim t As New Timer With {.Interval = 50, .Enabled = True}
+        AddHandler t.Tick, Sub() If MsgBoxes.Texts.Count >= 4 Then trans.Unlock(trans.CurrentRow.RowId)
+        f.mnuPostReOpen.PerformClick()
+        t.Dispose()
+        Assert.Equal("CLOSED", f.lblPosted.Text.Trim)
+        trans.Unlock(trans.CurrentRow.RowId)
+        trans.Close()
+        other.Close()
         f.mnuPostReOpen.PerformClick()
         Assert.Equal("OPEN", f.lblPosted.Text.Trim)
         Assert.Empty(Sql("SELECT TOTAL FROM TRANS WHERE INVOICE = @v", n))
