@@ -71,7 +71,8 @@ Public Class CustChg
     End Sub
 
     ''' <summary>
-    ''' Rewrites CUST_ID in the linked tables first and in CUSTOMER last, each UPDATE on its own.
+    ''' Rewrites CUST_ID in the linked tables first and in CUSTOMER last, in one transaction that
+    ''' closing the connection rolls back when an UPDATE throws.
     ''' </summary>
     Private Sub ChangeCustomer(ByVal UpperFrom As String, ByVal UpperTo As String)
         lblMsg.Visible = True
@@ -81,15 +82,17 @@ Public Class CustChg
         btnMerge.Enabled = False
         btnExit.Enabled = False
         Try
-            Dim vcon As New VistaDBConnection With {.ConnectionString = ConStr("W")}
-            vcon.Open()
-            For Each cTable As String In {"INVOICE", "TRANS", "OFFSET", "RECEIPTS", "CUSTOMER"}
-                Dim vcmd As New VistaDBCommand("UPDATE " & cTable & " SET CUST_ID = @ToCust WHERE CUST_ID = @FromCust", vcon)
-                vcmd.Parameters.AddWithValue("@ToCust", UpperTo)
-                vcmd.Parameters.AddWithValue("@FromCust", UpperFrom)
-                vcmd.ExecuteNonQuery()
-            Next
-            vcon.Close()
+            Using vcon As New VistaDBConnection With {.ConnectionString = ConStr("W")}
+                vcon.Open()
+                Dim vtran As VistaDBTransaction = vcon.BeginTransaction()
+                For Each cTable As String In {"INVOICE", "TRANS", "OFFSET", "RECEIPTS", "CUSTOMER"}
+                    Dim vcmd As New VistaDBCommand("UPDATE " & cTable & " SET CUST_ID = @ToCust WHERE CUST_ID = @FromCust", vcon) With {.Transaction = vtran}
+                    vcmd.Parameters.AddWithValue("@ToCust", UpperTo)
+                    vcmd.Parameters.AddWithValue("@FromCust", UpperFrom)
+                    vcmd.ExecuteNonQuery()
+                Next
+                vtran.Commit()
+            End Using
             MsgBox("Customer Code Change Complete", MsgBoxStyle.OkOnly, "Change Customer Code")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
