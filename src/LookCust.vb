@@ -36,12 +36,12 @@ Public Class LookCust
     End Sub
 
     ' Fills grid with the rows of cSql (@P is oParam, if given) as table cTable and returns their count.
-    ' An SQL error is shown under cWhat and the query is run again. Other forms fill their lists here too.
+    ' An SQL error is shown under cWhat and Retry runs the query again. Other forms fill their lists here too.
     Friend Shared Function FillGrid(ByVal grid As C1.Win.C1TrueDBGrid.C1TrueDBGrid, ByVal cSql As String, ByVal cTable As String, ByVal cWhat As String, Optional ByVal oParam As Object = Nothing) As Integer
         Dim lRetry As Boolean = True
         Do While lRetry
+            Dim con As New VistaDBConnection()
             Try
-                Dim con As New VistaDBConnection()
                 con.ConnectionString = DBFOpen.ConStr("R")
                 con.Open()
                 Dim da As New VistaDBDataAdapter()
@@ -55,7 +55,8 @@ Public Class LookCust
                 da.Dispose()
                 con.Close()
             Catch oExcept As Exception
-                MsgBox(oExcept.Message, MsgBoxStyle.Critical, cWhat & " Database Connection - SQL Error")
+                con.Close()
+                If MsgBox(oExcept.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cWhat & " Database Connection - SQL Error") = MsgBoxResult.Cancel Then lRetry = False
             End Try
         Loop
     End Function
