@@ -31,7 +31,7 @@ Public Class PrFaxCover
         LoadSysLogoFile()
         If File.Exists(ReturnUserDataPath() & "Logo.Bmp") Then
             Dim FsLImage As New FileStream(ReturnUserDataPath() & "Logo.Bmp", FileMode.Open, FileAccess.Read)
-            imgLogo = System.Drawing.Bitmap.FromStream(FsLImage)
+            imgLogo = New Bitmap(System.Drawing.Bitmap.FromStream(FsLImage))
             FsLImage.Close()
         End If
         txtFrom.Text = SysVar.iUserName
