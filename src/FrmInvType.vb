@@ -11,21 +11,21 @@ Public Class FrmInvType
     Private Sub OpenDatabases()
 
         Dim lRetry As Boolean = True
-        Dim TInvTypeTable As VistaDB.Provider.VistaDBConnection = Nothing
+        Dim conInvType As VistaDB.Provider.VistaDBConnection = Nothing
         Dim tempds As New DataSet
 
         ' The loop ends after the fill and binding succeed or the user cancels. Each failure shows
         ' the error and asks whether to try again.
         Do While lRetry = True
             Try
-                TInvTypeTable = New VistaDB.Provider.VistaDBConnection
-                TInvTypeTable.ConnectionString = DBFOpen.ConStr("R")
-                TInvTypeTable.Open()
+                conInvType = New VistaDB.Provider.VistaDBConnection
+                conInvType.ConnectionString = DBFOpen.ConStr("R")
+                conInvType.Open()
 
                 Dim TmpAd As New VistaDB.Provider.VistaDBDataAdapter
                 Dim TmpCom As New VistaDB.Provider.VistaDBCommand
                 TmpAd.SelectCommand = TmpCom
-                TmpCom.Connection = TInvTypeTable
+                TmpCom.Connection = conInvType
                 TmpCom.CommandText = "SELECT * FROM INVTYPE ORDER BY INVTYPE"
                 TmpAd.Fill(tempds, "INVTYPE")
 
@@ -34,17 +34,17 @@ Public Class FrmInvType
                 DbGInvType.SetDataBinding(tempds, "INVTYPE", True)
                 lRetry = False
                 TmpAd.Dispose()
-                TInvTypeTable.Close()
-                TInvTypeTable = Nothing
+                conInvType.Close()
+                conInvType = Nothing
 
             Catch Ex As Exception
                 If MsgBox(Ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Detail Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lRetry = False
                 End If
             Finally
-                If TInvTypeTable IsNot Nothing Then
-                    TInvTypeTable.Dispose()
-                    TInvTypeTable = Nothing
+                If conInvType IsNot Nothing Then
+                    conInvType.Dispose()
+                    conInvType = Nothing
                 End If
             End Try
         Loop

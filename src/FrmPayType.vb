@@ -9,7 +9,7 @@ Public Class FrmPayType
 #Region "Open Databases"
     Private Sub OpenDatabases()
         Dim lTryAgain As Boolean = True
-        Dim conA2k As VistaDBConnection = Nothing
+        Dim conPayType As VistaDBConnection = Nothing
         Dim dtsAP As DataSet = New DataSet
         Dim sdaAP As VistaDBDataAdapter
 
@@ -17,15 +17,15 @@ Public Class FrmPayType
         ' and lets the user start the whole open again or go on without a bound grid.
         Do While lTryAgain
             Try
-                conA2k = New VistaDBConnection
-                conA2k.ConnectionString = DBFOpen.ConStr("R")
-                conA2k.Open()
+                conPayType = New VistaDBConnection
+                conPayType.ConnectionString = DBFOpen.ConStr("R")
+                conPayType.Open()
                 '
                 'Fill DataSet with Records
                 sdaAP = New VistaDBDataAdapter
                 ' Delete, edit and HighlightRec all take column 0 of these rows as the payment
                 ' type code.
-                sdaAP.SelectCommand = New VistaDBCommand("SELECT * FROM PAYTYPE ORDER BY PAYTYPE", conA2k)
+                sdaAP.SelectCommand = New VistaDBCommand("SELECT * FROM PAYTYPE ORDER BY PAYTYPE", conPayType)
                 sdaAP.Fill(dtsAP, "PAYTYPE")
                 '
                 'Bind Fields to Grid
@@ -33,13 +33,13 @@ Public Class FrmPayType
                 '
                 lTryAgain = False
                 sdaAP.Dispose()
-                conA2k.Close()
-                conA2k = Nothing
+                conPayType.Close()
+                conPayType = Nothing
             Catch mye As Exception
-                If conA2k IsNot Nothing Then
-                    conA2k.Close()
-                    conA2k.Dispose()
-                    conA2k = Nothing
+                If conPayType IsNot Nothing Then
+                    conPayType.Close()
+                    conPayType.Dispose()
+                    conPayType = Nothing
                 End If
                 If MsgBox(mye.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") <> MsgBoxResult.Retry Then
                     lTryAgain = False

@@ -30,40 +30,40 @@ Public Class VPayDet
 
     Private Sub OpenDatabases()
 
-        Dim GoodDbFlag As Boolean = True
+        Dim bTryAgain As Boolean = True
         Dim MyDsTrans As New DataSet()
 
         ' Repeats the open, fill and bind until one pass runs without an exception. After each
         ' error the message is shown and the attempt starts again if the user chooses Retry.
-        Do While GoodDbFlag = True
+        Do While bTryAgain = True
             Dim VDbCon As VistaDBConnection = Nothing
-            Dim GetRecCnt As VistaDBDataAdapter = Nothing
+            Dim daTrans As VistaDBDataAdapter = Nothing
             Try
                 VDbCon = New VistaDBConnection()
                 VDbCon.ConnectionString = DBFOpen.ConStr("R")
                 VDbCon.Open()
 
-                GetRecCnt = New VistaDBDataAdapter With _
+                daTrans = New VistaDBDataAdapter With _
                         {.SelectCommand = New VistaDBCommand("SELECT * FROM Trans Where TRANSNO = @TransNo", VDbCon)}
-                GetRecCnt.SelectCommand.Parameters.AddWithValue("@TransNo", nTransNo)
-                GetRecCnt.Fill(MyDsTrans, "TRANS")
+                daTrans.SelectCommand.Parameters.AddWithValue("@TransNo", nTransNo)
+                daTrans.Fill(MyDsTrans, "TRANS")
 
                 ' The DataSet keeps the rows, so the grid still shows them after the connection
                 ' closes below.
                 DbGPayDet.SetDataBinding(MyDsTrans, "TRANS", True)
 
-                GoodDbFlag = False
+                bTryAgain = False
             Catch SQLex As Exception
                 If MsgBox(SQLex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Receipts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
-                    GoodDbFlag = False
+                    bTryAgain = False
                 End If
             Finally
-                If GetRecCnt IsNot Nothing Then GetRecCnt.Dispose()
+                If daTrans IsNot Nothing Then daTrans.Dispose()
                 If VDbCon IsNot Nothing Then VDbCon.Close()
                 VDbCon = Nothing
             End Try
         Loop
-        GoodDbFlag = Nothing
+        bTryAgain = Nothing
 
     End Sub
 
