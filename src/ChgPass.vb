@@ -45,7 +45,7 @@ Public Class ChgPass
             End If
             sOldPwd = txtPassword.Text.ToString.Trim.ToUpper
             If TPassWdTable.Find("LOGINID:" & SysFunc.PrepareStr(sUser.ToString), "LOGINID", False, False) Then
-                If GetStrData(TPassWdTable, "Password").ToString.ToString.Trim.ToUpper.ToString = sOldPwd.ToString Then 'valid ID, try to update password
+                If GetStrData(TPassWdTable, "Password").ToString.Trim.ToUpper.ToString = sOldPwd.ToString Then 'valid ID, try to update password
                     If LockRecord(TPassWdTable, "System User Record") Then
                         TPassWdTable.PutString("Password", sNewPwd.ToString)
                         TPassWdTable.Post()

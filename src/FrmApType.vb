@@ -205,7 +205,7 @@ Partial Public Class FrmApType
         ' At least one row is needed, because the wrap uses Mod iRows.
         Dim iNextRow As Integer = (iCurRow + 1) Mod iRows
         While iNextRow <> iCurRow
-            If DbGPType.Item(iNextRow, 0).ToString.ToString.Trim = cCode.ToString.Trim Then
+            If DbGPType.Item(iNextRow, 0).ToString.Trim = cCode.ToString.Trim Then
                 Exit While
             End If
             iNextRow = (iNextRow + 1) Mod iRows

@@ -351,7 +351,7 @@ Public Class FrmCust
         intstartingrec = (ccurrentRecord + 1) Mod jj
 
         Do While intstartingrec <> ccurrentRecord
-            If DbGCust(intstartingrec, 0).ToString.ToString.Trim = cCode.ToString.Trim Then
+            If DbGCust(intstartingrec, 0).ToString.Trim = cCode.ToString.Trim Then
                 Exit Do
             End If
             intstartingrec = (intstartingrec + 1) Mod jj

@@ -282,7 +282,7 @@ Public Class FrmEmployee
         ' row, which stays selected.
         Dim iNxtRec As Integer = ((iCurRow + 1) Mod iTotRecs)
         While Not iNxtRec = iCurRow
-            If DbGEmp(iNxtRec, 0).ToString.ToString.Trim = cCode.ToString.Trim Then
+            If DbGEmp(iNxtRec, 0).ToString.Trim = cCode.ToString.Trim Then
                 Exit While
             End If
             iNxtRec = (iNxtRec + 1) Mod iTotRecs

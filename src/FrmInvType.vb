@@ -247,7 +247,7 @@ Public Class FrmInvType
         Do While Temp <> Start
             ' The match is exact against the first column, so cCode must be in the same padded
             ' form that the grid holds.
-            If DbGInvType(Temp, 0).ToString.ToString = cCode.ToString Then
+            If DbGInvType(Temp, 0).ToString = cCode.ToString Then
                 Exit Do
             Else
                 Temp = (Temp + 1) Mod AllRecords

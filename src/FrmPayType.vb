@@ -224,7 +224,7 @@ Returned:
         Do While iNewRow <> iFirstRow
             ' This is an exact string match, so the code passed in must have the same padding and
             ' case as the cell.
-            If DbGPType(iNewRow, 0).ToString.ToString = cCode.ToString Then
+            If DbGPType(iNewRow, 0).ToString = cCode.ToString Then
                 Exit Do
             End If
             iNewRow = (iNewRow + 1) Mod iRows

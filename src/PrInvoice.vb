@@ -770,7 +770,7 @@ retLine:
         rCust.Cells(1, 0).Text = mAddr(1).ToString & vbCrLf & mAddr(2).ToString & vbCrLf & mAddr(3).ToString & vbCrLf & mAddr(4).ToString & vbCrLf & mAddr(5).ToString & vbCrLf
 
         cCity = ""
-        If cPhone.ToString.ToString.Trim.Length > 0 Then
+        If cPhone.ToString.Trim.Length > 0 Then
             cCity = "Telephone: " & cPhone.ToString.Trim & vbCrLf
         End If
 

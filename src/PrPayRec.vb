@@ -553,7 +553,7 @@ Public Class PrPayRec
         End If
 
         strCity = ""
-        If strPhone.ToString.ToString.Trim.Length > 0 Then
+        If strPhone.ToString.Trim.Length > 0 Then
             strCity = "Telephone: " & strPhone.ToString.Trim & vbCrLf
         End If
         rCust.Cells(j, 0).Text = " "
