@@ -402,7 +402,7 @@ Public Class APPay
             End If
 
         Else
-            MsgBox("Please Enter Amount to Apply (Distribute)", 16, "Distribute Payable Payment")
+            MsgBox("Please Enter Amount to Apply (Distribute)", MsgBoxStyle.Critical, "Distribute Payable Payment")
         End If
     End Sub
 
@@ -514,7 +514,7 @@ Public Class APPay
             lblApplied.Refresh()
             DbGPay.Focus()
         Else
-            MsgBox("No Payment Amount entered! Please Enter amount of Payment", 16, "Total Payment Amount")
+            MsgBox("No Payment Amount entered! Please Enter amount of Payment", MsgBoxStyle.Critical, "Total Payment Amount")
         End If
     End Sub
 
@@ -554,7 +554,7 @@ Public Class APPay
             ' Posting needs the applied total and the payment amount to agree to the cent after
             ' CheckCents formatting. Any amount still left to apply blocks the post.
             If String.Equals(sAmtP.ToString, sAmt.ToString) = False Then
-                MsgBox("Can NOT Post - Payment and distribution amount do not Balance", 16, "Payment and Amount distrubuted Validation")
+                MsgBox("Can NOT Post - Payment and distribution amount do not Balance", MsgBoxStyle.Critical, "Payment and Amount distrubuted Validation")
                 Exit Sub
             End If
 
@@ -724,7 +724,7 @@ Public Class APPay
             lblApplied.Text = Format((nApplied), "$###,###,##0.00")
             lblApplied.Refresh()
         Else
-            MsgBox("No Payment Amount entered! Please Enter amount of Payment", 16, "Total Payable Payment Amount")
+            MsgBox("No Payment Amount entered! Please Enter amount of Payment", MsgBoxStyle.Critical, "Total Payable Payment Amount")
         End If
     End Sub
 
@@ -745,20 +745,20 @@ Public Class APPay
                     nApplied = nApplied - dnAmt
                 ElseIf cAmt < 0 And dRowAmt < 0 Then
                     If cAmt < dRowAmt Then
-                        MsgBox("Amount Entered greater then Amount Outstanding!", 16, "Amount Entered Validation")
+                        MsgBox("Amount Entered greater then Amount Outstanding!", MsgBoxStyle.Critical, "Amount Entered Validation")
                         e.Cancel = True
                     ElseIf cAmt > nToApply + dnAmt Then
-                        MsgBox("Amount Entered greater then Amount left to apply!", 16, "Amount Entered Validation")
+                        MsgBox("Amount Entered greater then Amount left to apply!", MsgBoxStyle.Critical, "Amount Entered Validation")
                         e.Cancel = True
                     Else
                         nToApply = nToApply - cAmt + dnAmt
                         nApplied = nApplied + cAmt - dnAmt
                     End If
                 ElseIf cAmt > dRowAmt Then
-                    MsgBox("Amount Entered greater then Amount Outstanding!", 16, "Amount Entered Validation")
+                    MsgBox("Amount Entered greater then Amount Outstanding!", MsgBoxStyle.Critical, "Amount Entered Validation")
                     e.Cancel = True
                 ElseIf cAmt > nToApply + dnAmt Then
-                    MsgBox("Amount Entered greater then Amount left to apply!", 16, "Amount Entered Validation")
+                    MsgBox("Amount Entered greater then Amount left to apply!", MsgBoxStyle.Critical, "Amount Entered Validation")
                     e.Cancel = True
                 Else
                     nToApply = nToApply - cAmt + dnAmt
@@ -808,7 +808,7 @@ Public Class APPay
             ' still leaves. If found, cVendCode keeps the padded code and the outstanding total is
             ' refreshed.
             If SysVar.TVendorTable.Find("VENDOR:" & SysFunc.PrepareStr(cVendor.ToString), "VENDOR_VENDOR", False, False) = False Then
-                MsgBox("Vendor Code NOT on file!", 16, "Vendor Code Validation")
+                MsgBox("Vendor Code NOT on file!", MsgBoxStyle.Critical, "Vendor Code Validation")
                 txtVendor.Clear()
             Else
                 cVendCode = cVendor.ToString
@@ -816,7 +816,7 @@ Public Class APPay
                 CheckPayOut()
             End If
         Else
-            MsgBox("Blank Vendor Code. Enter valid Vendor Code", 16, "Vendor Code Validation")
+            MsgBox("Blank Vendor Code. Enter valid Vendor Code", MsgBoxStyle.Critical, "Vendor Code Validation")
         End If
 
         cVendor = Nothing
@@ -1125,7 +1125,7 @@ Public Class APPay
                 PrintCheque()
                 btnPost_Click(sender, e)
             Else
-                MsgBox("Apply payment to outstanding Invoices! Zero amount applied", 64, "Print Cheque")
+                MsgBox("Apply payment to outstanding Invoices! Zero amount applied", MsgBoxStyle.Information, "Print Cheque")
             End If
         End If
     End Sub

@@ -64,7 +64,7 @@ Public Class EditInvType
         ' this check is what stops Save.
         If lAddErr = True Then
             MsgBox("Error in Invoice Detail Type Entered.  " _
-                & "Please Re-Enter Invoice Detail Type", 16, "Add Invoice Detail Type Record")
+                & "Please Re-Enter Invoice Detail Type", MsgBoxStyle.Critical, "Add Invoice Detail Type Record")
             Exit Sub
         End If
         If lNewINVTYPE = True Then
@@ -77,12 +77,12 @@ Public Class EditInvType
             ' This finds the record again and locks it right before writing, so the write goes to
             ' the row for cInvType.
             If SysVar.TInvTypeTable.Find("INVTYPE:" & SysFunc.PrepareStr(cInvType.ToString), "INVTYPE_INVTYPE", False, False) = False Then
-                MsgBox("Invoice Detail Type Record Locked by another.  Cannot Save record.", 16,
+                MsgBox("Invoice Detail Type Record Locked by another.  Cannot Save record.", MsgBoxStyle.Critical,
                        "Save Changes to Invoice Detail Type Record")
                 Exit Sub
             End If
             If DBFOpen.LockRecord(SysVar.TInvTypeTable, "Payment Type Record") = False Then
-                MsgBox("Invoice Detail Type Record Locked by another.  Cannot Save record.", 16,
+                MsgBox("Invoice Detail Type Record Locked by another.  Cannot Save record.", MsgBoxStyle.Critical,
                     "Save Changes to Invoice Detail Type Record")
                 Exit Sub
             End If
@@ -116,12 +116,12 @@ Public Class EditInvType
             If SysVar.TInvTypeTable.Find("INVTYPE:" & SysFunc.PrepareStr(cCode.ToString), "INVTYPE_INVTYPE", False, False) Then
                 lAddErr = True
                 MsgBox("Invoice Detail Type Already on File. " _
-                       & "Please Enter a Unique Invoice Detail Type!", 16, "Invoice Detail Type Validation")
+                       & "Please Enter a Unique Invoice Detail Type!", MsgBoxStyle.Critical, "Invoice Detail Type Validation")
                 txtInvType.Clear()
                 e.Cancel = True
             End If
         Else
-            MsgBox("Blank Invoice Detail Type. Please Enter a Unique Invoice Detail Type!", 16, "Invoice Detail Type Validation")
+            MsgBox("Blank Invoice Detail Type. Please Enter a Unique Invoice Detail Type!", MsgBoxStyle.Critical, "Invoice Detail Type Validation")
             lAddErr = True
         End If
         cCode = Nothing

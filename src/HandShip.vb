@@ -102,7 +102,7 @@ Public Class HandShip
                 SysVar.TInvoiceTable.Unlock(SysVar.TInvoiceTable.CurrentRow.RowId)
                 nGrandTotal = 0.0
             Else
-                MsgBox("Invoice Record Locked by Another User. CANNOT DELETE!", 16, "Handling Shipping Charges Record")
+                MsgBox("Invoice Record Locked by Another User. CANNOT DELETE!", MsgBoxStyle.Critical, "Handling Shipping Charges Record")
             End If
 
         End If
