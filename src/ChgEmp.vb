@@ -172,9 +172,6 @@ Public Class ChgEmp
             oDA.UpdateCommand.Parameters.AddWithValue("@FromEmpCode", sFrmString.ToString)
             oDA.UpdateCommand.ExecuteNonQuery()
             oTran.Commit()
-            cnConnection.Close()
-            oDA.Dispose()
-            cnConnection.Dispose()
             MsgBox("Employee ID Change Complete", MsgBoxStyle.OkOnly, "Change Employee ID")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Employee Database Connection - SQL Error")

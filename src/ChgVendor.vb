@@ -175,9 +175,6 @@ Public Class ChgVendor
                 vtran.Commit()
                 vtran = Nothing
                 Changed = True
-                vcon.Close()
-                vcmd.Dispose()
-                vcon.Dispose()
             Catch ex As Exception
                 If vtran IsNot Nothing Then
                     Try

@@ -39,7 +39,6 @@ Public Class Envelope
         ' conditions.
         If cWhich = "CUSTOMER" Then
             If lM = True Then
-                dvInv = New DataView
                 dvInv = New DataView(dsInv.Tables("INVOICE"), dsInv.Tables("INVOICE").DefaultView.RowFilter, dsInv.Tables("INVOICE").DefaultView.Sort, dsInv.Tables("INVOICE").DefaultView.RowStateFilter)
             End If
 
