@@ -950,7 +950,9 @@ retLine:
         ' The logo file must exist in the user data path. Image.FromFile throws if it is missing,
         ' which stops the whole print run.
         If imgLogo Is Nothing Then
-            imgLogo = Image.FromFile(cXPath.ToString & "Logo.Bmp", True)
+            Using oImg As Image = Image.FromFile(cXPath.ToString & "Logo.Bmp", True)
+                imgLogo = New Bitmap(oImg)
+            End Using
         End If
         logoPic.Image = imgLogo
         logoPic.Height = "3.00cm"
