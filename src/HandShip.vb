@@ -39,9 +39,10 @@ Public Class HandShip
         ToolTip.SetToolTip(btnSave, "Save Changes / Addition to Invoice Handling / Shipping Charges")
         ToolTip.SetToolTip(btnCancel, "Cancel and Exit")
 
-        ' Moves the invoice table's current row to this invoice; later reads and writes use that
-        ' row.
+        ' Moves the invoice table's current row to this invoice, whose charge is shown; later
+        ' reads and writes use that row.
         SysVar.TInvoiceTable.Find("INVOICE:" & nInv, "INVOICE_INVOICE", False, False)
+        LoadData()
 
         If cMode.ToString = "VIEW" Then
             btnSave.Visible = False
