@@ -562,6 +562,13 @@ Public Class APPay
                 Exit Sub
             End If
 
+            ' Every invoice paid is locked before anything is written, so a payment is posted whole.
+            Dim cPaid As New List(Of String)
+            For n = 0 To nnRows
+                If DbGPay.Item(n, 4) <> 0.0 Then cPaid.Add("PAYID:" & Val(DbGPay.Item(n, 6)))
+            Next
+            If DBFOpen.LockRows(SysVar.TPayableTable, "PAYABLE_PAYID", cPaid, "Payable Invoice Record") = False Then Exit Sub
+
             Cursor.Current = Cursors.WaitCursor
             Dim lPostRecord As Boolean
 

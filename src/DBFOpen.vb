@@ -100,6 +100,24 @@ Module DBFOpen
         Return ReturnValue
     End Function
 
+    ''' <summary>
+    ''' Locks the row that each key finds in turn. When one is held by another user, the rows
+    ''' already locked are released, a message says that nothing was posted, and False is returned.
+    ''' </summary>
+    Public Function LockRows(ByVal tTable As IVistaDBTable, ByVal cIndex As String, _
+            ByVal cKeys As List(Of String), ByVal cMsg As String) As Boolean
+        For n As Integer = 0 To cKeys.Count - 1
+            If tTable.Find(cKeys(n), cIndex, False, False) AndAlso LockRecord(tTable, cMsg) = False Then
+                For nLocked As Integer = 0 To n - 1
+                    If tTable.Find(cKeys(nLocked), cIndex, False, False) Then tTable.Unlock(tTable.CurrentRow.RowId)
+                Next
+                MsgBox(cMsg & " locked by Another User. Payment NOT posted - try again once the lock is released!", MsgBoxStyle.Critical, "Record lock failed")
+                Return False
+            End If
+        Next
+        Return True
+    End Function
+
     Public Function ConStr(ByVal cRead As String) As String
         Dim SqlStr As New VistaDB.Provider.VistaDBConnectionStringBuilder
         ' The path and file name are trimmed and joined with no separator, so iDataFilePath must

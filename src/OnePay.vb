@@ -80,6 +80,7 @@ Public Class OnePay
             Exit Sub
         End If
         If MsgBox("Post Payment Entered?", MsgBoxStyle.YesNo, "Post Payment") = MsgBoxResult.No Then Exit Sub
+        If DBFOpen.LockRows(SysVar.TInvoiceTable, "INVOICE_INVOICE", New List(Of String) From {"INVOICE:" & nInvoice}, "Invoice Header Record") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
 
         Dim dTrans As Date = If(C1DTransDate.ValueIsDbNull, Now.Date, CDate(C1DTransDate.Value))

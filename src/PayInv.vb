@@ -588,6 +588,16 @@ Public Class PayInv
                 Exit Sub
             End If
 
+            ' Every invoice paid is locked before anything is written, so a payment is posted whole.
+            Dim cPaid As New List(Of String)
+            For liCnt2 = 0 To nRowCnt
+                If DbGPay.Item(liCnt2, 4) <> 0 Then cPaid.Add("INVOICE:" & CStr(Val(DbGPay.Item(liCnt2, 0))))
+            Next
+            If DBFOpen.LockRows(SysVar.TInvoiceTable, "INVOICE_INVOICE", cPaid, "Invoice Header Record") = False Then
+                btnPost.Enabled = True
+                Exit Sub
+            End If
+
             'RESET CURSOR
             '*************
             Cursor.Current = Cursors.WaitCursor

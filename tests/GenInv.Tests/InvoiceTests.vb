@@ -141,6 +141,15 @@ Public Class InvoiceTests
                  End Sub)
         f.mnuHandShip.PerformClick()
         Assert.Equal("$178.00", f.lblTotal.Text)
+        ' Opened again, the form shows the charge on file, so a save without an edit keeps it.
+        Dim onFile = 0.0
+        OnDialog(Sub(d As Form)
+                     onFile = CType(d, HandShip).C1NHandShip.Value
+                     CType(d, HandShip).btnSave.PerformClick()
+                 End Sub)
+        f.mnuHandShip.PerformClick()
+        Assert.Equal(10.0, onFile)
+        Assert.Equal("$178.00", f.lblTotal.Text)
 
         ' Deleting the line leaves the handling charge alone in the total.
         OnDialog(Sub(d As Form)
@@ -237,6 +246,17 @@ Public Class InvoiceTests
         Setup()
         Dim f = Shown(New FrmInv(0))
         Dim n = Posted(f, "ACME", 2, 50)
+        ' The invoice locked by another user stops the payment before anything is written.
+        Dim other = LockedElsewhere("INVOICE", "INVOICE_INVOICE", "INVOICE:" & n)
+        OnDialog(Sub(d As Form)
+                     CType(d, OnePay).C1NAmount.Value = 50.0
+                     CType(d, OnePay).btnPost.PerformClick()
+                     CType(d, OnePay).btnCancel.PerformClick()
+                 End Sub)
+        f.mnuPaymentPayInvoice.PerformClick()
+        Assert.Contains("Payment NOT posted", MsgBoxes.AllText())
+        Assert.Empty(Sql("SELECT AMOUNT FROM RECEIPTS WHERE AMOUNT = @v", 50.0))
+        other.Close()
         MsgBoxes.Answers.Enqueue(DialogResult.Yes)
         MsgBoxes.Answers.Enqueue(DialogResult.No)
         OnDialog(Sub(d As Form)
@@ -289,18 +309,13 @@ Public Class InvoiceTests
         Dim f = Shown(New FrmInv(0))
         Dim n = Posted(f, "ACME", 2, 50)
         ' A posting row locked by another user stops the re-open, with nothing deleted or left locked.
-        Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
-        Dim trans = other.OpenTable("TRANS", False, False)
-        trans.Find("INVOICE:" & n, "TRANS_INVOICE", False, False)
-        trans.Lock(trans.CurrentRow.RowId)
+        Dim other = LockedElsewhere("TRANS", "TRANS_INVOICE", "INVOICE:" & n)
         ' Should the re-open keep trying, the lock goes after the fourth message, so the test ends.
         Dim t As New Timer With {.Interval = 50, .Enabled = True}
-        AddHandler t.Tick, Sub() If MsgBoxes.Texts.Count >= 4 Then trans.Unlock(trans.CurrentRow.RowId)
+        AddHandler t.Tick, Sub() If MsgBoxes.Texts.Count >= 4 Then other.Close()
         f.mnuPostReOpen.PerformClick()
         t.Dispose()
         Assert.Equal("CLOSED", f.lblPosted.Text.Trim)
-        trans.Unlock(trans.CurrentRow.RowId)
-        trans.Close()
         other.Close()
         f.mnuPostReOpen.PerformClick()
         Assert.Equal("OPEN", f.lblPosted.Text.Trim)
@@ -403,6 +418,13 @@ Public Class InvoiceTests
 
         f.btnPayAll.PerformClick()
         Assert.Equal("$0.00", f.lblApply.Text)
+        ' The second invoice locked by another user stops the post before anything is written.
+        Dim other = LockedElsewhere("INVOICE", "INVOICE_INVOICE", "INVOICE:" & n(1))
+        f.btnPost.PerformClick()
+        Assert.Contains("Payment NOT posted", MsgBoxes.AllText())
+        Assert.Empty(Sql("SELECT AMOUNT FROM RECEIPTS WHERE AMOUNT = @v", 150.0))
+        Assert.Equal("DUE", Inv(n(0), "Status").ToString.Trim)
+        other.Close()
         MsgBoxes.Answers.Enqueue(DialogResult.Yes)
         MsgBoxes.Answers.Enqueue(DialogResult.No)
         f.btnPost.PerformClick()

@@ -161,6 +161,15 @@ Public Class PayablesTests
         TypeInto(f.DbGPay, 1, 4, "150")
         Assert.Equal("$50.00", f.lblApply.Text)
         TypeInto(f.DbGPay, 1, 4, "200")
+        ' An invoice locked by another user stops the post before anything is written, and the
+        ' invoices locked before it are released.
+        Dim other = LockedElsewhere("PAYABLE", "PAYABLE_PAYID", "PAYID:" & p.b)
+        f.btnPost.PerformClick()
+        Assert.Contains("Payment NOT posted", MsgBoxes.AllText())
+        Assert.False(TPayDetTable.Find("PAYTRANS:1", "PAYDET_PAYTRANS", False, False))
+        Assert.Equal(("DUE ", 0.0, 100.0), Payable(p.a))
+        other.Close()
+        LockedElsewhere("PAYABLE", "PAYABLE_PAYID", "PAYID:" & p.a).Close()
         f.btnPost.PerformClick()
         Assert.Contains("Post Payable Payment Entered?", MsgBoxes.AllText())
         Assert.True(TPayCashTable.Find("PAYTRANS:1", "PAYCASH_PAYTRANS", False, False))

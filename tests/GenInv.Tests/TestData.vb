@@ -82,6 +82,15 @@ Public Module TestData
         t.Post()
     End Sub
 
+    ''' <summary>Locks the row that the key finds, as another user would, through a second handle on the data file; closing the handle releases it.</summary>
+    Public Function LockedElsewhere(table As String, index As String, key As String) As VistaDB.DDA.IVistaDBDatabase
+        Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
+        Dim t = other.OpenTable(table, False, False)
+        Assert.True(t.Find(key, index, False, False))
+        t.Lock(t.CurrentRow.RowId)
+        Return other
+    End Function
+
     ''' <summary>A code as the program looks it up: padded to 20 and quoted.</summary>
     Public Function Key(code As String) As String
         Return SysFunc.PrepareStr(SysFunc.FillInSpace(code, 20))
