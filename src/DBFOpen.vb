@@ -106,13 +106,17 @@ Module DBFOpen
     ''' </summary>
     Public Function LockRows(ByVal tTable As IVistaDBTable, ByVal cIndex As String, _
             ByVal cKeys As List(Of String), ByVal cMsg As String) As Boolean
-        For n As Integer = 0 To cKeys.Count - 1
-            If tTable.Find(cKeys(n), cIndex, False, False) AndAlso LockRecord(tTable, cMsg) = False Then
-                For nLocked As Integer = 0 To n - 1
-                    If tTable.Find(cKeys(nLocked), cIndex, False, False) Then tTable.Unlock(tTable.CurrentRow.RowId)
-                Next
-                MsgBox(cMsg & " locked by Another User. Payment NOT posted - try again once the lock is released!", MsgBoxStyle.Critical, "Record lock failed")
-                Return False
+        Dim nLocked As New List(Of Long)
+        For Each cKey As String In cKeys
+            If tTable.Find(cKey, cIndex, False, False) Then
+                If LockRecord(tTable, cMsg) = False Then
+                    For Each nRowId As Long In nLocked
+                        tTable.Unlock(nRowId)
+                    Next
+                    MsgBox(cMsg & " locked by Another User. Payment NOT posted - try again once the lock is released!", MsgBoxStyle.Critical, "Record lock failed")
+                    Return False
+                End If
+                nLocked.Add(tTable.CurrentRow.RowId)
             End If
         Next
         Return True
