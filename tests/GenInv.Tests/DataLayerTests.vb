@@ -136,15 +136,12 @@ Public Class DataLayerTests
     Public Sub LockRecordRefusesARowAnotherHandleHolds()
         TestData.NewDataFile()
         AddRow(SysVar.TCustomerTable, "Cust_Id", "ACME")
-        Dim other = SysVar.VDatabase.OpenTable("CUSTOMER", False, False)
-        Assert.True(other.Find("CUST_ID:" & Key("ACME"), "CUSTOMER_CUSTID", False, False))
-        other.Lock(other.CurrentRow.RowId)
+        Dim other = LockedElsewhere("CUSTOMER", "CUSTOMER_CUSTID", "CUST_ID:" & Key("ACME"))
         MsgBoxes.Watch()
         Assert.True(SysVar.TCustomerTable.Find("CUST_ID:" & Key("ACME"), "CUSTOMER_CUSTID", False, False))
         Assert.False(DBFOpen.LockRecord(SysVar.TCustomerTable, "Customer Record"))
         Assert.Contains("Lock failed", MsgBoxes.AllText())
-        other.Unlock(other.CurrentRow.RowId)
-        Assert.True(DBFOpen.LockRecord(SysVar.TCustomerTable, "Customer Record"))
         other.Close()
+        Assert.True(DBFOpen.LockRecord(SysVar.TCustomerTable, "Customer Record"))
     End Sub
 End Class
